@@ -1,5 +1,5 @@
-Imports cspModCommon
-Imports cspModCommon.EmrFormListRepository
+Imports pelnodexModCommon
+Imports pelnodexModCommon.EmrFormListRepository
 
 Public Class EMRFormListController
 

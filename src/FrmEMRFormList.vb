@@ -1,7 +1,7 @@
 Imports pelnodexModCommon
 Imports pelnodexModComSpread
 Imports pelnodexModels
-Public Class FrmEMRFormList
+Partial Public Class FrmEMRFormList
     Implements IEMRFormList
     ''' <summary>
     ''' SetController must run before Load, or the handlers throw on a null controller.

@@ -9,7 +9,7 @@ Imports GrapeCity.Win.PluginInputMan
 Imports MySql.Data.MySqlClient
 Imports pelnodexVarSetup.clsVarSetup
 
-Public Class FrmEMRPatientTripList
+Partial Public Class FrmEMRPatientTripList
 
     Private Structure patientTripListRecord
         Dim pDate As String

@@ -3,7 +3,7 @@ Imports pelnodexModCommon
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Model
 
-Public Class 전과기록지
+Partial Public Class 전과기록지
     Private ReadOnly sm As EMRFormSheetViewMethod
     Private ReadOnly sv As FarPoint.Win.Spread.SheetView
 

@@ -1,6 +1,6 @@
 Imports pelnodexModCommon
 
-Public Class 외출외박신청서
+Partial Public Class 외출외박신청서
     Private ReadOnly sm As EMRFormSheetViewMethod
     Private ReadOnly sv As FarPoint.Win.Spread.SheetView
 

@@ -4,7 +4,7 @@ Imports pelnodexModCommon
 Imports FarPoint.Win
 Imports FarPoint.Win.Spread
 
-Public Class 검안실검사결과
+Partial Public Class 검안실검사결과
   ''' <summary>
   ''' Matches the designer columns start_col through end_col, indexes 6 to 30, which is 25 columns.
   ''' </summary>
@@ -223,7 +223,7 @@ Public Class 검안실검사결과
     Dim list As New List(Of Integer)
     If inList.Count = 0 Then Return list
 
-    For Each model In inList
+    For Each model As InputModel In inList
       For i As Integer = 0 To UBound(model.var)
         If model.var(i) = "" Then Continue For
         If list.Contains(i) Then Continue For

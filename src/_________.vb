@@ -4,7 +4,7 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports pelnodexModels
 
-Public Class 진료기록사본증명서
+Partial Public Class 진료기록사본증명서
 
     Sub New()
 

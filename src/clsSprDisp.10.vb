@@ -3,11 +3,11 @@ Option Explicit On
 
 Imports FarPoint.Win
 Imports FarPoint.Win.Spread
-Imports cspModCommon.modCommon
-Imports cspModels.modGrapes
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModels.modGrapes
 Imports OokiiDialogs = Ookii.Dialogs.Wpf
-Imports cspModels
-Imports cspControls
+Imports pelnodexModels
+Imports pelnodexControls
 
 
 Partial Public Class clsSprDisp

@@ -1,13 +1,13 @@
 Option Strict Off
 Option Explicit On
 
-Imports cspModels.LtcSelfDefineFieldData
-Imports cspModels.LtcTemplateData
-Imports cspModels.Messages
-Imports cspModels.Models
-Imports cspModels.Patients
-Imports cspModels.Utilities
-Imports cspModels.ViewmedicationVitalSigns.consumable
+Imports pelnodexModels.LtcSelfDefineFieldData
+Imports pelnodexModels.LtcTemplateData
+Imports pelnodexModels.Messages
+Imports pelnodexModels.Models
+Imports pelnodexModels.Patients
+Imports pelnodexModels.Utilities
+Imports pelnodexModels.ViewmedicationVitalSigns.consumable
 Imports Newtonsoft.Json
 Imports Newtonsoft.Json.Linq
 

@@ -1,5 +1,5 @@
 Imports FarPoint.Win.Spread
-Imports cspModCommon.modCommon
+Imports pelnodexModCommon.modCommon
 Imports garviLin.modEMRStructure
 Imports garviLin.modMainReceive
 Imports garviLin.modEMRMedDrug
@@ -7,7 +7,7 @@ Imports garviLin.modEMRMedOrder
 Imports garviLin.modEMRMedRecord
 Imports garviLin.modEMRReKeyInOut
 Imports garviLin.modEMRAPI
-Imports cspModCommon.Cert
+Imports pelnodexModCommon.Cert
 
 Imports Newtonsoft.Json
 Partial Public Class clsSprDisp
@@ -40,7 +40,7 @@ Partial Public Class clsSprDisp
         End If
 
         Dim emrJiwon = DllReflection("cspEMRJiwon.dll", "clsEMRJiwon")
-        Dim ptHc As cspCalculateStructure.clsCalculateStructure.hCheopDataRecord = emrJiwon.CheopDataReadFromDR(DR.Rows(0))
+        Dim ptHc As pelnodexCalculateStructure.clsCalculateStructure.hCheopDataRecord = emrJiwon.CheopDataReadFromDR(DR.Rows(0))
         ' CheopLoad may change the active sheet, so the index is saved here and put back
         ' afterwards.
         Dim activeSheetIndex = sprObj.ActiveSheetIndex
@@ -76,7 +76,7 @@ Partial Public Class clsSprDisp
         ' The sheet is cleared before the certificate check, so a failed check leaves it empty.
         sprObj.Sheets(activeSheetIndex).RowCount = 0
 
-        Dim cc As New EMRCertCheck(cspModCommon.RequestKind.인증만료) With {
+        Dim cc As New EMRCertCheck(pelnodexModCommon.RequestKind.인증만료) With {
             .code = elR.Code,
             .saup = elR.Saup,
             .chart = elR.Chart,

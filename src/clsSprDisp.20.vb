@@ -4,12 +4,12 @@ Option Explicit On
 Imports FarPoint.Win.Spread
 Imports MySql.Data.MySqlClient
 
-Imports cspModCommon.modCommon
-Imports cspModComSpread.modComSpread
-Imports cspModels.modEmrBasCodeCls
-Imports cspModels.modEMRStructure
-Imports cspModels.modEMRQuery
-Imports cspModels.modEMRQueryType
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModComSpread.modComSpread
+Imports pelnodexModels.modEmrBasCodeCls
+Imports pelnodexModels.modEMRStructure
+Imports pelnodexModels.modEMRQuery
+Imports pelnodexModels.modEMRQueryType
 
 Partial Public Class clsSprDisp
 

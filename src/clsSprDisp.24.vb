@@ -1,20 +1,20 @@
 Option Strict Off
 Option Explicit On
 
-Imports cspCalculateStructure
-Imports cspVarSetup
+Imports pelnodexCalculateStructure
+Imports pelnodexVarSetup
 Imports MySql.Data.MySqlClient
 
-Imports cspModels
-Imports cspModCommon
-Imports cspControls
-Imports cspModComSpread
+Imports pelnodexModels
+Imports pelnodexModCommon
+Imports pelnodexControls
+Imports pelnodexModComSpread
 Imports FarPoint.Win
 Imports FarPoint.Win.Spread.CellType
-Imports cspChPrint
+Imports pelnodexChPrint
 Imports FarPoint.Win.Spread
 Imports ConvenientLib
-Imports cspRefInterface
+Imports pelnodexRefInterface
 Imports DevExpress.Utils.Menu
 Imports DevExpress.XtraPrinting.Native
 Imports Newtonsoft.Json

@@ -157,7 +157,7 @@ Partial Public Class clsSprDisp
             End If
             '진찰의 사인 기본사인에서 SELECT
             If .DocSignImg Is Nothing Then
-                Call SignLoad_doctor(.Jinchal, .ymd, , .DocSignImg)
+                Call SignLoad_doctor(.Jinchal, .ymd, "", .DocSignImg)
             End If
 
         End With

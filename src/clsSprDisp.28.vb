@@ -3,19 +3,19 @@ Option Explicit On
 Imports System.Data.SqlClient
 Imports FarPoint.Win.Spread.Model
 Imports FarPoint.Win.Spread
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspControls.ctlSpdRecord
-Imports cspModCommon.modCommon
-Imports cspModComSpread.modComSpread
-Imports cspModels
-Imports cspModels.modelConfig
-Imports cspModels.modelPatientInfo
-Imports cspVarSetup
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexControls.ctlSpdRecord
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModComSpread.modComSpread
+Imports pelnodexModels
+Imports pelnodexModels.modelConfig
+Imports pelnodexModels.modelPatientInfo
+Imports pelnodexVarSetup
 Imports FarPoint.Win
 Imports FarPoint.Win.Spread.CellType
-Imports cspControls
-Imports cspModels.modelCommon
-Imports cspModels.clsJSON
+Imports pelnodexControls
+Imports pelnodexModels.modelCommon
+Imports pelnodexModels.clsJSON
 
 
 Partial Public Class clsSprDisp

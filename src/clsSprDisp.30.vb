@@ -1,10 +1,10 @@
 Option Strict Off
 Option Explicit On
 
-Imports cspModCommon.Cert
-Imports cspModCommon
-Imports cspModComSpread
-Imports cspRefInterface
+Imports pelnodexModCommon.Cert
+Imports pelnodexModCommon
+Imports pelnodexModComSpread
+Imports pelnodexRefInterface
 Imports FarPoint.Win
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType

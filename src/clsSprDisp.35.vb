@@ -4,12 +4,12 @@ Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread.Model
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win
-Imports cspModCommon.modCommon
-Imports cspCalculateStructure.modCalculateStructure
-Imports cspModComSpread.modComSpread
-Imports cspVarSetup.modVarSetup
-Imports cspChPrint.modChPrint
-Imports cspModels
+Imports pelnodexModCommon.modCommon
+Imports pelnodexCalculateStructure.modCalculateStructure
+Imports pelnodexModComSpread.modComSpread
+Imports pelnodexVarSetup.modVarSetup
+Imports pelnodexChPrint.modChPrint
+Imports pelnodexModels
 
 Partial Public Class clsSprDisp
 

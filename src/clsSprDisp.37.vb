@@ -4,8 +4,8 @@ Option Explicit On
 Imports System.Windows.Forms
 Imports FarPoint.Win.Spread
 Imports System.Data
-Imports cspModCommon.modCommon
-Imports cspModels
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModels
 Imports FarPoint.Win.Spread.CellType
 Imports MySql.Data.MySqlClient
 

@@ -1,6 +1,6 @@
 Imports FarPoint.Win.Spread
-Imports cspModComSpread
-Imports cspModCommon
+Imports pelnodexModComSpread
+Imports pelnodexModCommon
 
 Partial Public Class clsSprDisp
 

@@ -3,13 +3,13 @@ Option Explicit On
 
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
-Imports cspCalculateStructure.modCalculate
+Imports pelnodexCalculateStructure.modCalculate
 Imports System.Math
-Imports cspCalculateStructure
+Imports pelnodexCalculateStructure
 Imports Newtonsoft.Json
 Imports Newtonsoft.Json.Linq
-Imports cspModCommon
-Imports cspModComSpread.modComSpread
+Imports pelnodexModCommon
+Imports pelnodexModComSpread.modComSpread
 
 Partial Public Class clsSprDisp
 

@@ -6,15 +6,15 @@ Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win
 Imports FarPoint.CalcEngine
 Imports Ookii.Dialogs.Wpf
-Imports cspControls.MSG
-Imports cspModCommon.modCommon
-Imports cspModCommon.modEMRExec
-Imports cspModComSpread.modComSpread
-Imports cspModels.emrModel
-Imports cspModels.jsonFormat
+Imports pelnodexControls.MSG
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModCommon.modEMRExec
+Imports pelnodexModComSpread.modComSpread
+Imports pelnodexModels.emrModel
+Imports pelnodexModels.jsonFormat
 Imports garviLin.modEMRManagement
-Imports cspModCommon.SprSearch
-Imports cspModCommon.SprSearch.SearchHelper
+Imports pelnodexModCommon.SprSearch
+Imports pelnodexModCommon.SprSearch.SearchHelper
 Imports garviLin.clsOCS
 Imports MySql.Data.MySqlClient
 Partial Public Class clsSprDisp

@@ -8,15 +8,15 @@ Imports FarPoint.Win
 Imports 외출외박신청서 = ChartPrint.SPrint.외출외박.외출외박신청서
 Imports 전과기록지 = ChartPrint.SPrint.전과.전과기록지
 
-Imports cspModels.Cs2002
-Imports cspChPrint.SPrint
-Imports cspChPrint.SPrint.Controller
-Imports cspModComSpread.modComSpread
-Imports cspModels
-Imports cspModels.cs3012
-Imports cspCalculateStructure.clsCalculateStructure
-Imports cspModCommon
-Imports cspModCommon.modCommon
+Imports pelnodexModels.Cs2002
+Imports pelnodexChPrint.SPrint
+Imports pelnodexChPrint.SPrint.Controller
+Imports pelnodexModComSpread.modComSpread
+Imports pelnodexModels
+Imports pelnodexModels.cs3012
+Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
 
 Partial Public Class clsSprDisp
 

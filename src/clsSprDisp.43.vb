@@ -218,7 +218,7 @@ Partial Public Class clsSprDisp
         Public Owner As clsSprDisp
 
         ''' <summary>
-        ''' The copy leaves Owner unset. ChamgoRowsWriter reads Owner._cachedTextCell, so Owner must
+        ''' The copy leaves Owner unset. ChamgoRowsWriter reads Owner.txtCell, so Owner must
         ''' be assigned before rows are written.
         ''' </summary>
         Public Sub New(other As FormState)
@@ -267,7 +267,7 @@ Partial Public Class clsSprDisp
                     ' The cell type and height go through Context.Sheet while the spans go through
                     ' Context.Context.Sheet. Both must be the same sheet, or the text lands on one
                     ' and the sizing on the other.
-                    Context.Sheet.Cells(Context.Context.RowIndex, 9).CellType = Context.Context.Owner._cachedTextCell
+                    Context.Sheet.Cells(Context.Context.RowIndex, 9).CellType = Context.Context.Owner.txtCell
                     ' Height is read only after the text and cell type are set, since the
                     ' preferred height is measured from them. It is then padded by 10%, so 40
                     ' becomes 44.

@@ -72,20 +72,4 @@ Partial Public Class clsSprDisp
         Dim Message As String
     End Structure
 
-    ''' <summary>
-    ''' SignImg and DocSignImg are references, so copies of this structure share the same Image
-    ''' objects.
-    ''' </summary>
-    Public Structure psySingleRecord
-        Dim RecordDate As String
-        Dim pgAuto As Integer
-        Dim Jinchal As String
-        Dim program As String
-        Dim Contents As String
-        Dim User As String
-        Dim Sign As String
-        Dim SignImg As System.Drawing.Image
-        Dim DocSign As String
-        Dim DocSignImg As System.Drawing.Image
-    End Structure
 End Class

@@ -1,5 +1,5 @@
-Imports cspModCommon
-Imports cspModels
+Imports pelnodexModCommon
+Imports pelnodexModels
 Imports DevComponents.DotNetBar.Controls
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType

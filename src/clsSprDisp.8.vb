@@ -2,10 +2,10 @@ Option Explicit On
 Imports FarPoint.Win.Spread
 Imports pelnodexModCommon.modCommon
 Imports pelnodexModels
-Imports rsModels
+Imports pelnodexModels
 Imports pelnodexModComSpread.modComSpread
 Imports FarPoint.Win.Spread.CellType
-Imports rsCalculateStructure
+Imports pelnodexCalculateStructure
 Imports pelnodexCalculateStructure
 Imports pelnodexConstant.constMedic
 Imports Newtonsoft.Json

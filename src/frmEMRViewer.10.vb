@@ -1,5 +1,5 @@
 Imports ConvenientLib
-Imports CspControls
+Imports pelnodexControls
 Imports DevExpress.Data
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors
@@ -11,13 +11,13 @@ Imports FarPoint.Win.Spread.Model
 Imports FarPoint.Win.Spread.UI
 Imports MySql.Data.MySqlClient
 Imports Newtonsoft.Json
-Imports cspCalculateStructure.modStructure
-Imports cspChPrint.clsPrinting
+Imports pelnodexCalculateStructure.modStructure
+Imports pelnodexChPrint.clsPrinting
 Imports garviLin.modEMRStructure
-Imports cspModComSpread.modSpreadUtil
-Imports cspModCommon.modCommon
-Imports cspModels.modelCommon
-Imports cspRefInterface.IPreview
+Imports pelnodexModComSpread.modSpreadUtil
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModels.modelCommon
+Imports pelnodexRefInterface.IPreview
 
 Partial Public Class frmEMRViewer
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -492,12 +492,5 @@ Partial Public Class frmEMRViewer
 
 #End Region
 
-    ''' <summary>
-    ''' Appending "" turns Nothing into an empty string before MySqlHelper.EscapeString runs. Every
-    ''' quoted value in these queries passes through here.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return MySqlHelper.EscapeString(value & "")
-    End Function
 
 End Class

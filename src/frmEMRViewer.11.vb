@@ -341,7 +341,7 @@ ORDER BY fc_fymd DESC, FIELD(fc_saup, '{Saup}') DESC "
     End Sub
 
     Private Sub btn초진차트출력_Click(sender As Object, e As EventArgs) Handles btn초진차트출력.Click
-        Dim 초진기록 = 초진차트1.fcR
+        Dim 초진기록 = 초진차트1.ChartRecord
 
         ' An empty chart means no first-visit chart is loaded, so there is nothing to print.
         If 초진기록.Chart = "" Then Exit Sub

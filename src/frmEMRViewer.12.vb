@@ -379,11 +379,6 @@ Partial Public Class frmEMRViewer
 
     End Sub
 
-    Private Function SqlText(ByVal value As String) As String
-        ' Doubles backslashes and single quotes for a MySQL string literal. A Nothing value
-        ' becomes "".
-        Return (value & "").Replace("\", "\\").Replace("'", "''")
-    End Function
 #End Region
 
 #Region "PrintLogTable Insert"

@@ -1,8 +1,8 @@
-Imports cspVarSetup.clsVarSetup
+Imports pelnodexVarSetup.clsVarSetup
 Imports garviLin.modEMRStructure
-Imports cspModCommon
-Imports cspModCommon.modCommon
-Imports cspModComSpread
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModComSpread
 
 Partial Public Class frmEMRViewer
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -1,11 +1,11 @@
 Option Strict Off
 Option Explicit On
 
-Imports cspModCommon.modCommon
+Imports pelnodexModCommon.modCommon
 Imports FarPoint.Win
 Imports FarPoint.Win.Spread
-Imports cspControls.csCombo
-Imports cspModels
+Imports pelnodexControls.csCombo
+Imports pelnodexModels
 Imports Ookii.Dialogs.Wpf
 Imports Newtonsoft.Json
 Imports System.Security.Cryptography

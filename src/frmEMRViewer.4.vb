@@ -346,6 +346,7 @@ Partial Public Class frmEMRViewer
                 elR.ciList = New List(Of modEMRStructure.ChartInfo)
                 Dim ciR As New modEMRStructure.ChartInfo With {.Auto = gdr.Auto, .Saup = gdr.Saup, .Chart = ChartRecord.Chart, .Ymd = gdr.Ymd, .Weibgu = gdr.Weibgu, .Yuhyung = gdr.Yuhyung, .Jinchal = gdr.Jinchal}
                 elR.ciList.Add(ciR)
+                elR.ciSeq = ciR
                 elR.Index = index
                 elR.Code = code
                 elR.Name = "투석실 검사결과"

@@ -1,11 +1,11 @@
-Imports cspModCommon
-Imports cspModCommon.modCommon
-Imports cspModels
+Imports pelnodexModCommon
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModels
 Imports MySql.Data.MySqlClient
 Imports DevExpress.XtraBars
 Imports DevComponents.DotNetBar
 Imports DevComponents.DotNetBar.Controls
-Imports cspCalculateStructure
+Imports pelnodexCalculateStructure
 Imports modEMRStructure
 Imports modEMRHelper
 

@@ -1,7 +1,7 @@
-Imports cspChPrint
-Imports cspControls
-Imports cspModCommon.modCommon
-Imports cspModels.clsModels
+Imports pelnodexChPrint
+Imports pelnodexControls
+Imports pelnodexModCommon.modCommon
+Imports pelnodexModels.clsModels
 Imports DevComponents.DotNetBar
 Imports DevExpress.Utils
 Imports MySql.Data.MySqlClient

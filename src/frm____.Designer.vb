@@ -53,7 +53,7 @@ Partial Class frm열람요청
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.LabelX4 = New DevComponents.DotNetBar.LabelX()
         Me.cmbSayu = New DevComponents.DotNetBar.Controls.ComboBoxEx()
-        Me.txtChart = New cspControls.txtChartH()
+        Me.txtChart = New pelnodexControls.txtChartH()
         Me.sprit = New FarPoint.Win.Spread.FpSpread()
         Me.sprit_Sheet1 = New FarPoint.Win.Spread.SheetView()
         Me.LabelX5 = New DevComponents.DotNetBar.LabelX()
@@ -1030,7 +1030,7 @@ Partial Class frm열람요청
     Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
     Friend WithEvents sprit As FarPoint.Win.Spread.FpSpread
     Friend WithEvents sprit_Sheet1 As FarPoint.Win.Spread.SheetView
-    Friend WithEvents txtChart As cspControls.txtChartH
+    Friend WithEvents txtChart As pelnodexControls.txtChartH
     Friend WithEvents sprList As FarPoint.Win.Spread.FpSpread
     Friend WithEvents sprList_Sheet1 As FarPoint.Win.Spread.SheetView
     Friend WithEvents Panel3 As System.Windows.Forms.Panel

@@ -1,13 +1,13 @@
-Imports cspModCommon.cls열람
-Imports cspModCommon
-Imports cspModComSpread
+Imports pelnodexModCommon.cls열람
+Imports pelnodexModCommon
+Imports pelnodexModComSpread
 Imports System.Text
 
-Public Class frm열람요청
+Partial Public Class frm열람요청
     ''' <summary>
     ''' The owner must assign this before Load, because Load reads Bu and ListLoad reads ID.
     ''' </summary>
-    Friend mUsrR As cspVarSetup.clsVarSetup.userRecord
+    Friend mUsrR As pelnodexVarSetup.clsVarSetup.userRecord
     ''' <summary>
     ''' This is invoked without a null check, so the owner must assign it before the list can be
     ''' double-clicked.

@@ -1,7 +1,7 @@
 Imports pelnodexModCommon
 Imports MySql.Data.MySqlClient
 
-Public Class frm기초열람사유
+Partial Public Class frm기초열람사유
     Friend ReturnSayu As String
     Dim FormLoadChk As Boolean
     Dim Gubun As String

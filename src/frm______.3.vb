@@ -2,7 +2,7 @@ Imports pelnodexModCommon
 Imports pelnodexModCommon.modCommon
 Imports pelnodexModCommon.cls열람
 Imports pelnodexModels
-Public Class frm기초열람기간
+Partial Public Class frm기초열람기간
     Friend Saved As Boolean
     Private Code As String
     Private FormLoadChk As Boolean

@@ -1,4 +1,4 @@
-Public Class frm열람요청관리
+Partial Public Class frm열람요청관리
 
     Friend mUsrR As pelnodexVarSetup.clsVarSetup.userRecord
     Private FormLoadChk As Boolean
@@ -124,6 +124,33 @@ Public Class frm열람요청관리
     End Sub
     Private Sub btn거절_Click(sender As Object, e As EventArgs) Handles btn거절.Click
         Permit(False)
+    End Sub
+    ''' <summary>
+    ''' Approves (until dtiPermit) or rejects (with the reason in cmbSayu) every ticked request, logs
+    ''' each as the request form does, and reloads the list.
+    ''' </summary>
+    Private Sub Permit(Approve As Boolean)
+        Dim sayu As String = If(Approve, "", Trim(Me.cmbSayu.Text))
+        Dim permitEdate As String = If(Approve, Format(Me.dtiPermit.Value, "yyyyMMddHHmmss"), "")
+        pelnodexModCommon.modCommon.DbConnection.ChangeDatabase(pelnodexModCommon.modCommon.WSREC.DBDir)
+        With Me.sprList.Sheets(0)
+            For R As Integer = 0 To .RowCount - 1
+                If Not CBool(.Cells(R, .Columns("C").Index).Value) Then Continue For
+                Dim reading As pelnodexModCommon.cls열람.ReadingRecord = .Cells(R, 0).Tag
+                Using cmd As New MySql.Data.MySqlClient.MySqlCommand(" UPDATE reading SET re_permit = @permit, re_permit_id = @id, re_permit_edate = @edate, " &
+                                                                     " re_permit_inymd = DATE_FORMAT(now(), '%Y%m%d'), re_permit_indate = DATE_FORMAT(now(), '%Y%m%d%H%i%s'), " &
+                                                                     " re_permit_sayu = @sayu WHERE re_auto = @auto ", pelnodexModCommon.modCommon.DbConnection)
+                    cmd.Parameters.AddWithValue("@permit", If(Approve, "1", "2"))
+                    cmd.Parameters.AddWithValue("@id", mUsrR.ID)
+                    cmd.Parameters.AddWithValue("@edate", permitEdate)
+                    cmd.Parameters.AddWithValue("@sayu", sayu)
+                    cmd.Parameters.AddWithValue("@auto", reading.Auto)
+                    cmd.ExecuteNonQuery()
+                End Using
+                pelnodexModCommon.cls열람.ReadingLogSave(If(Approve, "P", "R"), reading.Auto, mUsrR.ID, sayu)
+            Next
+        End With
+        Call ListLoad()
     End Sub
     Private Sub btnListLoad_Click(sender As Object, e As EventArgs) Handles btnListLoad.Click
         Call ListLoad()

@@ -3,7 +3,7 @@ Imports pelnodexModComSpread
 Imports pelnodexModCommon
 Imports MySql.Data.MySqlClient
 
-Public Class frm입퇴원리스트
+Partial Public Class frm입퇴원리스트
     Friend SourceTable As DataTable
     Friend SelectedAdmitDate As String
     Friend rtTeymd As String

@@ -3,7 +3,7 @@ Imports FarPoint.Win.Spread.CellType
 Imports pelnodexModCommon.modCommon
 Imports pelnodexModComSpread.modComSpread
 
-Public Class frm청구환자리스트
+Partial Public Class frm청구환자리스트
 
     Sub New()
 

@@ -1,7 +1,7 @@
 Imports pelnodexModCommon.modCommon
 Imports pelnodexModComSpread.modComSpread
 
-Public Class frm진료환자리스트
+Partial Public Class frm진료환자리스트
     Sub New(sDt As DateTime, eDt As DateTime, Weibgu As String)
 
         ' This call is required by the designer.

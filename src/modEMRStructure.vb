@@ -54,6 +54,7 @@ Module modEMRStructure
         ''' Stays Nothing until a list is assigned, so check it before enumerating.
         ''' </summary>
         Public ciList As List(Of ChartInfo)
+        Public ciSeq As ChartInfo
         Public UniqueKey As String
         ''' <summary>
         ''' Exact string match on both fields, so "3" or "03 " does not count; Nothing in either
@@ -86,6 +87,7 @@ Module modEMRStructure
         Public Weibgu As String
         Public Yuhyung As String
         Public Jinchal As String
+        Public Seq As Integer
     End Structure
     ''' <summary>
     ''' Dim members of a structure are Public, just as the explicit Public fields in the other

@@ -1,7 +1,7 @@
 Imports pelnodexModCommon.modCommon
 Imports FarPoint.Win.Spread
 
-Public Class 인슐린
+Partial Public Class 인슐린
 
 #Region "인슐린표 Record"
 
