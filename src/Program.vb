@@ -1,24 +1,66 @@
 Imports System.Configuration
 Imports MySql.Data.MySqlClient
 Imports pelnodexModCommon
+Imports pelnodexVarSetup.clsVarSetup
 
 ''' <summary>
-''' The host's part. The hospital's main program opens the connection and fills the site settings
-''' before it calls clsEMRManagement; here they come from the program's config file.
+''' The host's part. The hospital's main program opens the connection, signs the user in and fills
+''' the site settings before it calls clsEMRManagement; here they come from the program's config
+''' file. Usage: garviLin.exe [viewer [chart] | triplist | request [chart]] [user=ID]
 ''' </summary>
 Public Module Program
+    <STAThread>
+    Public Sub Main(args As String())
+        Application.EnableVisualStyles()
+        Dim config = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
+        LoadHostSettings(config)
+        modCommon.BasePath = Application.StartupPath
+        modCommon.BaseListDataRead()
+
+        Dim words = args.Where(Function(a) Not a.StartsWith("user=")).ToArray()
+        Dim user As New userRecord With {.ID = If(args.Where(Function(a) a.StartsWith("user=")).Select(Function(a) a.Substring(5)).FirstOrDefault(),
+                                                  config.AppSettings.Settings("UserId")?.Value)}
+        modCommon.authReadFromID(user, "", False)
+        Dim chart As String = If(words.Length > 1, words(1), "")
+        Dim host As New clsEMRManagement
+        Select Case If(words.Length > 0, words(0), "viewer")
+            Case "triplist"
+                host.EMRPatientTripList(modCommon.DbConnection, modCommon.WSREC, modCommon.WorkKwaSuRecords, user, Application.StartupPath)
+            Case "request"
+                host.ShowDialogRequest(user, chart, Sub(c, s, e) host.EMRViewer(Nothing, user, c, "", Nothing, s, e))
+            Case Else
+                host.EMRViewer(Nothing, user, chart)
+        End Select
+        ' The entries show their screen and return; the messages run until every screen is closed.
+        Do While Application.OpenForms.Count > 0
+            Application.Run(Application.OpenForms(0))
+        Loop
+    End Sub
+
     ''' <summary>
-    ''' Opens modCommon.DbConnection from the "garviLin" connection string and fills the fields of
-    ''' WSREC from the "WSREC.&lt;field&gt;" keys.
+    ''' Opens modCommon.DbConnection from the "garviLin" connection string, fills the fields of
+    ''' WSREC from the "WSREC.&lt;field&gt;" keys and each site n of WorkKwaSuRecords from the
+    ''' "KwaSu&lt;n&gt;.&lt;field&gt;" keys.
     ''' </summary>
     Public Sub LoadHostSettings(config As Configuration)
         modCommon.DbConnection = New MySqlConnection(config.ConnectionStrings.ConnectionStrings("garviLin").ConnectionString)
         modCommon.DbConnection.Open()
-        Dim wsRec As Object = modCommon.WSREC
-        For Each field In wsRec.GetType().GetFields()
-            Dim setting = config.AppSettings.Settings("WSREC." & field.Name)
-            If setting IsNot Nothing Then field.SetValue(wsRec, Convert.ChangeType(setting.Value, field.FieldType))
+        modCommon.WSREC = FromSettings(config, "WSREC.", modCommon.WSREC)
+        Dim sites = config.AppSettings.Settings.AllKeys.Where(Function(k) k.StartsWith("KwaSu")).Select(Function(k) CInt(Val(Mid(k, 6)))).DefaultIfEmpty(0).Max()
+        Dim kwaSu(sites) As KwaSuRec
+        For n = 1 To sites
+            kwaSu(n) = FromSettings(config, $"KwaSu{n}.", kwaSu(n))
         Next
-        modCommon.WSREC = wsRec
+        modCommon.WorkKwaSuRecords = kwaSu
     End Sub
+
+    Private Function FromSettings(Of T As Structure)(config As Configuration, prefix As String, record As T) As T
+        ' A ValueType variable, not Object, so the fields are set on this one boxed copy.
+        Dim boxed As ValueType = record
+        For Each field In GetType(T).GetFields()
+            Dim setting = config.AppSettings.Settings(prefix & field.Name)
+            If setting IsNot Nothing Then field.SetValue(boxed, Convert.ChangeType(setting.Value, field.FieldType))
+        Next
+        Return DirectCast(boxed, T)
+    End Function
 End Module

@@ -396,4 +396,84 @@ Partial Public Class clsSprDisp
             sprObj.ResumeLayout()
         End If
     End Sub
+    Public Function jinryoFormDisplay(sprObj As FpSpread, Symd As String, Eymd As String, Saup As String, Weibgu As String, Yuhyung As String,
+                                      Monthly As Boolean, Hanbang As Boolean, NotMichunggu As Boolean, NotSangbyung As Boolean, OnlyJuSangbyung As Boolean,
+                                      NotJujung As Boolean, Jinchal As String, NotChamgo As Boolean, ShowWriteDate As Boolean, NotMukum As Boolean, Trust As String) As Boolean
+        If Not (New Cert.EMRCertCheck(RequestKind.EMR_Progress) With {.saup = Saup, .saupList = New List(Of String) From {Saup}, .chart = PatientRecord.Chart, .weibgu = Weibgu, .sYmd = Symd, .eYmd = Eymd, .jinchal = Jinchal}).CertCheck() Then Return False
+
+        ' Korean-medicine visits live in MisDir, the others in JinryoDir, one jr/js table per month.
+        Dim db As String = If(Hanbang, WSREC.MisDir, WSREC.JinryoDir) & Saup
+        Dim sDate As Date = CDate(Format(Val(Symd), "0000-00-00"))
+        Dim eDate As Date = CDate(Format(Val(Eymd), "0000-00-00"))
+        ' The same filters as the list loaders: ward type above 0, patient type from 4, doctor when given.
+        Dim filter As String = If(Val(Weibgu) > 0, " AND jr_weibgu = @Weibgu", "") & If(Val(Yuhyung) >= 4, " AND jr_yuhyung = @Yuhyung", "") & If(Trim(Jinchal & "") <> "", " AND jr_jinchal = @Jinchal", "")
+        Dim param = New With {Key .Saup = Saup, Key .Chart = PatientRecord.Chart, Key .Symd = Symd, Key .Eymd = Eymd, Key .Weibgu = Weibgu, Key .Yuhyung = Yuhyung, Key .Jinchal = Jinchal}
+        ' GetJinR keeps one doctor's visit apart from another's on the same day only under these settings.
+        Dim byDoctor = Function(w As String) (UCase(Trim(WorkKwaSuRecords(Val(Saup)).kSetup10)) = "M" Or UCase(Trim(WorkKwaSuRecords(Val(Saup)).kSetup28)) = "Y") And Trim(w) = "2" And Trim(WSREC.Setup250) = "Y"
+
+        Dim ctx As New JinryoContext(Nothing) With {.UseLatestCode = Hanbang, .Forms = New List(Of EMRJinryoForm)}
+        For Each month As Date In DateUtils.LoopMonthRange(sDate, eDate)
+            Dim ym As String = Format(month, "yyyyMM")
+            If Not TableExists(db, "jr" & ym) Then Continue For
+            lblProgress_Read(ym)
+            Dim keys = DpQuery(Of EMRJinryoForm)(DbConnection, "SELECT jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal FROM jr" & ym &
+                " WHERE jr_saup = @Saup AND jr_chart = @Chart AND jr_ymd >= @Symd AND jr_ymd <= @Eymd AND jr_dc <> '1'" & filter &
+                " GROUP BY jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal ORDER BY jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal", param, db)
+            For Each k In keys
+                Dim loader As New JinryoOrderLoader(Nothing) With {.Context = ctx, .Index2 = ctx.Forms.Count,
+                    .Form = GetJinR(Saup, PatientRecord.Chart, k.Ymd, k.Weibgu, k.Yuhyung, k.Jinchal, Hanbang)}
+                ' Outside the split settings GetJinR ignores the doctor, so a second doctor's visit
+                ' that day reads back the first one: it is skipped.
+                If String.IsNullOrEmpty(loader.Form.Ymd) OrElse ctx.Forms.Exists(AddressOf loader.MatchesForm) Then Continue For
+                Dim firstOfDay = Not ctx.Forms.Exists(Function(f) f.Ymd = loader.Form.Ymd)
+                loader.Form.writeDate = ""
+                loader.Form.ListejR = New List(Of emrJinryoRecord)
+                loader.Form.ListesR = New List(Of emrSkRecord)
+                ctx.Forms.Add(loader.Form)
+                ' PRN orders are kept per chart and day, so they go with the day's first visit.
+                If firstOfDay Then loader.LoadOrders()
+            Next
+
+            If NotSangbyung OrElse Not TableExists(db, "js" & ym) Then Continue For
+            Dim sks = DpQuery(Of emrSkRecord)(DbConnection, "SELECT js_ymd, js_weibgu, js_yuhyung, js_jinchal, js_skcode, js_etc1 AS ju, js_etc4 AS skname, js_part, js_kwamok, js_sanghae, js_specialcode AS vcode FROM js" & ym &
+                " WHERE js_saup = @Saup AND js_chart = @Chart AND js_ymd >= @Symd AND js_ymd <= @Eymd ORDER BY js_ymd, js_dup", param, db)
+            For Each sk In sks
+                Dim m As New SkFormMatcher(Nothing) With {.Record = sk}
+                Dim i = If(byDoctor(sk.Weibgu), ctx.Forms.FindIndex(AddressOf m.MatchesFullKey), ctx.Forms.FindIndex(AddressOf m.MatchesKey))
+                ' The first diagnosis of a visit (lowest js_dup) is its main one.
+                If i < 0 OrElse (OnlyJuSangbyung AndAlso ctx.Forms(i).ListesR.Count > 0) Then Continue For
+                sk.Chart = PatientRecord.Chart
+                sk.Seq = CStr(ctx.Forms(i).ListesR.Count + 1)
+                If Trim(sk.skName & "") = "" Then sk.skName = skNameSeek(sk.skCode, sk.Ymd, Hanbang)
+                sk.kwamokName = ktMyungSeek("16" & sk.Kwamok)
+                ctx.Forms(i).ListesR.Add(sk)
+            Next
+        Next
+        If ctx.Forms.Count = 0 Then Return False
+
+        ' With no control given, the record is built on its own control and printed.
+        Dim NewPrint As Boolean = sprObj Is Nothing
+        If NewPrint Then SpreadMake(sprObj) Else ReplaceActiveSheet(sprObj)
+
+        jinryoFormHeaderDisplay(sprObj, Hanbang, NotJujung)
+        For Each f In ctx.Forms
+            If sprObj Is Nothing OrElse sprObj.IsDisposed Then Return False
+            jinryoFormDisplay_sub(sprObj, f, Hanbang, ShowWriteDate AndAlso Trim(f.writeDate) <> "")
+        Next
+
+        If NewPrint Then SpreadPrint(sprObj)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Puts a blank 50-column sheet in place of the active one, under the old sheet's name and
+    ''' tag, so anything that finds the sheet by those values still works.
+    ''' </summary>
+    Private Shared Sub ReplaceActiveSheet(sprObj As FpSpread)
+        Dim sv As New SheetView With {.ColumnCount = 50, .SheetName = sprObj.ActiveSheet.SheetName, .Tag = sprObj.ActiveSheet.Tag}
+        sv.Columns(0, 49).Width = 20
+        sprObj.Sheets.Remove(sprObj.ActiveSheet)
+        sprObj.Sheets.Add(sv)
+        sprObj.ActiveSheet = sv
+    End Sub
 End Class

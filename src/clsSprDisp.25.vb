@@ -253,6 +253,18 @@ Partial Public Class clsSprDisp
         End With
     End Sub
 
+    ''' <summary>
+    ''' Draws the column separators of one session row, at the starts of the date, program,
+    ''' evaluation, user and sign spans and at the right edge (49): the outer ones black, the inner
+    ''' ones light gray, as DisplayState.ApplyBorders does for its sheet.
+    ''' </summary>
+    Private Sub ApplyBorders(sprObj As FpSpread, row As Integer)
+        For Each col As Integer In {1, 6, 19, 39, 43, 46, 49}
+            Dim lineColor As Color = If(col = 1 OrElse col = 49, Color.Black, Color.FromArgb(211, 211, 211))
+            BorderSet(sprObj.ActiveSheet, row, col, row, col, New ComplexBorderSide(ComplexBorderSideStyle.ThinLine, lineColor), True, False, False, False)
+        Next
+    End Sub
+
 #Region "PSY 공통 Function"
 
     Private Sub psyFormHeaderDisplay(ByVal sprObj As FpSpread, Symd As String, Eymd As String, ByVal psyGubun As String)

@@ -312,4 +312,129 @@ Partial Public Class clsSprDisp
         End Sub
     End Class
 
+    ''' <summary>
+    ''' Holds the spread and cell font of the I/O sheet and turns a written row's amount cells into
+    ''' numbers, so the SUM formulas of the total row add them. Each group is the sum-table column
+    ''' list of its layout in IOSheetFormDisplay_sub.
+    ''' </summary>
+    Friend NotInheritable Class NumericCellConverter
+        Public Spread As FpSpread
+        Public CellFont As Font
+
+        Public Sub New(ByVal other As NumericCellConverter)
+            If other IsNot Nothing Then
+                Spread = other.Spread
+                CellFont = other.CellFont
+            End If
+        End Sub
+
+        Private Sub ConvertNumericCells(ByVal rRow As Integer, ByVal cols As Integer())
+            For Each col In cols
+                Dim cell = Spread.ActiveSheet.Cells(rRow, col)
+                cell.Value = Val(cell.Text)
+            Next
+        End Sub
+
+        Friend Sub ConvertNumericCellsGroupA(ByVal rRow As Integer)
+            ConvertNumericCells(rRow, {14, 15, 20, 25, 26, 31, 32, 33, 34, 35, 36, 37, 38, 39, 40})
+        End Sub
+
+        Friend Sub ConvertNumericCellsGroupB(ByVal rRow As Integer)
+            ConvertNumericCells(rRow, {14, 15, 16, 17, 22, 23, 28, 29, 30, 31, 32, 33, 34, 36, 38, 40})
+        End Sub
+
+        Friend Sub ConvertNumericCellsGroupC(ByVal rRow As Integer)
+            ConvertNumericCells(rRow, {14, 15, 16, 20, 25, 26, 31, 32, 33, 34, 35, 36, 37, 38, 39, 40})
+        End Sub
+
+        Friend Sub ConvertNumericCellsGroupD(ByVal rRow As Integer)
+            ConvertNumericCells(rRow, {14, 15, 16, 21, 22, 27, 28, 29, 30, 31, 32, 33, 35, 37, 39})
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Writes a row of zeros for the layout with the diet kind column and then reports the row
+    ''' through OnRowWritten.
+    ''' </summary>
+    Friend NotInheritable Class DietBranchContext
+        Public OnRowWritten As RowAction(Of Integer)
+        Public Formatter As NumericCellConverter
+
+        Public Sub New(ByVal other As DietBranchContext)
+            If other IsNot Nothing Then
+                OnRowWritten = other.OnRowWritten
+            End If
+        End Sub
+
+        Friend Sub WriteBlankSpans(ByVal rRow As Integer)
+            For Each col In {14, 15, 20, 25, 26, 31, 32, 33, 34, 35, 36, 37, 38, 39, 40}
+                AddSpanSet(Formatter.Spread.ActiveSheet, rRow, col, 1, 1, CStr(0), Formatter.CellFont, CellHorizontalAlignment.Right, CellVerticalAlignment.Center)
+            Next
+            OnRowWritten.Invoke(rRow)
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Writes one record in the layout with the diet kind (Etc1) at columns 16 to 19 and no diet cc
+    ''' column, so water sits at 20 as in FillIoRowExtended.
+    ''' </summary>
+    Friend NotInheritable Class DietRowContext
+        Public IoRecords As emrNsIOSheetRecord()
+        Public CurrentIndex As Integer
+        Public Writer As DietBranchContext
+
+        Public Sub New(ByVal other As DietRowContext)
+            If other IsNot Nothing Then
+                IoRecords = other.IoRecords
+                CurrentIndex = other.CurrentIndex
+            End If
+        End Sub
+
+        Friend Sub WriteIoRow(ByVal rRow As Integer)
+            Dim r = IoRecords(CurrentIndex)
+            Dim cells As Object(,) = {
+                {7, 1, r.Shift, CellHorizontalAlignment.Center}, {8, 2, CStr(vbFormat(r.ioTime, "00:00")), CellHorizontalAlignment.Center},
+                {10, 3, r.Nurse, CellHorizontalAlignment.Center}, {13, 1, r.in_index, CellHorizontalAlignment.Center},
+                {14, 1, CStr(r.in_DietG), CellHorizontalAlignment.Right}, {15, 1, CStr(r.in_DietCal), CellHorizontalAlignment.Right},
+                {16, 4, r.Etc1, CellHorizontalAlignment.Right}, {20, 1, CStr(r.in_Water), CellHorizontalAlignment.Right},
+                {21, 4, r.in_Etc, CellHorizontalAlignment.Left}, {25, 1, CStr(r.in_EtcCc), CellHorizontalAlignment.Right},
+                {26, 1, CStr(r.in_EtcCal), CellHorizontalAlignment.Right}, {27, 4, r.in_FluidName, CellHorizontalAlignment.Left},
+                {31, 1, CStr(r.in_FluidCc), CellHorizontalAlignment.Right}, {32, 1, CStr(r.in_Fluid), CellHorizontalAlignment.Right},
+                {33, 1, CStr(r.in_TotalCc), CellHorizontalAlignment.Right}, {34, 1, CStr(r.in_TotalCal), CellHorizontalAlignment.Right},
+                {35, 1, CStr(r.out_UrineFreq), CellHorizontalAlignment.Right}, {36, 1, CStr(r.out_Urine), CellHorizontalAlignment.Right},
+                {37, 1, CStr(r.out_Stool), CellHorizontalAlignment.Right}, {38, 1, CStr(r.out_Vomit), CellHorizontalAlignment.Right},
+                {39, 1, CStr(r.out_Etc), CellHorizontalAlignment.Right}, {40, 1, CStr(r.out_Total), CellHorizontalAlignment.Right},
+                {41, 5, r.Etc2, CellHorizontalAlignment.Left}, {46, 3, r.inUser, CellHorizontalAlignment.Left}}
+            For i = 0 To UBound(cells, 1)
+                AddSpanSet(Writer.Formatter.Spread.ActiveSheet, rRow, cells(i, 0), 1, cells(i, 1), cells(i, 2), Writer.Formatter.CellFont, cells(i, 3), CellVerticalAlignment.Center)
+            Next
+            Writer.OnRowWritten.Invoke(rRow)
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Writes a row of zeros for the layout with the diet cc column and then reports the row
+    ''' through OnRowWritten. The output cells from 34 are 2-wide spans, as in FillIoRow.
+    ''' </summary>
+    Friend NotInheritable Class CcBranchContext
+        Public OnRowWritten As RowAction(Of Integer)
+        Public Formatter As NumericCellConverter
+
+        Public Sub New(ByVal other As CcBranchContext)
+            If other IsNot Nothing Then
+                OnRowWritten = other.OnRowWritten
+            End If
+        End Sub
+
+        Friend Sub WriteEmptyRow(ByVal rRow As Integer)
+            For Each col In {14, 15, 16, 17, 22, 23, 28, 29, 30, 31, 32, 33}
+                AddSpanSet(Formatter.Spread.ActiveSheet, rRow, col, 1, 1, CStr(0), Formatter.CellFont, CellHorizontalAlignment.Right, CellVerticalAlignment.Center)
+            Next
+            For Each col In {34, 36, 38, 40}
+                AddSpanSet(Formatter.Spread.ActiveSheet, rRow, col, 1, 2, CStr(0), Formatter.CellFont, CellHorizontalAlignment.Right, CellVerticalAlignment.Center)
+            Next
+            OnRowWritten.Invoke(rRow)
+        End Sub
+    End Class
+
 End Class

@@ -553,6 +553,10 @@ Partial Public Class clsSprDisp
     End Structure
     Public Structure emrJiwonCodeListRecord
         Public gdAuto As Integer
+        Public [Date] As String
+        Public WardType As String
+        Public CheckFlag As String
+        Public CancelFlag As String
 
         Public Ymd As String
         Public Weibgu As String

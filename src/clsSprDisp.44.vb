@@ -72,4 +72,7 @@ Partial Public Class clsSprDisp
         Dim Message As String
     End Structure
 
+    Friend Function CertificateFormDisplay(sprObj As FpSpread, elR As emrListRecord, Share As Boolean) As Boolean
+        Throw New NotImplementedException()
+    End Function
 End Class

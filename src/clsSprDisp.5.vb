@@ -116,7 +116,7 @@ Partial Public Class clsSprDisp
         Else
             Query += vbCrLf + "ORDER BY ns_ymd, ns_time, ns_dup "
         End If
-        Dim DtRea As DataTable = My_SELECT(DbConnection, Query, WSREC.DBDir)
+        Dim DtRea As DataTable = My_SELECT(modCommon.DbConnection, Query, WSREC.DBDir)
         ' When there are no rows, nothing is drawn or printed.
         If DtRea.Rows.Count = 0 Then
             DtRea.Dispose()

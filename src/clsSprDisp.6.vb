@@ -65,7 +65,7 @@ Partial Public Class clsSprDisp
 
                 ' Single-text layout: the longer of the two lists fills columns 8 to 41. Otherwise
                 ' the two texts sit side by side in columns 8 to 24 and 25 to 41.
-                If TblName = "nso" Or Val(Left(WSREC.GanhoGubun, 1)) = 1 Then
+                If TblName = "nso" Or Val(Strings.Left(WSREC.GanhoGubun, 1)) = 1 Then
                     Dim ibJaryo As List(Of String) = If(ibJaryo1.Count > ibJaryo2.Count, ibJaryo1, ibJaryo2)
                     If (ibJaryo.Count > 0) Then
                         SetSpanCell(sprObj.ActiveSheet, oRow, 8, ibJaryo(i), 1, 34, CellVerticalAlignment.Center, CellHorizontalAlignment.Left, txtCell)

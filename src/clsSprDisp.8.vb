@@ -2,10 +2,8 @@ Option Explicit On
 Imports FarPoint.Win.Spread
 Imports pelnodexModCommon.modCommon
 Imports pelnodexModels
-Imports pelnodexModels
 Imports pelnodexModComSpread.modComSpread
 Imports FarPoint.Win.Spread.CellType
-Imports pelnodexCalculateStructure
 Imports pelnodexCalculateStructure
 Imports pelnodexConstant.constMedic
 Imports Newtonsoft.Json

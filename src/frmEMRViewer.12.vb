@@ -624,4 +624,11 @@ Partial Public Class frmEMRViewer
         pnlcBar.BringToFront()
         pnlcBar.Refresh()
     End Sub
+    Private _footerLogoImage As Image
+    Private Sub FooterDataSetting(title As String)
+        Throw New NotImplementedException()
+    End Sub
+    Private Sub DocumentPrint(PDF As Boolean, PdfFileName As String, spr As FpSpread, balhangR As BalHangRecord, ByRef PageCount As Integer, SheetNo As String)
+        Throw New NotImplementedException()
+    End Sub
 End Class

@@ -339,14 +339,14 @@ ORDER BY bsh_ymd "
                         If elR.Etc1 = "월집계" Then
                             ' A monthly summary shows year and month from the first six characters
                             ' of Ymd. For example, a Ymd beginning with YYYYMM shows "YYYY/MM".
-                            Dim sYm As String = Left(elR.Ymd, 4) + "/" + Mid(elR.Ymd, 5, 2)
+                            Dim sYm As String = Strings.Left(elR.Ymd, 4) + "/" + Mid(elR.Ymd, 5, 2)
                             Return String.Format("진료기록지({0})", sYm)
                         End If
                         Return "진료기록지"
                     Case "한방진료기록지"
                         '--[시작]----------------------------------------------
                         If elR.Etc1 = "월집계" Then
-                            Dim sYm As String = Left(elR.Ymd, 4) + "/" + Mid(elR.Ymd, 5, 2)
+                            Dim sYm As String = Strings.Left(elR.Ymd, 4) + "/" + Mid(elR.Ymd, 5, 2)
                             Return String.Format("한방진료기록지({0})", sYm)
                         End If
                         Return "한방진료기록지"
@@ -365,7 +365,7 @@ ORDER BY bsh_ymd "
 
                         ' Herbal prescriptions are stored in one table per month. The table name
                         ' is "hch" followed by the first six characters of the chart date.
-                        strSQL = "SELECT cd_myung FROM hch" + Left(cir.Ymd, 6)
+                        strSQL = "SELECT cd_myung FROM hch" + Strings.Left(cir.Ymd, 6)
                         strSQL += vbLf & " INNER JOIN hcheopdata "
                         strSQL += vbLf & " ON ch_jrauto = cd_jrauto AND ch_jyauto = cd_jyauto AND ch_saup = cd_saup AND ch_ymd = cd_ymd "
                         strSQL = strSQL + vbLf + " WHERE ch_auto = " + CStr(cir.Auto)

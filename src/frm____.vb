@@ -78,7 +78,7 @@ Partial Public Class frm열람요청
                 .Cells(row, .Columns("퇴원일자").Index).Value = sFormat(teymd, "0000-00-00")
                 ' The room code is split as characters 1-3, 4-7 and 8-9, so "ABCDEFGHI" becomes
                 ' "ABC/DEFG/HI".
-                .Cells(row, .Columns("병실").Index).Value = If(bscode = "", "", Left(bscode, 3) & "/" & Mid(bscode, 4, 4) & "/" & Mid(bscode, 8, 2))
+                .Cells(row, .Columns("병실").Index).Value = If(bscode = "", "", Strings.Left(bscode, 3) & "/" & Mid(bscode, 4, 4) & "/" & Mid(bscode, 8, 2))
             Next
         End With
     End Sub
@@ -159,7 +159,7 @@ Partial Public Class frm열람요청
                                                                                 Read.Permit_ID)
                     ' The first 12 characters drop the seconds, so yyyyMMddHHmmss is shown as
                     ' yyyy-MM-dd HH:mm.
-                    .Cells(row, .Columns("열람승인기간").Index).Value = sFormat(Left(Read.Permit_eDate, 12), "0000-00-00 00:00")
+                    .Cells(row, .Columns("열람승인기간").Index).Value = sFormat(Strings.Left(Read.Permit_eDate, 12), "0000-00-00 00:00")
                     .Cells(row, .Columns("신청일시").Index).Value = sFormat(Read.Request_inDate, "0000-00-00 00:00:00")
                     .Cells(row, .Columns("거절사유").Index).Value = Read.Permit_Sayu
 

@@ -141,3 +141,9 @@ Public Enum EnumFixedFormSaves
     삭제
     의사
 End Enum
+
+''' <summary>Callbacks the displays pass between their helpers.</summary>
+Public Delegate Sub RowAction(Of T)(value As T)
+Public Delegate Sub ValueAction(Of T)(value As T)
+Public Delegate Sub VoidCallback()
+Public Delegate Function FieldNameSelector(Of T, R)(fieldName As T) As R

@@ -2429,3 +2429,140 @@ CREATE TABLE IF NOT EXISTS `claim1`.`gi1001202612` (
   `gi_inymd` VARCHAR(8) NOT NULL DEFAULT '',
   KEY `ix_gi_chart` (`gi_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- =====================================================================================
+-- hosp: tables the company libraries keep (member, rights, logs, baselist, ...), as their stand-ins use them
+-- =====================================================================================
+
+USE hosp;
+
+-- users; MemberRepository.GetName, authReadFromID (Name, Part, Bu, ReadingAuth = user_etc7), frm열람요청 (user_etc7 = '9', user_jungji), SignLoad_member (user_sign)
+CREATE TABLE IF NOT EXISTS member (
+  user_id VARCHAR(50) NOT NULL,
+  user_name VARCHAR(255) NOT NULL DEFAULT '',
+  user_part VARCHAR(10) NOT NULL DEFAULT '',
+  user_bu VARCHAR(10) NOT NULL DEFAULT '',
+  user_jinchal VARCHAR(50) NOT NULL DEFAULT '',
+  user_etc7 VARCHAR(10) NOT NULL DEFAULT '',
+  user_jungji VARCHAR(8) NOT NULL DEFAULT '99991231',
+  user_sign LONGBLOB NULL,
+  PRIMARY KEY (user_id)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- rights per user and program ("1" = granted); AuthChk ("S" = ua_select, "P" = ua_print), authReadFromID (aSelect, aPrint)
+CREATE TABLE IF NOT EXISTS userauth (
+  ua_userid VARCHAR(50) NOT NULL,
+  ua_program VARCHAR(100) NOT NULL,
+  ua_select VARCHAR(1) NOT NULL DEFAULT '0',
+  ua_print VARCHAR(1) NOT NULL DEFAULT '0',
+  PRIMARY KEY (ua_userid, ua_program)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- LoginLogInsert / LoginLogInsert_Out
+CREATE TABLE IF NOT EXISTS loginlog (
+  ll_auto INT NOT NULL AUTO_INCREMENT,
+  ll_userid VARCHAR(50) NOT NULL DEFAULT '',
+  ll_username VARCHAR(255) NOT NULL DEFAULT '',
+  ll_program VARCHAR(100) NOT NULL DEFAULT '',
+  ll_computer VARCHAR(255) NOT NULL DEFAULT '',
+  ll_indate DATETIME NULL,
+  ll_outdate DATETIME NULL,
+  PRIMARY KEY (ll_auto)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- programLogTableInsert (programLogModel)
+CREATE TABLE IF NOT EXISTS programlog (
+  pl_auto BIGINT NOT NULL AUTO_INCREMENT,
+  pl_gubun VARCHAR(20) NOT NULL DEFAULT '',
+  pl_user VARCHAR(50) NOT NULL DEFAULT '',
+  pl_name VARCHAR(255) NOT NULL DEFAULT '',
+  pl_computer VARCHAR(255) NOT NULL DEFAULT '',
+  pl_computerip VARCHAR(50) NOT NULL DEFAULT '',
+  pl_program VARCHAR(100) NOT NULL DEFAULT '',
+  pl_subprogram VARCHAR(255) NOT NULL DEFAULT '',
+  pl_chart VARCHAR(50) NOT NULL DEFAULT '',
+  pl_bigo TEXT NOT NULL DEFAULT '',
+  pl_reason TEXT NOT NULL DEFAULT '',
+  pl_date DATETIME NULL,
+  PRIMARY KEY (pl_auto)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- ErrLog / ErrLog2 (falls back to %TEMP%/garviLin-errlog.txt when the insert itself fails)
+CREATE TABLE IF NOT EXISTS errlog (
+  el_auto BIGINT NOT NULL AUTO_INCREMENT,
+  el_program VARCHAR(255) NOT NULL DEFAULT '',
+  el_location VARCHAR(255) NOT NULL DEFAULT '',
+  el_sql TEXT NOT NULL DEFAULT '',
+  el_computer VARCHAR(255) NOT NULL DEFAULT '',
+  el_date DATETIME NULL,
+  PRIMARY KEY (el_auto)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- settings and code lists (group bl_gubun, name bl_code; setting value in bl_etc1); BaseListDataRead, clsBaseList.Replace,
+-- BaseListData.GetModel, cls열람 (reasons, periods), CodeMyungSeek; the project's own SQL (frm기초열람사유, MMSE) too.
+-- Groups read into BaseListR: EMR뷰어 (IbDays, WeDays, 기본조회기간_외래, 기본조회기간_입원), EMR인증 (사용), 기간설정 (퇴원후기간_일),
+-- 병동 (간호시간순서NDE, 정렬기준시간, Diet종류추가, Dietcc추가), 투석실 (투석오더사용여부), 전송간호기록 (사용),
+-- 공통서식사용여부 (bl_code = order, bl_myung = form code, bl_etc1 = '1' used), 초진차트H (bl_code = doctor_heading, e.g. 0001_CC).
+-- Flags are '1'/'Y'. 열람 (bl_code 승인기간 ..., bl_etc1 'y,m,d'). Reasons: bl_gubun 열람요청사유/열람거절사유, bl_myung reason, bl_etc1 '1' default.
+CREATE TABLE IF NOT EXISTS baselist (
+  bl_gubun VARCHAR(50) NOT NULL,
+  bl_code VARCHAR(50) NOT NULL,
+  bl_myung VARCHAR(255) NOT NULL DEFAULT '',
+  bl_etc1 VARCHAR(255) NOT NULL DEFAULT '',
+  bl_etc2 VARCHAR(255) NOT NULL DEFAULT '',
+  PRIMARY KEY (bl_gubun, bl_code)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- cls열람.ReadingLogSave ("A" request, "D" delete, "P" permit, "R" refuse)
+CREATE TABLE IF NOT EXISTS readinglog (
+  rl_auto BIGINT NOT NULL AUTO_INCREMENT,
+  rl_gubun VARCHAR(1) NOT NULL DEFAULT '',
+  rl_reauto BIGINT NOT NULL DEFAULT 0,
+  rl_userid VARCHAR(50) NOT NULL DEFAULT '',
+  rl_sayu TEXT NOT NULL DEFAULT '',
+  rl_computer VARCHAR(255) NOT NULL DEFAULT '',
+  rl_date DATETIME NULL,
+  PRIMARY KEY (rl_auto)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- hospital logo per business; SetupData.GetLogoImage
+CREATE TABLE IF NOT EXISTS setupimage (
+  si_saup VARCHAR(10) NOT NULL,
+  si_logo LONGBLOB NULL,
+  PRIMARY KEY (si_saup)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+-- The tables TableCreate makes on demand (the same DDL is in ModCommon.Tables.vb).
+CREATE TABLE IF NOT EXISTS emrlist (
+  el_auto BIGINT NOT NULL AUTO_INCREMENT, el_index VARCHAR(10) NOT NULL DEFAULT '', el_code VARCHAR(50) NOT NULL DEFAULT '',
+  el_chart VARCHAR(50) NOT NULL DEFAULT '', el_ymd VARCHAR(8) NOT NULL DEFAULT '', el_weibgu VARCHAR(10) NOT NULL DEFAULT '',
+  el_oauto BIGINT NOT NULL DEFAULT 0, el_seq BIGINT NOT NULL DEFAULT 0, el_dc VARCHAR(10) NOT NULL DEFAULT '',
+  PRIMARY KEY (el_auto), KEY ix_el_chart (el_chart, el_ymd)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+CREATE TABLE IF NOT EXISTS emrformlist (
+  efl_index VARCHAR(10) NOT NULL DEFAULT '', efl_code VARCHAR(50) NOT NULL DEFAULT '', efl_name VARCHAR(255) NOT NULL DEFAULT '',
+  KEY ix_efl_index (efl_index, efl_code)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+CREATE TABLE IF NOT EXISTS balhanglist (
+  bhl_ymd VARCHAR(8) NOT NULL DEFAULT '', bhl_num VARCHAR(20) NOT NULL DEFAULT '', bhl_weibgu VARCHAR(10) NOT NULL DEFAULT '',
+  bhl_chart VARCHAR(50) NOT NULL DEFAULT '', bhl_suname VARCHAR(255) NOT NULL DEFAULT '', bhl_birthday VARCHAR(8) NOT NULL DEFAULT '',
+  bhl_sex VARCHAR(10) NOT NULL DEFAULT '', bhl_nai VARCHAR(20) NOT NULL DEFAULT '', bhl_yuhyung VARCHAR(10) NOT NULL DEFAULT '',
+  bhl_symd VARCHAR(8) NOT NULL DEFAULT '', bhl_eymd VARCHAR(8) NOT NULL DEFAULT '', bhl_cover VARCHAR(10) NOT NULL DEFAULT '',
+  bhl_sknotprint VARCHAR(1) NOT NULL DEFAULT '', bhl_jujungnotprint VARCHAR(1) NOT NULL DEFAULT '', bhl_indate VARCHAR(14) NOT NULL DEFAULT '',
+  bhl_inuser VARCHAR(50) NOT NULL DEFAULT '', PRIMARY KEY (bhl_num)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+CREATE TABLE IF NOT EXISTS balhanglistDetail (
+  bhd_auto BIGINT NOT NULL AUTO_INCREMENT, bhd_num VARCHAR(20) NOT NULL DEFAULT '', bhd_index VARCHAR(10) NOT NULL DEFAULT '',
+  bhd_code VARCHAR(50) NOT NULL DEFAULT '', bhd_name VARCHAR(255) NOT NULL DEFAULT '', PRIMARY KEY (bhd_auto), KEY ix_bhd_num (bhd_num)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+
+CREATE TABLE IF NOT EXISTS patienttriplist (
+  ptl_auto BIGINT NOT NULL AUTO_INCREMENT, ptl_date VARCHAR(14) NOT NULL DEFAULT '', ptl_ymd VARCHAR(8) NOT NULL DEFAULT '',
+  ptl_chart VARCHAR(50) NOT NULL DEFAULT '', ptl_suname VARCHAR(255) NOT NULL DEFAULT '', ptl_gubun VARCHAR(10) NOT NULL DEFAULT '',
+  ptl_gubunname VARCHAR(255) NOT NULL DEFAULT '', ptl_computername VARCHAR(255) NOT NULL DEFAULT '', ptl_inuser VARCHAR(50) NOT NULL DEFAULT '',
+  ptl_etc1 VARCHAR(255) NOT NULL DEFAULT '', ptl_etc2 VARCHAR(255) NOT NULL DEFAULT '', ptl_etc3 VARCHAR(255) NOT NULL DEFAULT '',
+  ptl_etc4 VARCHAR(255) NOT NULL DEFAULT '', ptl_etc5 VARCHAR(255) NOT NULL DEFAULT '', PRIMARY KEY (ptl_auto), KEY ix_ptl_ymd (ptl_ymd, ptl_chart)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;

@@ -6,7 +6,7 @@ Imports pelnodexVarSetup.clsVarSetup
 
 Namespace pelnodexModCommon
 
-    Public Module modCommon
+    Partial Public Module modCommon
 
         ''' <summary>The program's connection, filled by the host entry.</summary>
         Public DbConnection As MySqlConnection
@@ -79,26 +79,40 @@ Namespace pelnodexModCommon
             Return list
         End Function
 
-        ''' <summary>Builds a T from a row: a simple type from the first column, otherwise fields and
-        ''' properties from the columns of the same name (case-insensitive).</summary>
+        ''' <summary>Builds a T from a row: a simple type from the first column, otherwise as FillFromRow.</summary>
         Friend Function MapRow(Of T)(r As DataRow) As T
             Dim tt As Type = GetType(T)
             If tt Is GetType(String) OrElse tt.IsPrimitive OrElse tt Is GetType(Decimal) OrElse tt Is GetType(Date) Then
                 Return ConvertValue(r(0), tt)
             End If
             Dim o As Object = Activator.CreateInstance(tt)
-            For Each c As DataColumn In r.Table.Columns
-                Dim v As Object = r(c)
-                Dim f As FieldInfo = tt.GetField(c.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
-                If f IsNot Nothing Then
-                    f.SetValue(o, ConvertValue(v, f.FieldType))
-                    Continue For
-                End If
-                Dim p As PropertyInfo = tt.GetProperty(c.ColumnName, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
-                If p IsNot Nothing AndAlso p.CanWrite Then p.SetValue(o, ConvertValue(v, p.PropertyType), Nothing)
-            Next
+            FillFromRow(o, r)
             Return DirectCast(o, T)
         End Function
+
+        ''' <summary>Sets o's public fields and properties from the row's columns of the same name
+        ''' (case-insensitive); a column "xx_name" also fills member "name".</summary>
+        Friend Sub FillFromRow(o As Object, r As DataRow)
+            Dim tt As Type = o.GetType()
+            Const flags As BindingFlags = BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase
+            For Each c As DataColumn In r.Table.Columns
+                Dim v As Object = r(c)
+                Dim names As New List(Of String) From {c.ColumnName}
+                If c.ColumnName.Contains("_") Then names.Add(c.ColumnName.Substring(c.ColumnName.IndexOf("_"c) + 1))
+                For Each n In names
+                    Dim f As FieldInfo = tt.GetField(n, flags)
+                    If f IsNot Nothing Then
+                        f.SetValue(o, ConvertValue(v, f.FieldType))
+                        Exit For
+                    End If
+                    Dim p As PropertyInfo = tt.GetProperty(n, flags)
+                    If p IsNot Nothing AndAlso p.CanWrite AndAlso p.GetIndexParameters().Length = 0 Then
+                        p.SetValue(o, ConvertValue(v, p.PropertyType), Nothing)
+                        Exit For
+                    End If
+                Next
+            Next
+        End Sub
 
         Private Function ConvertValue(v As Object, tt As Type) As Object
             If v Is Nothing OrElse IsDBNull(v) Then
@@ -106,7 +120,8 @@ Namespace pelnodexModCommon
                 Return If(tt.IsValueType, Activator.CreateInstance(tt), Nothing)
             End If
             If tt.IsAssignableFrom(v.GetType()) Then Return v
-            If tt Is GetType(String) Then Return v.ToString()
+            If tt Is GetType(String) Then Return If(TypeOf v Is Byte(), Text.Encoding.UTF8.GetString(DirectCast(v, Byte())), v.ToString())
+            If GetType(Image).IsAssignableFrom(tt) AndAlso TypeOf v Is Byte() Then Return ImgLoad(DirectCast(v, Byte()))
             Dim u As Type = If(Nullable.GetUnderlyingType(tt), tt)
             Return Convert.ChangeType(v, u)
         End Function

@@ -6,7 +6,7 @@ Imports FarPoint.Win.Spread.CellType
 
 Namespace pelnodexModComSpread
 
-    ''' <summary>Spread helpers: spans, borders, check boxes, images, tag lookups, tree rows, search and export.</summary>
+    ''' <summary>Spread helpers: spans, borders, check boxes, images, tag lookups, tree rows, sorting and export.</summary>
     Public Module modComSpread
 
         ''' <summary>Merges rowSpan x colSpan cells at (row, col) and writes the value, font and alignment.
@@ -141,40 +141,34 @@ Namespace pelnodexModComSpread
                 If Not sheet.Rows(r).Visible OrElse sheet.GetSpanCell(r, e.Column) IsNot Nothing Then Continue For
                 rows.Add(r)
                 Dim v = sheet.Cells(r, e.Column).Value
-                If v Is Nothing OrElse IsDBNull(v) OrElse Not CBool(v) Then allChecked = False
+                If Not {"True", "1"}.Contains(Convert.ToString(v), StringComparer.OrdinalIgnoreCase) Then allChecked = False
             Next
             For Each r In rows
                 sheet.Cells(r, e.Column).Value = Not allChecked
             Next
         End Sub
 
-        ''' <summary>Opens a small search box over one column: each 찾기 moves the active row to the next row whose text contains the input.</summary>
-        Public Sub SprSearchShow(spr As FpSpread, sheetIndex As Integer, col As Integer, caption As Object)
-            spr.ActiveSheetIndex = sheetIndex
-            Dim sheet = spr.Sheets(sheetIndex)
-            Dim title As String = If(TypeOf caption Is String AndAlso CStr(caption) <> "", CStr(caption), sheet.ColumnHeader.Cells(0, col).Text)
-            Using dlg As New Form With {.Text = $"{title} 검색", .FormBorderStyle = FormBorderStyle.FixedToolWindow,
-                                        .StartPosition = FormStartPosition.CenterParent, .ClientSize = New Size(260, 40)}
-                Dim txt As New TextBox With {.Location = New Point(8, 10), .Width = 170}
-                Dim btn As New Button With {.Text = "찾기", .Location = New Point(185, 8), .Width = 65}
-                dlg.Controls.AddRange({txt, btn})
-                dlg.AcceptButton = btn
-                AddHandler btn.Click,
-                    Sub()
-                        Dim key = Trim(txt.Text)
-                        If key = "" OrElse sheet.RowCount = 0 Then Exit Sub
-                        For i = 1 To sheet.RowCount
-                            Dim r = (sheet.ActiveRowIndex + i) Mod sheet.RowCount
-                            If sheet.Rows(r).Visible AndAlso sheet.Cells(r, col).Text.IndexOf(key, StringComparison.OrdinalIgnoreCase) >= 0 Then
-                                sheet.ActiveRowIndex = r
-                                sheet.ActiveColumnIndex = col
-                                Exit Sub
-                            End If
-                        Next
-                        dlg.Text = $"{title} 검색 : 없음"
-                    End Sub
-                dlg.ShowDialog(spr.FindForm())
-            End Using
+        Private _sortSheet As SheetView, _sortColumn As Integer = -1, _sortAscending As Boolean
+
+        ''' <summary>Sorts the rows of the active sheet by the clicked header's column (values and tags move with their row);
+        ''' clicking the same header again reverses the order.</summary>
+        Public Sub SpreadSort(spr As FpSpread, e As CellClickEventArgs)
+            Dim sheet = spr.ActiveSheet
+            _sortAscending = Not (sheet Is _sortSheet AndAlso e.Column = _sortColumn AndAlso _sortAscending)
+            _sortSheet = sheet : _sortColumn = e.Column
+            Dim rows = Enumerable.Range(0, sheet.RowCount).Select(
+                Function(r) Enumerable.Range(0, sheet.ColumnCount).Select(Function(c) {sheet.Cells(r, c).Value, sheet.Cells(r, c).Tag}).ToArray()).ToList()
+            Dim key = Function(cells As Object()()) As String
+                          Dim v = cells(e.Column)(0)
+                          Return If(IsNumeric(v) AndAlso Not TypeOf v Is Boolean, CDbl(v).ToString("000000000000000.####"), Convert.ToString(v))
+                      End Function
+            Dim sorted = If(_sortAscending, rows.OrderBy(key, StringComparer.Ordinal), rows.OrderByDescending(key, StringComparer.Ordinal)).ToList()
+            For r = 0 To sorted.Count - 1
+                For c = 0 To sheet.ColumnCount - 1
+                    sheet.Cells(r, c).Value = sorted(r)(c)(0)
+                    sheet.Cells(r, c).Tag = sorted(r)(c)(1)
+                Next
+            Next
         End Sub
 
         ''' <summary>What a tree heading remembers: its key, caption and whether its rows are shown.</summary>

@@ -9,6 +9,7 @@ Namespace FarPoint.Win
         Dotted = 2
         DashedLine = 5
         ThinLine = 6
+        MediumLine = 11
         DoubleLine = 13
         Thin = 6
         [Double] = 13

@@ -78,7 +78,7 @@ Namespace pelnodexPlugins
             spr.ActiveSheetIndex = index
         End Sub
 
-        ''' <summary>A dialog with a search box and a result list: Enter runs sql with @like (%input%) and @key (input) plus the
+        ''' <summary>A dialog with a search box and a result list: Enter (and opening) runs sql with @like (%input%) and @key (input) plus the
         ''' extra name/value parameters; a double-click or 선택 chooses a row, whose toResult text is returned ("" when none).</summary>
         Friend Function SearchDialog(conn As MySqlConnection, sql As String, title As String, keyword As String,
                                      toResult As Func(Of DataRow, String), ParamArray extra() As Object) As String
@@ -86,7 +86,7 @@ Namespace pelnodexPlugins
                                         .MinimizeBox = False, .MaximizeBox = False, .ShowInTaskbar = False}
                 Dim txt As New TextBox With {.Location = New Point(8, 10), .Width = 300, .Text = keyword}
                 Dim btnFind As New Button With {.Text = "검색", .Location = New Point(315, 8), .Width = 80}
-                Dim btnOk As New Button With {.Text = "선택", .Location = New Point(400, 8), .Width = 80}
+                Dim btnOk As New Button With {.Text = "선택", .Location = New Point(400, 8), .Width = 80, .Visible = toResult IsNot Nothing}
                 Dim grid As New DataGridView With {.Location = New Point(8, 40), .Size = New Size(504, 352),
                     .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right,
                     .ReadOnly = True, .AllowUserToAddRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect,
@@ -117,7 +117,7 @@ Namespace pelnodexPlugins
                 AddHandler btnFind.Click, Sub() find()
                 AddHandler btnOk.Click, Sub() choose()
                 AddHandler grid.CellDoubleClick, Sub(s, e) If e.RowIndex >= 0 Then choose()
-                If Trim(keyword) <> "" Then AddHandler dlg.Shown, Sub() find()
+                AddHandler dlg.Shown, Sub() find()
                 dlg.ShowDialog()
                 Return chosen
             End Using
