@@ -14,8 +14,6 @@ Public Module Program
         Application.EnableVisualStyles()
         Dim config = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None)
         LoadHostSettings(config)
-        modCommon.BasePath = Application.StartupPath
-        modCommon.BaseListDataRead()
 
         Dim words = args.Where(Function(a) Not a.StartsWith("user=")).ToArray()
         Dim user As New userRecord With {.ID = If(args.Where(Function(a) a.StartsWith("user=")).Select(Function(a) a.Substring(5)).FirstOrDefault(),
@@ -40,7 +38,8 @@ Public Module Program
     ''' <summary>
     ''' Opens modCommon.DbConnection from the "garviLin" connection string, fills the fields of
     ''' WSREC from the "WSREC.&lt;field&gt;" keys and each site n of WorkKwaSuRecords from the
-    ''' "KwaSu&lt;n&gt;.&lt;field&gt;" keys.
+    ''' "KwaSu&lt;n&gt;.&lt;field&gt;" keys; BasePath is the program's folder and BaseListR is read
+    ''' from the database.
     ''' </summary>
     Public Sub LoadHostSettings(config As Configuration)
         modCommon.DbConnection = New MySqlConnection(config.ConnectionStrings.ConnectionStrings("garviLin").ConnectionString)
@@ -52,6 +51,8 @@ Public Module Program
             kwaSu(n) = FromSettings(config, $"KwaSu{n}.", kwaSu(n))
         Next
         modCommon.WorkKwaSuRecords = kwaSu
+        modCommon.BasePath = Application.StartupPath
+        modCommon.BaseListDataRead()
     End Sub
 
     Private Function FromSettings(Of T As Structure)(config As Configuration, prefix As String, record As T) As T

@@ -22,6 +22,7 @@ Partial Public Class clsSprDisp
 
         Dim addRow = Sub()
                          shObj.RowCount += 1
+                         ht = shObj.RowCount - 1
                          shObj.SetRowHeight(ht, 20)
                      End Sub
 
@@ -416,12 +417,12 @@ Partial Public Class clsSprDisp
             Dim ym As String = Format(month, "yyyyMM")
             If Not TableExists(db, "jr" & ym) Then Continue For
             lblProgress_Read(ym)
-            Dim keys = DpQuery(Of EMRJinryoForm)(DbConnection, "SELECT jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal FROM jr" & ym &
+            Dim keys = ParamRows("SELECT jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal FROM " & db & ".jr" & ym &
                 " WHERE jr_saup = @Saup AND jr_chart = @Chart AND jr_ymd >= @Symd AND jr_ymd <= @Eymd AND jr_dc <> '1'" & filter &
-                " GROUP BY jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal ORDER BY jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal", param, db)
-            For Each k In keys
+                " GROUP BY jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal ORDER BY jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal", param)
+            For Each k As DataRow In keys.Rows
                 Dim loader As New JinryoOrderLoader(Nothing) With {.Context = ctx, .Index2 = ctx.Forms.Count,
-                    .Form = GetJinR(Saup, PatientRecord.Chart, k.Ymd, k.Weibgu, k.Yuhyung, k.Jinchal, Hanbang)}
+                    .Form = GetJinR(Saup, PatientRecord.Chart, k!jr_ymd, k!jr_weibgu, k!jr_yuhyung, k!jr_jinchal, Hanbang)}
                 ' Outside the split settings GetJinR ignores the doctor, so a second doctor's visit
                 ' that day reads back the first one: it is skipped.
                 If String.IsNullOrEmpty(loader.Form.Ymd) OrElse ctx.Forms.Exists(AddressOf loader.MatchesForm) Then Continue For
@@ -435,16 +436,17 @@ Partial Public Class clsSprDisp
             Next
 
             If NotSangbyung OrElse Not TableExists(db, "js" & ym) Then Continue For
-            Dim sks = DpQuery(Of emrSkRecord)(DbConnection, "SELECT js_ymd, js_weibgu, js_yuhyung, js_jinchal, js_skcode, js_etc1 AS ju, js_etc4 AS skname, js_part, js_kwamok, js_sanghae, js_specialcode AS vcode FROM js" & ym &
-                " WHERE js_saup = @Saup AND js_chart = @Chart AND js_ymd >= @Symd AND js_ymd <= @Eymd ORDER BY js_ymd, js_dup", param, db)
-            For Each sk In sks
+            Dim sks = ParamRows("SELECT * FROM " & db & ".js" & ym & " WHERE js_saup = @Saup AND js_chart = @Chart AND js_ymd >= @Symd AND js_ymd <= @Eymd ORDER BY js_ymd, js_dup", param)
+            For Each dr As DataRow In sks.Rows
+                Dim sk As New emrSkRecord With {.Chart = PatientRecord.Chart, .Ymd = dr!js_ymd, .Weibgu = dr!js_weibgu, .Yuhyung = dr!js_yuhyung, .Jinchal = dr!js_jinchal,
+                    .skCode = Trim(dr!js_skcode), .Ju = Trim(dr!js_etc1), .skName = Trim(dr!js_etc4), .Part = Trim(dr!js_part), .Kwamok = Trim(dr!js_kwamok),
+                    .Sanghae = Trim(dr!js_sanghae), .vCode = Trim(dr!js_specialcode)}
                 Dim m As New SkFormMatcher(Nothing) With {.Record = sk}
                 Dim i = If(byDoctor(sk.Weibgu), ctx.Forms.FindIndex(AddressOf m.MatchesFullKey), ctx.Forms.FindIndex(AddressOf m.MatchesKey))
                 ' The first diagnosis of a visit (lowest js_dup) is its main one.
                 If i < 0 OrElse (OnlyJuSangbyung AndAlso ctx.Forms(i).ListesR.Count > 0) Then Continue For
-                sk.Chart = PatientRecord.Chart
                 sk.Seq = CStr(ctx.Forms(i).ListesR.Count + 1)
-                If Trim(sk.skName & "") = "" Then sk.skName = skNameSeek(sk.skCode, sk.Ymd, Hanbang)
+                If sk.skName = "" Then sk.skName = skNameSeek(sk.skCode, sk.Ymd, Hanbang)
                 sk.kwamokName = ktMyungSeek("16" & sk.Kwamok)
                 ctx.Forms(i).ListesR.Add(sk)
             Next
@@ -476,4 +478,20 @@ Partial Public Class clsSprDisp
         sprObj.Sheets.Add(sv)
         sprObj.ActiveSheet = sv
     End Sub
+
+    ''' <summary>
+    ''' Runs one SELECT with the public properties of param as @-parameters.
+    ''' </summary>
+    Private Shared Function ParamRows(sql As String, param As Object) As DataTable
+        Dim dt As New DataTable
+        Using cmd As New MySql.Data.MySqlClient.MySqlCommand(sql, DbConnection)
+            For Each p In param.GetType().GetProperties()
+                cmd.Parameters.AddWithValue("@" & p.Name, p.GetValue(param, Nothing))
+            Next
+            Using rd = cmd.ExecuteReader()
+                dt.Load(rd)
+            End Using
+        End Using
+        Return dt
+    End Function
 End Class

@@ -624,11 +624,155 @@ Partial Public Class frmEMRViewer
         pnlcBar.BringToFront()
         pnlcBar.Refresh()
     End Sub
+
+#Region "문서 출력"
+    ''' <summary>
+    ''' Title at the left of the printed footer. "" prints each form's own name there.
+    ''' </summary>
+    Private _footerTitle As String = ""
+    ''' <summary>
+    ''' The logo AddFooterInPrint put in the footer of the form being printed. Image pages, which do
+    ''' not print through the spread's footer, draw it themselves. The callers drop it before each
+    ''' form, because a form of another site carries another logo.
+    ''' </summary>
     Private _footerLogoImage As Image
+
+    ''' <summary>
+    ''' Sets the footer title of the documents printed next. "" means each form's own name.
+    ''' </summary>
     Private Sub FooterDataSetting(title As String)
-        Throw New NotImplementedException()
+        _footerTitle = If(title, "")
     End Sub
+
+    ''' <summary>
+    ''' Prints one sheet, or writes it as a PDF, with the certificate number in the header and the
+    ''' title, page number and hospital footer at the bottom. spr Nothing means the document on
+    ''' screen (sprList's active sheet). Paper gets the record's copies (매수); a PDF file holds one.
+    ''' PageCount grows by the pages issued, for the cover's total.
+    ''' </summary>
     Private Sub DocumentPrint(PDF As Boolean, PdfFileName As String, spr As FpSpread, balhangR As BalHangRecord, ByRef PageCount As Integer, SheetNo As String)
-        Throw New NotImplementedException()
+        Dim spread As FpSpread = If(spr, sprList)
+        Dim sheetIndex As Integer = spread.ActiveSheetIndex
+        If sheetIndex < 0 OrElse sheetIndex >= spread.Sheets.Count Then Exit Sub
+        Dim sheet As SheetView = spread.Sheets(sheetIndex)
+        ' Only a form sheet carries its record in the Tag. Anything else is not a printable form.
+        If Not TypeOf sheet.Tag Is modEMRStructure.emrListRecord Then Exit Sub
+        Dim lR As modEMRStructure.emrListRecord = DirectCast(sheet.Tag, modEMRStructure.emrListRecord)
+
+        ' A PDF file is one copy. Paper gets the copies ticked for the form in the 서식 list.
+        Dim copies As Integer = If(PDF, 1, Get_PrintCount(lR))
+
+        ' The large-output setting sends paper through a temporary PDF that the shell prints.
+        Dim viaPdf As Boolean = Not PDF AndAlso chk대용량출력PDF.Checked
+        Dim FileName As String = ""
+        If PDF OrElse viaPdf Then
+            FileName = If(PDF, PdfFileName, "")
+            If FileName = "" Then FileName = PDF_Print_FilePath
+            ' Sheets of one record share the caller's file name, so each gets its number added:
+            ' "경과기록지(2024-01-02).pdf" becomes "경과기록지(2024-01-02)_2.pdf".
+            If SheetNo <> "" Then
+                Dim dot As Integer = FileName.LastIndexOf("."c)
+                If dot < 0 Then dot = FileName.Length
+                FileName = FileName.Substring(0, dot) & "_" & SheetNo & FileName.Substring(dot)
+            End If
+        End If
+
+        Dim pi As PrintInfo = sheet.PrintInfo
+        ' The display's own header and footer come back after printing, so the sheet on screen
+        ' prints the same way the next time.
+        Dim oldHeader = pi.Header, oldFooter = pi.Footer, oldImages = pi.Images
+        Dim oldPrintToPdf = pi.PrintToPdf, oldPdfFileName = pi.PdfFileName
+        Try
+            ' 발급번호 yyyyMM##### is shown as yyyyMM-#####, as on the cover.
+            Dim Header As String = ""
+            If balhangR.Num <> "" Then
+                Header = $"/r/fz""9""발급번호 : {Strings.Left(balhangR.Num, 6)}-{Mid(balhangR.Num, 7)}"
+            End If
+
+            pi.Footer = ""
+            pi.Images = Nothing
+            Call AddFooterInPrint(lR, pi)
+            If pi.Images IsNot Nothing AndAlso pi.Images.Length > 0 Then _footerLogoImage = pi.Images(0)
+            If pi.Footer <> "" AndAlso Not pi.Footer.EndsWith("/n ") Then pi.Footer &= "/n"
+            pi.Footer &= $"/l/fz""9""{If(_footerTitle = "", lR.FormMyung, _footerTitle)}/c/fz""9""/p / /pc"
+
+            ' Same set-up as the print-only displays (clsSprDisp.SpreadPrint), for this sheet.
+            ' Shrink-to-fit is the smart print, unless the setting turns it off.
+            Dim myObj = DllReflection("pelnodexEMRNewViewer.dll", "clsEMRNewViewer")
+            myObj.PrintInfoSetting(spread, sheetIndex, Header, False, Not chkNotShrinkToFit.Checked, FileName)
+
+            ' A sheet that is one image cell (scans, tablet and app images) prints the image
+            ' itself at full size on paper, rather than the cell shrunk to the screen.
+            Dim imgPage As Image = TryCast(sheet.Cells(0, 0).Value, Image)
+            Dim span = sheet.GetSpanCell(0, 0)
+            If imgPage Is Nothing OrElse Not TypeOf sheet.Cells(0, 0).CellType Is FarPoint.Win.Spread.CellType.ImageCellType _
+               OrElse span Is Nothing OrElse span.RowCount < sheet.RowCount OrElse span.ColumnCount < sheet.ColumnCount Then
+                imgPage = Nothing
+            End If
+
+            If Not PDF AndAlso Not viaPdf AndAlso imgPage IsNot Nothing Then
+                Call ImagePagePrint(imgPage, lR.FormMyung, pi.Orientation = PrintOrientation.Landscape, copies)
+                PageCount += copies
+                Exit Sub
+            End If
+
+            ' FarPoint counts the pages with the settings just made.
+            Dim sheetPages As Integer = 1
+            Try
+                sheetPages = Math.Max(1, CInt(CObj(spread).GetPrintPageCount(sheetIndex)))
+            Catch ex As MissingMemberException
+            End Try
+
+            If PDF Then
+                spread.SafePrint(spread, sheetIndex)
+                PageCount += sheetPages
+            ElseIf viaPdf Then
+                spread.SafePrint(spread, sheetIndex)
+                For i = 1 To copies
+                    Call ProcessPrint(FileName)
+                Next
+                PageCount += sheetPages * copies
+            Else
+                For i = 1 To copies
+                    spread.SafePrint(spread, sheetIndex)
+                Next
+                PageCount += sheetPages * copies
+            End If
+        Finally
+            pi.Header = oldHeader
+            pi.Footer = oldFooter
+            pi.Images = oldImages
+            pi.PrintToPdf = oldPrintToPdf
+            pi.PdfFileName = oldPdfFileName
+        End Try
     End Sub
+
+    ''' <summary>
+    ''' Prints an image page through PrintDocument: PrintPage_img draws PrtImg scaled into the page,
+    ''' and the footer logo goes centred at the bottom.
+    ''' </summary>
+    Private Sub ImagePagePrint(img As Image, DocumentName As String, Landscape As Boolean, copies As Integer)
+        Dim drawLogo = Sub(sender As Object, e As PrintPageEventArgs)
+                           If _footerLogoImage Is Nothing Then Exit Sub
+                           Dim b = e.MarginBounds
+                           e.Graphics.DrawImage(_footerLogoImage, b.Left + (b.Width - _footerLogoImage.Width) \ 2, b.Bottom, _footerLogoImage.Width, _footerLogoImage.Height)
+                       End Sub
+        ' The image belongs to the sheet's cell, so it is not disposed here.
+        PrtImg = img
+        Try
+            Using doc As New PrintDocument
+                doc.DocumentName = DocumentName
+                doc.DefaultPageSettings.Landscape = Landscape
+                doc.PrinterSettings.Copies = CShort(Math.Max(1, copies))
+                AddHandler doc.PrintPage, AddressOf PrintPage_img
+                AddHandler doc.PrintPage, drawLogo
+                doc.Print()
+            End Using
+        Catch ex As InvalidPrinterException
+            Msg("프린터를 찾을 수 없습니다." & vbCrLf & ex.Message, MessageBoxButtons.OK, 1, "")
+        Finally
+            PrtImg = Nothing
+        End Try
+    End Sub
+#End Region
 End Class

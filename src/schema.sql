@@ -2542,7 +2542,8 @@ CREATE TABLE IF NOT EXISTS emrlist (
 
 CREATE TABLE IF NOT EXISTS emrformlist (
   efl_index VARCHAR(10) NOT NULL DEFAULT '', efl_code VARCHAR(50) NOT NULL DEFAULT '', efl_name VARCHAR(255) NOT NULL DEFAULT '',
-  KEY ix_efl_index (efl_index, efl_code)
+  efl_essentiality VARCHAR(1) NOT NULL DEFAULT '0', efl_deficiency VARCHAR(1) NOT NULL DEFAULT '0', efl_fidelity VARCHAR(1) NOT NULL DEFAULT '0',
+  PRIMARY KEY (efl_index, efl_code)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
 CREATE TABLE IF NOT EXISTS balhanglist (

@@ -22,7 +22,8 @@ Namespace pelnodexModCommon
                 Case "emrformlist"
                     Return "CREATE TABLE IF NOT EXISTS emrformlist (" &
                            "efl_index VARCHAR(10) NOT NULL DEFAULT '', efl_code VARCHAR(50) NOT NULL DEFAULT '', efl_name VARCHAR(255) NOT NULL DEFAULT '', " &
-                           "KEY ix_efl_index (efl_index, efl_code))" & TableOptions
+                           "efl_essentiality VARCHAR(1) NOT NULL DEFAULT '0', efl_deficiency VARCHAR(1) NOT NULL DEFAULT '0', efl_fidelity VARCHAR(1) NOT NULL DEFAULT '0', " &
+                           "PRIMARY KEY (efl_index, efl_code))" & TableOptions
                 Case "balhanglist"
                     ' Column order matters: callers write it with REPLACE INTO balhanglist VALUES (...).
                     Return "CREATE TABLE IF NOT EXISTS balhanglist (" &
