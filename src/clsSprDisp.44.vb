@@ -96,7 +96,7 @@ Partial Public Class clsSprDisp
         ' Rows 0 to 1 hold the title; with 원본대조필 the stamp takes columns 41 to 48.
         Dim title As String = Trim(cr!cf_formname & "")
         If title = "" Then title = If(Trim(cr!cl_formname) <> "", Trim(cr!cl_formname), elR.Name)
-        sv.RowCount = 4
+        sv.RowCount = 5
         AddSpanSet(sv, 0, 0, 2, If(Share, 41, 50), title, New Font("돋움", 16, FontStyle.Bold), CellHorizontalAlignment.Center, CellVerticalAlignment.Center)
         If Share Then AddWonbonMark(sv, 0, 41, 1, 48, CellHorizontalAlignment.Right)
 
@@ -109,13 +109,13 @@ Partial Public Class clsSprDisp
         Next
         BorderSet(sv, 3, 1, 3, 48, New ComplexBorderSide(ComplexBorderSideStyle.Thin, Color.Black), False, False, False, True)
 
-        ' One row per stored field: label in 1 to 8, value in 9 to 48.
+        ' One row per stored field after the blank row 4: label in 1 to 8, value in 9 to 48.
         Dim balhang As String = Trim(cr!cl_balhang), weibgu As String = Trim(cr!cl_weibgu)
         Dim fields = {"증명서", Trim(cr!cl_form) & " " & title, "서식버전", Trim(cr!cl_version), "발행번호", Trim(cr!cl_num),
                       "발행일자", vbFormat(balhang, "0000년 00월 00일"), "외래/입원", If(weibgu = "1", "입원", If(weibgu = "2", "외래", "")),
                       "환자유형", YuhyungNameSeek(Trim(cr!cl_yuhyung)), "발행의사", doctorNameSeek(Trim(cr!cl_jinchal), balhang)}
         For i = 0 To fields.Length \ 2 - 1
-            Dim r = sv.RowCount + 1
+            Dim r = sv.RowCount
             sv.RowCount = r + 1
             sv.Rows(r).Height = 22
             AddSpanSet(sv, r, 1, 1, 8, fields(i * 2), ftBold, CellHorizontalAlignment.Left, CellVerticalAlignment.Center)

@@ -521,6 +521,13 @@ Partial Public Class frmEMRViewer
 
     End Sub
 
+    Private Sub lblSayu_Click(sender As Object, e As EventArgs) Handles lblSayu.Click
+        ' As the reason labels of the reading forms do: reloads the print reasons (kt 42xx) and
+        ' selects the saved default reason again.
+        YongdoComboSet()
+        cmbSayu.Text = Trim(If(New My.MySettings().Viewer_출력사유지정, ""))
+    End Sub
+
     Private Sub btn화면저장_Click(sender As Object, e As EventArgs) Handles btn화면저장.Click
         Dim s As New My.MySettings
         ' The layout is read only by ScreenSettingLoad, so it takes effect on the next open.

@@ -2145,8 +2145,6 @@ CREATE TABLE IF NOT EXISTS `hosp`.`reading` (
   `re_request_inymd` VARCHAR(8) NOT NULL DEFAULT '',
   `re_request_sayu` TEXT NOT NULL DEFAULT '',
   `re_request_symd` VARCHAR(8) NOT NULL DEFAULT '',
-  `re_permit_symd` VARCHAR(8) NOT NULL DEFAULT '',
-  `re_permit_eymd` VARCHAR(8) NOT NULL DEFAULT '',
   PRIMARY KEY (`re_auto`),
   KEY `ix_re_chart` (`re_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;

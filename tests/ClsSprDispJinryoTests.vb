@@ -1,5 +1,4 @@
 Imports FarPoint.Win.Spread
-Imports pelnodexModCommon
 Imports garviLin.modEMRStructure
 
 ''' <summary>
@@ -11,8 +10,6 @@ Public Class ClsSprDispJinryoTests
 
     Public Sub New()
         TestDb.Open()
-        ' Site 1's settings come from the host program; GetJinR reads them.
-        If modCommon.WorkKwaSuRecords.Length < 2 Then ReDim Preserve modCommon.WorkKwaSuRecords(1)
         TestDb.Exec("CREATE TABLE IF NOT EXISTS jinryo1.jr202611 LIKE jinryo1.jr202612")
         TestDb.Exec("CREATE TABLE IF NOT EXISTS jinryo1.js202611 LIKE jinryo1.js202612")
         For Each t In {"hosp.wj WHERE wj_chart", "jinryo1.jr202611 WHERE jr_chart", "jinryo1.jr202612 WHERE jr_chart", "jinryo1.js202612 WHERE js_chart",
@@ -56,7 +53,6 @@ Public Class ClsSprDispJinryoTests
         Dim shown = cls.jinryoFormDisplay(spr, "20261101", "20261210", "1", "2", "1", False, False, False, False, False, True, "", False, False, False, "0")
 
         Assert.True(shown)
-        spr.Size = New Size(900, 700) : Using bmp As New Bitmap(900, 700) : spr.DrawToBitmap(bmp, New Rectangle(0, 0, 900, 700)) : bmp.Save("/tmp/jinryo.png") : End Using
         Assert.Equal(1, spr.Sheets.Count)
         Dim sv = spr.ActiveSheet
         Assert.Equal("진료", sv.SheetName)
@@ -85,8 +81,7 @@ Public Class ClsSprDispJinryoTests
 
         Dim spr = NewSpread()
         Dim cls As New clsSprDisp(Chart, "20261231", "", False)
-        Assert.True(cls.CertificateFormDisplay(spr, elR, True))
-        spr.Size = New Size(900, 400) : Using bmp As New Bitmap(900, 400) : spr.DrawToBitmap(bmp, New Rectangle(0, 0, 900, 400)) : bmp.Save("/tmp/cert.png") : End Using
+        Assert.True(cls.CertificateFormDisplay(spr, elR, False))
 
         Dim sv = spr.ActiveSheet
         Assert.Equal("진료", sv.SheetName)
