@@ -427,7 +427,6 @@ Partial Public Class clsSprDisp
                 ' that day reads back the first one: it is skipped.
                 If String.IsNullOrEmpty(loader.Form.Ymd) OrElse ctx.Forms.Exists(AddressOf loader.MatchesForm) Then Continue For
                 Dim firstOfDay = Not ctx.Forms.Exists(Function(f) f.Ymd = loader.Form.Ymd)
-                loader.Form.writeDate = ""
                 loader.Form.ListejR = New List(Of emrJinryoRecord)
                 loader.Form.ListesR = New List(Of emrSkRecord)
                 ctx.Forms.Add(loader.Form)

@@ -717,11 +717,7 @@ Partial Public Class frmEMRViewer
             End If
 
             ' FarPoint counts the pages with the settings just made.
-            Dim sheetPages As Integer = 1
-            Try
-                sheetPages = Math.Max(1, CInt(CObj(spread).GetPrintPageCount(sheetIndex)))
-            Catch ex As MissingMemberException
-            End Try
+            Dim sheetPages As Integer = spread.GetPrintPageCount(sheetIndex)
 
             If PDF Then
                 spread.SafePrint(spread, sheetIndex)

@@ -56,7 +56,8 @@ Public Class DocumentPrintTests
 
             ' DocumentPrint is Private, and the 출력/PDF buttons around it end in explorer.exe and
             ' keep the page count to themselves, so it is called directly.
-            Dim balhang = Activator.CreateInstance(frm.GetType().GetNestedType("BalHangRecord", BindingFlags.NonPublic))
+            ' A ValueType variable, not Object, so the field is set on this one boxed copy.
+            Dim balhang As ValueType = Activator.CreateInstance(frm.GetType().GetNestedType("BalHangRecord", BindingFlags.NonPublic))
             balhang.GetType().GetField("Num").SetValue(balhang, "20240100007")
             frm.GetType().GetMethod("FooterDataSetting", Flags).Invoke(frm, {""})
             Dim args As Object() = {True, pdfFile, Nothing, balhang, 0, ""}

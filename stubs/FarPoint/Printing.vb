@@ -275,6 +275,11 @@ Namespace FarPoint.Win.Spread
             End If
         End Sub
 
+        ''' <summary>The number of pages the sheet prints on with its PrintInfo.</summary>
+        Public Function GetPrintPageCount(sheet As Integer) As Integer
+            Return New PrintJob(Sheets(sheet)).Pages.Count
+        End Function
+
         ''' <summary>Prints a sheet of the given spread.</summary>
         Public Sub SafePrint(spread As FpSpread, sheet As Integer)
             If spread Is Nothing Then spread = Me
