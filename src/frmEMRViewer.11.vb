@@ -334,8 +334,8 @@ ORDER BY fc_fymd DESC, FIELD(fc_saup, '{Saup}') DESC "
         dt = My_SELECT(DbConnection, sql, WSREC.DBDir)
 
         If dt.Rows.Count > 0 Then
-            Dim milRec = 초진차트1.fcReadFromDR(dt.Rows(0))
-            초진차트1.DataLoad(milRec.Saup, milRec.Chart, milRec.fYmd, milRec.Weibgu, milRec.Yuhyung, milRec.Jinchal, False, False)
+            Dim r = dt.Rows(0)
+            초진차트1.DataLoad(Trim(r("fc_saup") & ""), Trim(r("fc_chart") & ""), Trim(r("fc_fymd") & ""), Trim(r("fc_weibgu") & ""), Trim(r("fc_yuhyung") & ""), Trim(r("fc_jinchal") & ""), False, False)
         End If
         dt.Dispose()
     End Sub
