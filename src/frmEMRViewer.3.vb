@@ -24,12 +24,13 @@ Partial Public Class frmEMRViewer
         With sprSelect.Sheets(0)
             Dim insertChange =
                     Sub(ByRef nRowIndex As Integer, ByVal Name As String, ByVal nCode As String)
-                        ' Ticks the check box whose tag in column 1 equals the code.
-                        Dim cl As Cell = .GetCellFromTag(Nothing, 1, nCode)
-
-                        If cl IsNot Nothing AndAlso TypeOf cl.CellType Is CellType.CheckBoxCellType Then
-                            cl.Value = True
-                        End If
+                        ' Fills the next inserted row: a check box captioned Name and tagged with the
+                        ' code in column 1, one copy in column 2.
+                        nRowIndex += 1
+                        .Cells(nRowIndex, 1).CellType = New CellType.CheckBoxCellType With {.Caption = Name}
+                        .Cells(nRowIndex, 1).Tag = nCode
+                        .Cells(nRowIndex, 1).Value = False
+                        .Cells(nRowIndex, 2).Value = 1
                     End Sub
 
             Dim categoryDic As New Dictionary(Of String, String())

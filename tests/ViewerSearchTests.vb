@@ -31,6 +31,11 @@ Public Class ViewerSearchTests
         End With
     End Function
 
+    ''' <summary>A control of the viewer by its name, as the screen holds it.</summary>
+    Private Shared Function Ctl(Of T As Control)(viewer As frmEMRViewer, name As String) As T
+        Return DirectCast(viewer.Controls.Find(name, True).Single(), T)
+    End Function
+
     <Fact>
     Public Sub SearchListsThePatientsRecordsByCategoryWithinWardAndPeriod()
         MakeRows("i8search", True)
@@ -46,5 +51,86 @@ Public Class ViewerSearchTests
         Finally
             viewer.Close()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChosenKindsNarrowTheSearchAndTheSavedChoiceComesBackOnTheNextOpening()
+        MakeRows("i8kinds", True)
+        Dim viewer = OpenViewer("i8kinds")
+        Using answer As New DialogAnswer(DialogResult.OK)
+            Try
+                viewer.btn선택조회.PerformClick()
+                Assert.True(viewer.pnlFormList.Visible)
+                viewer.sprSelect.Sheets(0).Cells("바이탈사인지").Value = True
+                viewer.cmdSearch.PerformClick()
+                Assert.Equal({"병동기록|", "바이탈사인지"}, ListRows(viewer))
+                Ctl(Of Button)(viewer, "btnSaveDefaultSearchInfo").PerformClick()
+                viewer.Close()
+
+                viewer = OpenViewer("i8kinds")
+                Assert.Equal({"병동기록|", "바이탈사인지"}, ListRows(viewer))
+                viewer.btn선택취소.PerformClick()
+                viewer.cmdSearch.PerformClick()
+                Assert.Equal(6, ListRows(viewer).Length)
+            Finally
+                If Not viewer.pnlFormList.Visible Then viewer.btn선택조회.PerformClick()
+                Ctl(Of Button)(viewer, "btnCancelDefaultSearchInfo").PerformClick()
+                viewer.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AUserWithoutTheSearchRightGetsNoList()
+        MakeRows("i8nosearch", False)
+        Dim viewer = OpenViewer("i8nosearch")
+        Try
+            Assert.Equal(Chart, viewer.txtChart.Text)
+            Assert.Empty(ListRows(viewer))
+        Finally
+            viewer.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavedSettingsComeBackInTheNextViewer()
+        MakeRows("i8set", True)
+        Dim viewer = OpenViewer("i8set")
+        Dim setAndSave = Sub(v As frmEMRViewer, value As Boolean)
+                             v.btnEMRSetting.PerformClick()
+                             Ctl(Of CheckBox)(v, "chk묶음출력안함").Checked = value
+                             Ctl(Of CheckBox)(v, "chkJinryoYmdBase").Checked = value
+                             Ctl(Of Button)(v, "btnSetSave").PerformClick()
+                         End Sub
+        Using answer As New DialogAnswer(DialogResult.OK)
+            Try
+                setAndSave(viewer, True)
+                viewer.Close()
+                viewer = OpenViewer("i8set")
+                Assert.True(Ctl(Of CheckBox)(viewer, "chk묶음출력안함").Checked)
+                Assert.True(Ctl(Of CheckBox)(viewer, "chkJinryoYmdBase").Checked)
+            Finally
+                setAndSave(viewer, False)
+                viewer.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OpeningLogsTheLoginCancelClearsAndExitLogsTheLogout()
+        MakeRows("i8log", True)
+        TestDb.Exec("DELETE FROM hosp.loginlog WHERE ll_userid = 'i8log'")
+        Dim viewer = OpenViewer("i8log")
+        Dim logRow = Function() TestDb.Rows("SELECT ll_program, ll_outdate FROM hosp.loginlog WHERE ll_userid = 'i8log'").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("EMR뷰어", logRow()("ll_program"))
+        Assert.True(IsDBNull(logRow()("ll_outdate")))
+
+        viewer.cmdCancel.PerformClick()
+        Assert.Equal("", viewer.txtChart.Text)
+        Assert.Empty(ListRows(viewer))
+
+        viewer.cmdExit.PerformClick()
+        Assert.True(viewer.IsDisposed)
+        Assert.False(IsDBNull(logRow()("ll_outdate")))
     End Sub
 End Class

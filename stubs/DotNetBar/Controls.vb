@@ -178,9 +178,10 @@ Namespace DevComponents.DotNetBar.Controls
         End Sub
 
         Private Sub Show()
-            Dim host As Control = If(Content.Parent, _target.FindForm())
+            ' Floats on the target's form, out of any (hidden) container the designer put it in.
+            Dim host As Control = _target.FindForm()
             If host Is Nothing Then Return
-            If Content.Parent Is Nothing Then host.Controls.Add(Content)
+            If Content.Parent IsNot host Then host.Controls.Add(Content)
             ' Beside the target: right of it (the pointer is on the content's left side).
             Dim targetOnScreen As Rectangle = _target.RectangleToScreen(_target.ClientRectangle)
             Dim p As Point = host.PointToClient(New Point(targetOnScreen.Right + 2, targetOnScreen.Top))
