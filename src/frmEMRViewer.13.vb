@@ -82,14 +82,14 @@ Partial Public Class frmEMRViewer
             Dim Gubun As String = Nothing
 
             ' The lambda overwrites the outer Gubun, StartYmd and EndYmd, so after each call every
-            ' later line uses that entry's chart and dates, not the date pickers. A value with
-            ' fewer than three "|" fields throws here.
+            ' later line uses that entry's chart and dates; an entry without dates takes the date
+            ' pickers'. A value with fewer than three "|" fields throws here.
             Dim ParseSettingValue As ValueAction(Of String) = Sub(value As String)
                                                                    Dim ChartInfo() As String = value.Split("|")
 
                                                                    Gubun = ChartInfo(0)
-                                                                   StartYmd = ChartInfo(1)
-                                                                   EndYmd = ChartInfo(2)
+                                                                   StartYmd = If(ChartInfo(1) = "", Format(dtpSYmd.Value, "yyyyMMdd"), ChartInfo(1))
+                                                                   EndYmd = If(ChartInfo(2) = "", Format(dtpEymd.Value, "yyyyMMdd"), ChartInfo(2))
                                                                End Sub
 
             For vbx As Integer = 0 To arrChartList.Count - 1
