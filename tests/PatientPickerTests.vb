@@ -161,6 +161,14 @@ Public Class PatientPickerTests
                 Mouse(viewer.sprEMRList, nodes(0), .Columns("I").Index, MouseButtons.Left)
                 Assert.False(.Rows(nodes(0) + 1).Visible)
                 Assert.True(.Rows(nodes(1) + 1).Visible)
+                With viewer.spr일괄조회.Sheets(0)
+                    Mouse(viewer.spr일괄조회, 1, 0, MouseButtons.Left)
+                    GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(viewer.spr일괄조회, {New KeyEventArgs(Keys.Delete)})
+                    Assert.Equal({"00001151"}, Enumerable.Range(0, .RowCount).Select(Function(r) CStr(.Cells(r, .Columns("차트").Index).Value)))
+                End With
+                viewer.tab개인일괄.SelectedTab = viewer.tabi개인조회
+                Assert.Equal(0, Enumerable.Range(0, .RowCount).Count(Function(r) TypeOf .Cells(r, .Columns("I").Index).CellType Is ButtonCellType))
+                Assert.Equal({"진료기록지", "경과기록지"}, Enumerable.Range(0, .RowCount).Select(Function(r) CStr(.Cells(r, .Columns("서식명칭").Index).Value)).Where(Function(v) v <> ""))
             End With
         Finally
             viewer.Close()

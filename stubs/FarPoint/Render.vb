@@ -274,7 +274,8 @@ Namespace FarPoint.Win.Spread
             Dim text = If(isHeader, HeaderText(sheet, area, r, c), area.TextOf(r, c))
             If text = "" Then Return
             Dim general = If(isHeader, CellHorizontalAlignment.Center, If(IsNumber(value), CellHorizontalAlignment.Right, CellHorizontalAlignment.Left))
-            DrawText(s, text, st, inner, Wraps(ct), showColor, general)
+            ' A button's caption keeps the button's own text colour, not the cell's fore colour.
+            DrawText(s, text, st, inner, Wraps(ct), showColor AndAlso Not TypeOf ct Is ButtonCellType, general)
         End Sub
 
         Private Function IsNumber(v As Object) As Boolean
