@@ -331,7 +331,7 @@ Partial Public Class frmEMRViewer
         ' ...00007 becomes ...00008).
         Dim strSQL As String = " SELECT IFNULL(MAX(bhl_num), 1) as num FROM balhanglist"
         strSQL = strSQL & " WHERE bhl_ymd LIKE '" & Format(Now, "yyyyMM") & "%' "
-        Dim DtTmp As DataTable = My_SELECT(DbConnection, strSQL, "")
+        Dim DtTmp As DataTable = My_SELECT(DbConnection, strSQL, WSREC.DBDir)
 
         If DtTmp.Rows.Count > 0 Then
             If Val(DtTmp.Rows(0)("num")) = 1 Then
@@ -373,7 +373,7 @@ Partial Public Class frmEMRViewer
             strSQL = strSQL & vbLf & " '" & SqlText(balR.Sex) & "', '" & SqlText(balR.Nai) & "', '" & SqlText(balR.Yuhyung) & "', '" & SqlText(balR.Symd) & "', '" & SqlText(balR.Eymd) & "', '" & balR.Cover & "', '" & balR.SkNotPrint & "',  "
             strSQL = strSQL & vbLf & " '" & balR.JuJungNotPrint & "', DATE_FORMAT(now(),'%Y%m%d%H%i%s') , '" & SqlText(CurrentUser.ID) & "' )  "
 
-            My_EXECUTE(DbConnection, strSQL, "")
+            My_EXECUTE(DbConnection, strSQL, WSREC.DBDir)
 
         End If
 

@@ -26,7 +26,8 @@ Namespace DevComponents.DotNetBar
 
         Public Event Click As EventHandler
 
-        Friend Sub RaiseClick()
+        ''' <summary>Clicks the entry, as DotNetBar's own RaiseClick does.</summary>
+        Public Sub RaiseClick()
             RaiseEvent Click(Me, EventArgs.Empty)
         End Sub
     End Class
