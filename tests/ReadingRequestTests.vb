@@ -1,0 +1,106 @@
+Imports System.Reflection
+Imports garviLin.modEMRStructure
+Imports pelnodexModCommon
+Imports pelnodexVarSetup.clsVarSetup
+
+''' <summary>
+''' Reading permission with WSREC.UseReading on, as the start sets it from its config: the request
+''' form, the manager's approve/reject, the viewer's search, and the reason and period settings.
+''' </summary>
+Public Class ReadingRequestTests
+    Implements IDisposable
+    Private ReadOnly _useReading As Boolean
+
+    Public Sub New()
+        TestDb.Open()
+        _useReading = modCommon.WSREC.UseReading
+        modCommon.WSREC.UseReading = True
+        TestDb.Exec("REPLACE INTO member (user_id, user_name, user_bu, user_etc7) VALUES ('i12req', '요청자', '01', ''), ('i12auto', '원무', '06', ''), ('i12boss', '관리자', '01', '9')")
+        TestDb.Exec("REPLACE INTO userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i12req', 'EMR뷰어', '1', '1')")
+        TestDb.Exec("DELETE FROM readinglog WHERE rl_userid LIKE 'i12%'")
+        TestDb.Exec("REPLACE INTO doctor (doctor_code, doctor_kwamok, doctor_name, doctor_saup) VALUES ('I12D', '01', '이의사', '1')")
+        For Each chart In {"00001200", "00001201", "00001202"}
+            TestDb.Exec("DELETE FROM reading WHERE re_chart = @p0", chart)
+            TestDb.Exec("DELETE FROM wj WHERE wj_chart = @p0", chart)
+            TestDb.Exec("DELETE FROM progressnote WHERE prog_chart = @p0", chart)
+            TestDb.Exec("INSERT INTO wj (wj_chart, wj_suname, wj_sex, wj_birthday) VALUES (@p0, '박열람', 'M', '19600101')", chart)
+            TestDb.Exec("INSERT INTO progressnote (prog_chart, prog_gubun, prog_saup, prog_ymd, prog_time, prog_weibgu, prog_progress) " &
+                        "VALUES (@p0, 'A', '1', '20240102', '20240102093000', '2', '경과 양호')", chart)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each frm In Application.OpenForms.Cast(Of Form).ToList()
+            frm.Close()
+        Next
+        modCommon.WSREC.UseReading = _useReading
+    End Sub
+
+    Private Shared Function User(id As String) As userRecord
+        Dim u As New userRecord With {.ID = id}
+        modCommon.authReadFromID(u, "EMR뷰어")
+        Return u
+    End Function
+
+    ''' <summary>The viewer as the start opens it, searching the chart over January 2024.</summary>
+    Private Shared Function OpenViewer(chart As String) As frmEMRViewer
+        Call New clsEMRManagement().EMRViewer(Nothing, User("i12req"), chart, "", Nothing, "20240101", "20240131")
+        Return Application.OpenForms.OfType(Of frmEMRViewer).Single()
+    End Function
+
+    ''' <summary>Whether the viewer's list holds the progress note (01/02).</summary>
+    Private Shared Function Listed(viewer As frmEMRViewer) As Boolean
+        With viewer.sprEMRList.Sheets(0)
+            Return Enumerable.Range(0, .RowCount).Any(Function(r) TypeOf .Cells(r, .Columns("C").Index).Tag Is emrListRecord AndAlso
+                                                                  DirectCast(.Cells(r, .Columns("C").Index).Tag, emrListRecord).Code = "02")
+        End With
+    End Function
+
+    ''' <summary>The manager ticks the chart's request and presses 승인 or 거절.</summary>
+    Private Shared Sub Decide(chart As String, approve As Boolean, Optional sayu As String = "")
+        Call New clsEMRManagement().Permit(User("i12boss"))
+        Dim frm = Application.OpenForms.OfType(Of frm열람요청관리).Single()
+        With frm.sprList.Sheets(0)
+            For r = 0 To .RowCount - 1
+                .Cells(r, .Columns("C").Index).Value = (.Cells(r, .Columns("차트번호").Index).Value = chart)
+            Next
+        End With
+        frm.cmbSayu.Text = sayu
+        If approve Then frm.btn승인.PerformClick() Else frm.btn거절.PerformClick()
+        frm.Close()
+    End Sub
+
+    ''' <summary>Spread cell events come only from the mouse; the form's handler is called as the spread would.</summary>
+    Private Shared Sub Fire(frm As Form, handler As String, sender As Object, ParamArray args() As Object)
+        Dim e = Activator.CreateInstance(frm.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).GetParameters()(1).ParameterType,
+                                         BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, args, Nothing)
+        frm.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {sender, e})
+    End Sub
+
+    <Fact>
+    Public Sub RequestThenApproveThenSearchReadsTheRecord()
+        Using answer As New DialogAnswer(DialogResult.Yes)
+            Dim viewer = OpenViewer("00001200")
+            Assert.False(Listed(viewer))
+
+            viewer.btn열람요청.PerformClick()
+            Dim req = Application.OpenForms.OfType(Of frm열람요청).Single()
+            Assert.Equal("요청", req.btn요청.Text)
+            req.dtiSymd.Value = #2024-01-01#
+            req.dtiEymd.Value = #2024-01-31#
+            req.cmbSayu.Text = "보험 심사"
+            req.btn요청.PerformClick()
+            Dim row = TestDb.Rows("SELECT * FROM reading WHERE re_chart = '00001200'").Rows.Cast(Of DataRow).Single()
+            Assert.Equal({"0", "20240101", "20240131", "보험 심사"}, {row("re_permit"), row("re_request_symd"), row("re_request_eymd"), row("re_request_sayu")})
+            Assert.Equal(1, TestDb.Rows("SELECT * FROM readinglog WHERE rl_gubun = 'A' AND rl_userid = 'i12req'").Rows.Count)
+
+            Decide("00001200", True)
+            ' Double-clicking the approved request opens its chart and period in the viewer and searches.
+            req.btnListLoad.PerformClick()
+            Assert.Equal("승인", req.sprList.Sheets(0).Cells(0, req.sprList.Sheets(0).Columns("요청상태").Index).Value)
+            Fire(req, "sprList_CellDoubleClick", req.sprList, 0, 1, MouseButtons.Left, False, False)
+            Assert.Equal("00001200", viewer.txtChart.Text)
+            Assert.True(Listed(viewer))
+        End Using
+    End Sub
+End Class
