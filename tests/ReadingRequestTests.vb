@@ -66,14 +66,15 @@ Public Class ReadingRequestTests
             Next
         End With
         frm.cmbSayu.Text = sayu
+        frm.dtiPermit.Value = Date.Now.AddDays(7)
         If approve Then frm.btn승인.PerformClick() Else frm.btn거절.PerformClick()
         frm.Close()
     End Sub
 
     ''' <summary>Spread cell events come only from the mouse; the form's handler is called as the spread would.</summary>
     Private Shared Sub Fire(frm As Form, handler As String, sender As Object, ParamArray args() As Object)
-        Dim e = Activator.CreateInstance(frm.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).GetParameters()(1).ParameterType,
-                                         BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, args, Nothing)
+        Dim e = If(args.Length = 1, args(0), Activator.CreateInstance(frm.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).GetParameters()(1).ParameterType,
+                                         BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, args, Nothing))
         frm.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {sender, e})
     End Sub
 
@@ -101,6 +102,37 @@ Public Class ReadingRequestTests
             Fire(req, "sprList_CellDoubleClick", req.sprList, 0, 1, MouseButtons.Left, False, False)
             Assert.Equal("00001200", viewer.txtChart.Text)
             Assert.True(Listed(viewer))
+            ' Hovering over the button lists the allowed period.
+            Fire(viewer, "btn열람요청_MouseEnter", viewer.btn열람요청, EventArgs.Empty)
+            Assert.Contains("2024-01-01~2024-01-31", viewer.btn열람요청.Tooltip)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RejectedOrExpiredRequestsAreNotRead()
+        For Each chart In {"00001201", "00001202"}
+            TestDb.Exec("INSERT INTO reading (re_chart, re_request_id, re_request_symd, re_request_eymd, re_request_inymd, re_request_indate, re_permit, re_permit_edate) " &
+                        "VALUES (@p0, 'i12req', '20240101', '20240131', DATE_FORMAT(NOW(), '%Y%m%d'), DATE_FORMAT(NOW(), '%Y%m%d%H%i%s'), @p1, '20240201000000')",
+                        chart, If(chart = "00001201", "0", "1"))
+        Next
+        Using answer As New DialogAnswer(DialogResult.OK)
+            Decide("00001201", False, "목적 불명")
+            Assert.Equal("목적 불명", TestDb.Rows("SELECT re_permit_sayu FROM reading WHERE re_chart = '00001201'").Rows(0)(0))
+            For Each chart In {"00001201", "00001202"}
+                Dim viewer = OpenViewer(chart)
+                Assert.False(Listed(viewer))
+                viewer.Close()
+            Next
+
+            ' The requester's list: 거절 shows the reason, 기간만료 the expired permit in red.
+            Call New clsEMRManagement().Request(User("i12req"))
+            Dim req = Application.OpenForms.OfType(Of frm열람요청).Single()
+            With req.sprList.Sheets(0)
+                req.opt거절.Checked = True
+                Assert.Equal({"00001201", "목적 불명"}, {.Cells(0, .Columns("요청차트번호").Index).Value, .Cells(0, .Columns("거절사유").Index).Value})
+                req.opt기간만료.Checked = True
+                Assert.Equal({"00001202", Color.Red.Name}, {.Cells(0, .Columns("요청차트번호").Index).Value, .Cells(0, 1).ForeColor.Name})
+            End With
         End Using
     End Sub
 End Class
