@@ -19,7 +19,9 @@ Public Class ReadingRequestTests
         TestDb.Exec("REPLACE INTO userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i12req', 'EMR뷰어', '1', '1')")
         TestDb.Exec("DELETE FROM readinglog WHERE rl_userid LIKE 'i12%'")
         TestDb.Exec("REPLACE INTO doctor (doctor_code, doctor_kwamok, doctor_name, doctor_saup) VALUES ('I12D', '01', '이의사', '1')")
-        For Each chart In {"00001200", "00001201", "00001202"}
+        TestDb.Exec("DELETE FROM it WHERE it_chart = '00001203'")
+        TestDb.Exec("INSERT INTO it (it_chart, it_fymd, it_ibymd, it_teymd) VALUES ('00001203', '20230301', '20230301', '20230315')")
+        For Each chart In {"00001200", "00001201", "00001202", "00001203"}
             TestDb.Exec("DELETE FROM reading WHERE re_chart = @p0", chart)
             TestDb.Exec("DELETE FROM wj WHERE wj_chart = @p0", chart)
             TestDb.Exec("DELETE FROM progressnote WHERE prog_chart = @p0", chart)
@@ -134,5 +136,84 @@ Public Class ReadingRequestTests
                 Assert.Equal({"00001202", Color.Red.Name}, {.Cells(0, .Columns("요청차트번호").Index).Value, .Cells(0, 1).ForeColor.Name})
             End With
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AutoApprovalOverlapWarningAndWithdrawal()
+        Dim y, m, d As Integer
+        cls열람.GetDate_Reading("승인기간", y, m, d)
+        Call New clsEMRManagement().Request(User("i12auto"), "00001203")
+        Dim req = Application.OpenForms.OfType(Of frm열람요청).Single()
+        Assert.Equal("확인", req.btn요청.Text)
+        ' Double-clicking the admission copies its dates.
+        Fire(req, "sprit_CellDoubleClick", req.sprit, 0, 0, MouseButtons.Left, False, False)
+        Assert.Equal({#2023-03-01#, #2023-03-15#}, {req.dtiSymd.Value.Date, req.dtiEymd.Value.Date})
+        req.btn요청.PerformClick()
+        Dim row = TestDb.Rows("SELECT * FROM reading WHERE re_chart = '00001203'").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"1", "i12auto", Date.Now.AddYears(y).AddMonths(m).AddDays(d).ToString("yyyyMMdd")}, {row("re_permit"), row("re_permit_id"), Left(row("re_permit_edate"), 8)})
+        Assert.Equal("", req.txtChart.Text)
+
+        ' The same period again warns of the overlap; No inserts nothing.
+        req.txtChart.ChartLoad("00001203")
+        req.dtiSymd.Value = #2023-03-10#
+        Using answer As New DialogAnswer(DialogResult.No)
+            req.btn요청.PerformClick()
+        End Using
+        Assert.Equal(1, TestDb.Rows("SELECT * FROM reading WHERE re_chart = '00001203'").Rows.Count)
+
+        ' Delete withdraws the listed request and logs it.
+        req.sprList.Sheets(0).ActiveRowIndex = 0
+        Using answer As New DialogAnswer(DialogResult.Yes)
+            Fire(req, "sprList_KeyDown", req.sprList, New KeyEventArgs(Keys.Delete))
+        End Using
+        Assert.Equal("1", TestDb.Rows("SELECT re_dc FROM reading WHERE re_auto = @p0", row("re_auto")).Rows(0)(0))
+        Assert.Equal(1, TestDb.Rows("SELECT * FROM readinglog WHERE rl_gubun = 'D' AND rl_reauto = @p0", row("re_auto")).Rows.Count)
+        Assert.Equal(0, req.sprList.Sheets(0).RowCount)
+    End Sub
+
+    <Fact>
+    Public Sub ReasonsAndPeriodsRoundTrip()
+        Dim saved = TestDb.Rows("SELECT * FROM baselist WHERE bl_gubun IN ('열람', '열람요청사유') OR (bl_gubun = '기간설정' AND bl_code = '퇴원후기간_일')")
+        Try
+            Using frm As New frm기초열람기간("승인기간")
+                frm.Show()
+                frm.iiMonth.Value = 1 : frm.iiDay.Value = 10 : frm.ii퇴원후기간.Value = 5
+                frm.btn적용.PerformClick()
+                Assert.True(frm.Saved)
+            End Using
+            Assert.Equal(5, modCommon.BaseListR.기간.퇴원후기간_일)
+            ' The manager's deadline follows the approval period.
+            Call New clsEMRManagement().Permit(User("i12boss"))
+            Dim mgr = Application.OpenForms.OfType(Of frm열람요청관리).Single()
+            Assert.Equal({1, 10, Date.Today.AddMonths(1).AddDays(10)}, {mgr.iiMonth.Value, mgr.iiDay.Value, mgr.dtiPermit.Value.Date})
+
+            Using frm As New frm기초열람사유("열람요청사유")
+                frm.Show()
+                frm.spr.Sheets(0).Cells(0, 0).Value = "진료 의뢰"
+                frm.spr.Sheets(0).Cells(3, 0).Value = "보험 심사"
+                Fire(frm, "spr_CellClick", frm.spr, 3, 1, MouseButtons.Left, False, False)
+                frm.btn종료.PerformClick()
+            End Using
+            ' The request form's combo shows the saved default; its label opens the editor, whose 전송 hands a reason back.
+            Call New clsEMRManagement().Request(User("i12req"))
+            Dim req = Application.OpenForms.OfType(Of frm열람요청).Single()
+            Assert.Equal("보험 심사", req.cmbSayu.Text)
+            Using pick As New Timer With {.Interval = 50}
+                AddHandler pick.Tick, Sub()
+                                          Dim editor = Application.OpenForms.OfType(Of frm기초열람사유).FirstOrDefault(Function(f) f.Visible)
+                                          If editor IsNot Nothing Then Fire(editor, "spr_ButtonClicked", editor.spr, 0, 2)
+                                      End Sub
+                pick.Start()
+                Fire(req, "lbl요청사유_Click", req.lbl요청사유, EventArgs.Empty)
+            End Using
+            Assert.Equal({"진료 의뢰", "보험 심사"}, req.cmbSayu.Items.Cast(Of Object).Select(Function(i) i.ToString()))
+            Assert.Equal("진료 의뢰", req.cmbSayu.Text)
+        Finally
+            TestDb.Exec("DELETE FROM baselist WHERE bl_gubun IN ('열람', '열람요청사유') OR (bl_gubun = '기간설정' AND bl_code = '퇴원후기간_일')")
+            For Each r As DataRow In saved.Rows
+                TestDb.Exec("INSERT INTO baselist VALUES (@p0, @p1, @p2, @p3, @p4)", r.ItemArray)
+            Next
+            modCommon.BaseListDataRead()
+        End Try
     End Sub
 End Class
