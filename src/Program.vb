@@ -23,6 +23,7 @@ Public Module Program
         Dim host As New clsEMRManagement
         Select Case If(words.Length > 0, words(0), "viewer")
             Case "triplist"
+                modCommon.authReadFromID(user, "지원실방문기록", False)
                 host.EMRPatientTripList(modCommon.DbConnection, modCommon.WSREC, modCommon.WorkKwaSuRecords, user, Application.StartupPath)
             Case "request"
                 host.ShowDialogRequest(user, chart, Sub(c, s, e) host.EMRViewer(Nothing, user, c, "", Nothing, s, e))
