@@ -318,6 +318,11 @@ Namespace FarPoint.Win.Spread
                         nextPage += 1
                         e.HasMorePages = nextPage < pages.Count
                     End Sub
+                If info.ShowPrintDialog Then
+                    Using dlg As New PrintDialog With {.Document = doc}
+                        If dlg.ShowDialog() <> DialogResult.OK Then Return
+                    End Using
+                End If
                 doc.Print()
             End Using
         End Sub
