@@ -100,7 +100,6 @@ Public Class PatientTripListTests
 
     <Fact>
     Public Sub TheViewersButtonManagesTheFormListItsSheetShows()
-        TestDb.Exec("REPLACE INTO hosp.emrformlist (efl_index, efl_code, efl_name) VALUES ('05', 'I13F', '아이13서식')")
         Using answer As New DialogAnswer(DialogResult.OK)
             Call New clsEMRManagement().EMRViewer(Nothing, New userRecord With {.ID = "i13a"}, "00001301")
         End Using
@@ -115,6 +114,8 @@ Public Class PatientTripListTests
                                            managed = Enumerable.Range(0, sv.RowCount).Select(Function(r) CStr(CellX(sv, r, "서식명칭").Value)).ToArray()
                                            dlg.DialogResult = DialogResult.OK
                                        End Sub
+                ' Written just before the click: EMRFormListTests, run by others on this database, clears the table.
+                TestDb.Exec("REPLACE INTO hosp.emrformlist (efl_index, efl_code, efl_name) VALUES ('05', 'I13F', '아이13서식')")
                 timer.Start()
                 viewer.btnEMRSetting.PerformClick()
                 viewer.btn서식리스트관리.PerformClick()
@@ -125,6 +126,7 @@ Public Class PatientTripListTests
             Assert.Contains("아이13서식", Enumerable.Range(0, sheet.RowCount).Select(Function(r) CStr(CellX(sheet, r, "서식명칭").Value)))
         Finally
             viewer.Close()
+            TestDb.Exec("DELETE FROM hosp.emrformlist WHERE efl_code = 'I13F'")
         End Try
     End Sub
 End Class
