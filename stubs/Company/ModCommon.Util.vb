@@ -76,7 +76,7 @@ Namespace pelnodexModCommon
 
         ''' <summary>Age on ymd from a resident number (yyMMdd + gender digit: 1/2/5/6 = 1900s, 3/4/7/8 = 2000s, 9/0 = 1800s).</summary>
         Public Function NaiGaesan(ymd As String, jumin As String) As String
-            Dim j As String = Replace(Trim(jumin & ""), "-", "")
+            Dim j As String = Replace(Trim(jumin & ""), "-", "") & ""
             If j.Length < 7 Then Return ""
             Dim century As String
             Select Case j(6)
