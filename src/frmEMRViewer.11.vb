@@ -315,7 +315,7 @@ Partial Public Class frmEMRViewer
 
         Dim Saup = GetSaup(WSREC.HanLocalYn).ToString("00")
         Dim sql = $"
-SELECT * FROM firstchart 
+SELECT fc_saup, fc_chart ,fc_fymd, fc_weibgu, fc_yuhyung, fc_jinchal FROM firstchart 
 WHERE fc_chart = '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(Chart, ""))}' 
 AND fc_fymd <= '{MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(Ymd, ""))}' 
 AND fc_dc <> '1' "
