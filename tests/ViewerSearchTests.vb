@@ -109,6 +109,12 @@ Public Class ViewerSearchTests
                 viewer = OpenViewer("i8set")
                 Assert.True(Ctl(Of CheckBox)(viewer, "chk묶음출력안함").Checked)
                 Assert.True(Ctl(Of CheckBox)(viewer, "chkJinryoYmdBase").Checked)
+
+                viewer.btnEMRSetting.PerformClick()
+                Ctl(Of Button)(viewer, "btn화면저장").PerformClick()
+                Assert.Contains(New garviLin.My.MySettings().Viewer_화면저장.Cast(Of String), Function(line) line.StartsWith("frmEMRViewer|"))
+                Ctl(Of Button)(viewer, "btn화면초기화").PerformClick()
+                Assert.Null(New garviLin.My.MySettings().Viewer_화면저장)
             Finally
                 setAndSave(viewer, False)
                 viewer.Close()

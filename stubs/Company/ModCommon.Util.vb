@@ -223,8 +223,8 @@ Namespace pelnodexModCommon
         End Sub
 
         ''' <summary>Writes the form's bounds/state and its docked controls' sizes into sizes (cleared first).</summary>
-        Public Sub ControlsSize_MakeCollection(frm As Form, sizes As Specialized.StringCollection)
-            If sizes Is Nothing Then Return
+        Public Sub ControlsSize_MakeCollection(frm As Form, ByRef sizes As Specialized.StringCollection)
+            If sizes Is Nothing Then sizes = New Specialized.StringCollection
             sizes.Clear()
             Dim b As Rectangle = If(frm.WindowState = FormWindowState.Normal, frm.Bounds, frm.RestoreBounds)
             sizes.Add(String.Join("|", frm.Name, b.X, b.Y, b.Width, b.Height, CInt(frm.WindowState)))
