@@ -459,8 +459,8 @@ Namespace FarPoint.Win.Spread
         End Property
     End Class
 
-    ''' <summary>A row or a run of rows (index -1: the area's default row).</summary>
-    Public Class Row
+    ''' <summary>A row or column run of an area (index -1: the area's default item).</summary>
+    Public MustInherit Class AxisRange
         Friend ReadOnly Area As CellArea
         Friend ReadOnly First, Last As Integer
 
@@ -470,26 +470,29 @@ Namespace FarPoint.Win.Spread
             Me.Last = Math.Max(first, last)
         End Sub
 
+        Friend MustOverride ReadOnly Property List As List(Of AxisItem)
+        Friend MustOverride ReadOnly Property DefaultItem As AxisItem
+
         Private Iterator Function Items() As IEnumerable(Of AxisItem)
             If First = -1 Then
-                Yield Area.DefaultRow
+                Yield DefaultItem
             Else
-                For i = Math.Max(0, First) To Math.Min(Last, Area.RowCount - 1)
-                    Yield Area.RowList(i)
+                For i = Math.Max(0, First) To Math.Min(Last, List.Count - 1)
+                    Yield List(i)
                 Next
             End If
         End Function
 
-        Private ReadOnly Property Item0 As AxisItem
+        Friend ReadOnly Property Item0 As AxisItem
             Get
-                If First = -1 Then Return Area.DefaultRow
+                If First = -1 Then Return DefaultItem
                 ' Outside the sheet: a detached item, so reads give defaults and writes go nowhere.
-                If First < 0 OrElse First >= Area.RowCount Then Return New AxisItem
-                Return Area.RowList(First)
+                If First < 0 OrElse First >= List.Count Then Return New AxisItem
+                Return List(First)
             End Get
         End Property
 
-        Private Sub Apply(setter As Action(Of AxisItem))
+        Friend Sub Apply(setter As Action(Of AxisItem))
             For Each it In Items()
                 setter(it)
             Next
@@ -500,15 +503,6 @@ Namespace FarPoint.Win.Spread
             Get
                 Return First
             End Get
-        End Property
-
-        Public Property Height As Single
-            Get
-                Return If(First = -1, Area.DefaultRow.Size, If(Item0.Size >= 0, Item0.Size, Area.DefaultRow.Size))
-            End Get
-            Set(v As Single)
-                Apply(Sub(it) it.Size = Math.Max(0, v))
-            End Set
         End Property
 
         Public Property Visible As Boolean
@@ -555,6 +549,36 @@ Namespace FarPoint.Win.Spread
                 Apply(Sub(it) it.VisualStyles = v)
             End Set
         End Property
+    End Class
+
+    ''' <summary>A row or a run of rows (index -1: the area's default row).</summary>
+    Public Class Row
+        Inherits AxisRange
+
+        Friend Sub New(area As CellArea, first As Integer, last As Integer)
+            MyBase.New(area, first, last)
+        End Sub
+
+        Friend Overrides ReadOnly Property List As List(Of AxisItem)
+            Get
+                Return Area.RowList
+            End Get
+        End Property
+
+        Friend Overrides ReadOnly Property DefaultItem As AxisItem
+            Get
+                Return Area.DefaultRow
+            End Get
+        End Property
+
+        Public Property Height As Single
+            Get
+                Return If(First = -1, Area.DefaultRow.Size, If(Item0.Size >= 0, Item0.Size, Area.DefaultRow.Size))
+            End Get
+            Set(v As Single)
+                Apply(Sub(it) it.Size = Math.Max(0, v))
+            End Set
+        End Property
 
         ''' <summary>The height that shows the whole text of the row's cells.</summary>
         Public ReadOnly Property GetPreferredHeight As Single
@@ -566,44 +590,21 @@ Namespace FarPoint.Win.Spread
 
     ''' <summary>A column or a run of columns (index -1: the area's default column).</summary>
     Public Class Column
-        Friend ReadOnly Area As CellArea
-        Friend ReadOnly First, Last As Integer
+        Inherits AxisRange
 
         Friend Sub New(area As CellArea, first As Integer, last As Integer)
-            Me.Area = area
-            Me.First = Math.Min(first, last)
-            Me.Last = Math.Max(first, last)
+            MyBase.New(area, first, last)
         End Sub
 
-        Private Iterator Function Items() As IEnumerable(Of AxisItem)
-            If First = -1 Then
-                Yield Area.DefaultColumn
-            Else
-                For i = Math.Max(0, First) To Math.Min(Last, Area.ColumnCount - 1)
-                    Yield Area.ColList(i)
-                Next
-            End If
-        End Function
-
-        Private ReadOnly Property Item0 As AxisItem
+        Friend Overrides ReadOnly Property List As List(Of AxisItem)
             Get
-                If First = -1 Then Return Area.DefaultColumn
-                ' Outside the sheet: a detached item, so reads give defaults and writes go nowhere.
-                If First < 0 OrElse First >= Area.ColumnCount Then Return New AxisItem
-                Return Area.ColList(First)
+                Return Area.ColList
             End Get
         End Property
 
-        Private Sub Apply(setter As Action(Of AxisItem))
-            For Each it In Items()
-                setter(it)
-            Next
-            Area.Sheet?.Changed()
-        End Sub
-
-        Public ReadOnly Property Index As Integer
+        Friend Overrides ReadOnly Property DefaultItem As AxisItem
             Get
-                Return First
+                Return Area.DefaultColumn
             End Get
         End Property
 
@@ -613,24 +614,6 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(v As Single)
                 Apply(Sub(it) it.Size = Math.Max(0, v))
-            End Set
-        End Property
-
-        Public Property Visible As Boolean
-            Get
-                Return Item0.Visible
-            End Get
-            Set(v As Boolean)
-                Apply(Sub(it) it.Visible = v)
-            End Set
-        End Property
-
-        Public Property Tag As Object
-            Get
-                Return Item0.Tag
-            End Get
-            Set(v As Object)
-                Apply(Sub(it) it.Tag = v)
             End Set
         End Property
 
@@ -653,39 +636,12 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        Public Property VisualStyles As FarPoint.Win.VisualStyles
-            Get
-                Return Item0.VisualStyles
-            End Get
-            Set(v As FarPoint.Win.VisualStyles)
-                Apply(Sub(it) it.VisualStyles = v)
-            End Set
-        End Property
-
         Public Property CellType As BaseCellType
             Get
                 Return Item0.Style.CellType
             End Get
             Set(v As BaseCellType)
                 Apply(Sub(it) it.Style.CellType = v)
-            End Set
-        End Property
-
-        Public Property Font As Font
-            Get
-                Return Item0.Style.Font
-            End Get
-            Set(v As Font)
-                Apply(Sub(it) it.Style.Font = v)
-            End Set
-        End Property
-
-        Public Property HorizontalAlignment As CellHorizontalAlignment
-            Get
-                Return If(Item0.Style.HAlign, CellHorizontalAlignment.General)
-            End Get
-            Set(v As CellHorizontalAlignment)
-                Apply(Sub(it) it.Style.HAlign = v)
             End Set
         End Property
 
