@@ -1,0 +1,226 @@
+Imports System.Reflection
+Imports FarPoint.Win.Spread
+Imports FarPoint.Win.Spread.CellType
+Imports DevComponents.DotNetBar
+Imports garviLin.modEMRStructure
+Imports pelnodexModCommon
+Imports pelnodexVarSetup.clsVarSetup
+
+''' <summary>
+''' Record kinds 26-51 (지원실, 검안실, 영양실, 수술, 정신치료, plug-in and image records) drawn through
+''' clsSprDisp as frmEMRViewer.FormDisplay_sub calls it, from rows made here, and the viewer's tabs.
+''' </summary>
+Public Class RecordDisplayTestsB
+    Private Const Chart As String = "00000950"
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+    Private ReadOnly A As New Dictionary(Of String, Integer)
+
+    Public Sub New()
+        TestDb.Open()
+        For Each t In {"hosp.wj WHERE wj_chart", "hosp.bsh WHERE bsh_chart", "hosp.ch202612 WHERE ch_chart", "hosp.hch202612 WHERE ch_chart", "hosp.la202612 WHERE la_chart", "hosp.gd01 WHERE gd_chart", "hosp.gd02 WHERE gd_chart",
+                       "hosp.gd03 WHERE gd_chart", "hosp.gd04 WHERE gd_chart", "hosp.gd05 WHERE gd_chart", "hosp.hgd01 WHERE gd_chart", "hosp.hgd02 WHERE gd_chart", "hosp.hgd03 WHERE gd_chart",
+                       "hosp.ptprogress WHERE pp_chart", "hosp.breport WHERE bre_chart", "hosp.besiklist WHERE bl_chart", "hosp.progressnote WHERE prog_chart", "hosp.drgreport WHERE drr_chart",
+                       "hosp.ltcdrglist WHERE ldl_chart", "hosp.fixedform WHERE ff_chart", "hosp.input WHERE in_chart", "hosp.eyeop WHERE eo_chart", "hosp.operation WHERE op_chart",
+                       "hosp.psysingletherapy WHERE ps_chart", "hosp.hcheopdata WHERE cd_myung", "emr.emrchartforms WHERE ecf_chart", "emr.tablet_patient WHERE tp_chart",
+                       "emr.appimages WHERE ai_chart", "cs2002.gd20 WHERE gd_chart", "cs2002.toorecord WHERE tr_chart"}
+            TestDb.Exec("DELETE FROM " & t & " = @p0", Chart)
+        Next
+        TestDb.Exec("DELETE FROM hosp.makefixform WHERE mff_code = 'T950'")
+        TestDb.Exec("DELETE FROM hosp.input WHERE in_header = '1' AND in_var0 = 'i9b시력'")
+        TestDb.Exec("INSERT INTO hosp.wj (wj_chart, wj_suname, wj_csuname, wj_sex, wj_birthday) VALUES (@p0, '지원환자', '지원환자', 'M', '19600303')", Chart)
+        ' 지원실: one order header and one order line per department; 한방 ones in hgd/hch.
+        For Each g In {"gd01", "gd02", "gd03", "gd04", "gd05", "hgd01", "hgd02", "hgd03"}
+            TestDb.Exec("INSERT INTO hosp." & g & " (gd_chart, gd_saup, gd_ymd, gd_weibgu, gd_chamgo) VALUES (@p0, '1', '20261205', '1', @p1)", Chart, "참고" & g)
+            Dim gd = Auto(g, "SELECT gd_auto FROM hosp." & g & " WHERE gd_chart = @p0")
+            TestDb.Exec("INSERT INTO " & If(g(0) = "h"c, "hosp.hch202612", "hosp.ch202612") & " (ch_gdauto, ch_saup, ch_chart, ch_ymd, ch_weibgu, ch_gubun, ch_chk, ch_yscode, ch_myung, ch_ilto, ch_haesu, ch_chongto) " &
+                        "VALUES (@p1, '1', @p0, '20261205', '1', @p2, '1', 'YS', @p3, 1, 2, 3)", Chart, gd, g.Substring(g.Length - 2), "약" & g)
+        Next
+        TestDb.Exec("INSERT INTO hosp.la202612 (la_chart, la_gdauto, la_chauto, la_key, la_subcode, la_submyung, la_values, la_jungsang) SELECT @p0, ch_gdauto, ch_auto, CONCAT('XXXXX', @p0, 'XXXXXXX20261205'), 'LSUB', '혈당검사', '123', '70-110' FROM hosp.ch202612 WHERE ch_chart = @p0 AND ch_gubun = '03'", Chart)
+        TestDb.Exec("INSERT INTO hosp.ptprogress (pp_chart, pp_ymd, pp_weibgu, pp_progress) VALUES (@p0, '20261206', '1', '경과좋음')", Chart)
+        TestDb.Exec("INSERT INTO hosp.breport (bre_chart, bre_ymd, bre_weibgu, bre_saup, bre_result, bre_docname, bre_myung) VALUES (@p0, '20261207', '1', '1', '판독결과정상', '판독의이', 'CHEST PA')", Chart)
+        Auto("breport", "SELECT bre_auto FROM hosp.breport WHERE bre_chart = @p0")
+        TestDb.Exec("INSERT INTO hosp.besiklist (bl_chart, bl_saup, bl_ymd, bl_b_gubun, bl_b_name, bl_l_gubun, bl_l_name, bl_ymemo) VALUES (@p0, '1', '20261208', '0201', '죽식', '0501', '당뇨식', '영양메모')", Chart)
+        TestDb.Exec("INSERT INTO hosp.progressnote (prog_chart, prog_saup, prog_ymd, prog_gubun, prog_weibgu, prog_progress) VALUES (@p0, '1', '20261209', 'O', '1', '수술경과내용')", Chart)
+        ' Plug-in records (clsDRG, clsEMRJiwon, the dialysis repository).
+        TestDb.Exec("INSERT INTO hosp.drgreport (drr_chart, drr_saup, drr_startymd, drr_yuhyung) VALUES (@p0, '1', '20261210', 'D-950')", Chart)
+        Auto("drg", "SELECT drr_auto FROM hosp.drgreport WHERE drr_chart = @p0")
+        TestDb.Exec("INSERT INTO hosp.ltcdrglist (ldl_chart, ldl_saup, ldl_ymd, ldl_index, ldl_version, ldl_etc1) VALUES (@p0, '1', '20261211', '1', '090', '폐렴소견')", Chart)
+        Auto("ldl", "SELECT ldl_auto FROM hosp.ltcdrglist WHERE ldl_chart = @p0")
+        TestDb.Exec("INSERT INTO hosp.hch202612 (ch_gdauto, ch_saup, ch_chart, ch_ymd, ch_jrauto, ch_jyauto, ch_gubun, ch_myung) VALUES (@p1, '1', @p0, '20261213', 95001, 95002, '17', '첩약처방')", Chart, A("hgd01"))
+        Auto("cheop", "SELECT ch_auto FROM hosp.hch202612 WHERE ch_chart = @p0")
+        TestDb.Exec("INSERT INTO hosp.hcheopdata (cd_saup, cd_ymd, cd_jrauto, cd_jyauto, cd_myung) VALUES ('1', '20261213', 95001, 95002, @p0)", Chart)
+        TestDb.Exec("INSERT INTO cs2002.gd20 (gd_chart, gd_saup, gd_ymd, gd_weibgu) VALUES (@p0, '1', '20261221', '1')", Chart)
+        Auto("gd20", "SELECT gd_auto FROM cs2002.gd20 WHERE gd_chart = @p0")
+        TestDb.Exec("INSERT INTO cs2002.toorecord (tr_gdauto, tr_chart, tr_ymd, tr_data) VALUES (@p0, @p1, '20261221', '{""Kt/V"":""1.45""}')", A("gd20"), Chart)
+        ' Forms: a configured common form (makefixform + fixedform), 검안실 input, 수술, 정신치료.
+        TestDb.Exec("INSERT INTO hosp.makefixform (mff_code, mff_name, mff_typecode, mff_cell, mff_celltype, mff_smlname, mff_num) VALUES ('T950', '기타서식', 'O', 3, 'txt', '항목하나', 1)")
+        TestDb.Exec("INSERT INTO hosp.bsh (bsh_chart, bsh_ibymd, bsh_ymd, bsh_bscode, bsh_status) VALUES (@p0, '20261201', '20261201', '0010503', '1')", Chart)
+        TestDb.Exec("INSERT INTO hosp.fixedform (ff_chart, ff_gubun, ff_ymd, ff_ibymd, ff_sebugubun, ff_inuser, ff_field1, ff_insign) VALUES (@p0, 'T950', '20261212', '20261201', 'O', '입력자박', '필드값', @p1)", Chart, Png())
+        TestDb.Exec("INSERT INTO hosp.input (in_gubun, in_header, in_var0, in_var1) VALUES ('S', '1', 'i9b시력', 'i9b안압')")
+        TestDb.Exec("INSERT INTO hosp.input (in_chart, in_gubun, in_header, in_ymd, in_var0, in_var1) VALUES (@p0, 'S', '0', '20261214', '0.8', '15')", Chart)
+        TestDb.Exec("INSERT INTO hosp.operation (op_chart, op_saup, op_symd, op_weibgu) VALUES (@p0, '1', '20261216', '1')", Chart)
+        Auto("op", "SELECT op_auto FROM hosp.operation WHERE op_chart = @p0")
+        TestDb.Exec("INSERT INTO hosp.operationsub (os_opauto, os_opname) VALUES (@p0, '충수절제술')", A("op"))
+        A("os") = CInt(TestDb.Rows("SELECT os_auto FROM hosp.operationsub WHERE os_opauto = @p0", A("op")).Rows(0)(0))
+        TestDb.Exec("INSERT INTO hosp.psysingletherapy (ps_chart, ps_saup, ps_gubun, ps_weibgu, ps_ymd, ps_content, ps_program) VALUES (@p0, '1', 'NN001', '1', '20261217', '상담내용', '개인치료')", Chart)
+        Auto("psy", "SELECT ps_auto FROM hosp.psysingletherapy WHERE ps_chart = @p0")
+        ' Image records.
+        TestDb.Exec("INSERT INTO hosp.eyeop (eo_chart, eo_ymd, eo_image) VALUES (@p0, '20261215', @p1)", Chart, Png())
+        Auto("eyeop", "SELECT eo_auto FROM hosp.eyeop WHERE eo_chart = @p0")
+        TestDb.Exec("INSERT INTO emr.emrchartforms (ecf_chart, ecf_saup, ecf_mrfcode, ecf_ymd, ecf_weibgu) VALUES (@p0, '1', '0001', '20261218', '1')", Chart)
+        Auto("ecf", "SELECT ecf_auto FROM emr.emrchartforms WHERE ecf_chart = @p0")
+        TestDb.Exec("INSERT INTO emr.EMRF0001 (emrf_ecfauto, emrf_dup, emrf_image) VALUES (@p0, 1, @p1)", A("ecf"), Png())
+        TestDb.Exec("INSERT INTO emr.tablet_patient (tp_chart, tp_kind, tp_ymd) VALUES (@p0, '1', '20261219')", Chart)
+        Auto("tp", "SELECT tp_auto FROM emr.tablet_patient WHERE tp_chart = @p0")
+        TestDb.Exec("INSERT INTO emr.tablet_image (ti_tpauto, ti_dup, ti_image) VALUES (@p0, 1, @p1)", A("tp"), Png())
+        A("ti") = CInt(TestDb.Rows("SELECT ti_auto FROM emr.tablet_image WHERE ti_tpauto = @p0", A("tp")).Rows(0)(0))
+        Dim gz As New IO.MemoryStream
+        Using z As New IO.Compression.GZipStream(gz, IO.Compression.CompressionMode.Compress)
+            z.Write(Png(), 0, Png().Length)
+        End Using
+        TestDb.Exec("INSERT INTO emr.appimages (ai_chart, ai_saup, ai_ymd, ai_num, ai_image) VALUES (@p0, '1', '20261220', '1', @p1)", Chart, gz.ToArray())
+        Auto("ai", "SELECT ai_auto FROM emr.appimages WHERE ai_chart = @p0")
+    End Sub
+
+    Private Function Auto(key As String, sql As String) As Integer
+        A(key) = CInt(TestDb.Rows(sql & " ORDER BY 1 DESC LIMIT 1", Chart).Rows(0)(0))
+        Return A(key)
+    End Function
+
+    Private Shared Function Png() As Byte()
+        Using bmp As New Bitmap(40, 30), ms As New IO.MemoryStream
+            bmp.Save(ms, Imaging.ImageFormat.Png)
+            Return ms.ToArray()
+        End Using
+    End Function
+
+    Private Shared Function Rec(index As String, code As String, auto As Integer, ymd As String) As emrListRecord
+        Return New emrListRecord With {.Index = index, .Code = code, .Auto = auto, .Chart = Chart, .Saup = "1", .Ymd = ymd, .sSymd = "20261201", .sEymd = "20261231", .Seq = 1,
+            .ciList = New List(Of ChartInfo) From {New ChartInfo With {.Auto = auto, .Saup = "1", .Chart = Chart, .Ymd = ymd, .Weibgu = "1", .Seq = 1}}}
+    End Function
+
+    ''' <summary>Runs one display as FormDisplay_sub does (a fresh 50-column active sheet) and returns its texts.</summary>
+    Private Shared Function Shown(display As Func(Of clsSprDisp, FpSpread, Boolean), Optional expect As Boolean = True) As String
+        Dim spr As New FpSpread
+        spr.Sheets.Add(New SheetView With {.SheetName = "spr1", .RowCount = 0, .ColumnCount = 50})
+        Assert.Equal(expect, display(New clsSprDisp(Chart, "20261231", "", False), spr))
+        Dim sv = spr.ActiveSheet, texts As New List(Of String)
+        For r = 0 To sv.RowCount - 1
+            For c = 0 To sv.ColumnCount - 1
+                Dim v = sv.Cells(r, c).Value
+                If TypeOf v Is Image Then texts.Add("<image>") Else If v IsNot Nothing Then texts.Add(v.ToString())
+            Next
+        Next
+        Return String.Join("|", texts)
+    End Function
+    <Fact>
+    Public Sub JiwonRecordsShowTheDepartmentsOrders()
+        ' 약국 01, 주사실 02, 검사실 03 (with its lab result) and 방사선 05 read ch, never the 한방 hch.
+        For Each g In {"01", "02", "03", "05"}
+            Dim text = Shown(Function(c, s) c.jiwonFormDisplay(s, g, "20261201", "20261231", "1", "", ""))
+            Assert.Contains(Chart & "|수진자명 :|지원환자", text)
+            Assert.Contains("2026-12-05", text)
+            Assert.Contains(If(g = "03", "혈당검사|123|70-110", "약gd" & g), text)
+            Assert.DoesNotContain("약hgd", text)
+        Next
+        ' 탕제실 01 and 한방검사실 03 read hch.
+        For Each g In {"01", "03"}
+            Dim text = Shown(Function(c, s) c.hjiwonFormDisplay(s, g, "20261201", "20261231", "1", "", ""))
+            Assert.Contains("약hgd" & g, text)
+            Assert.DoesNotContain("약gd", text)
+        Next
+        ' A period without orders shows nothing.
+        Shown(Function(c, s) c.jiwonFormDisplay(s, "01", "20261206", "20261231"), False)
+        Shown(Function(c, s) c.hjiwonFormDisplay(s, "01", "20261206", "20261231"), False)
+    End Sub
+
+    <Fact>
+    Public Sub PhysicalTherapyShowsItsOrdersAndProgress()
+        Dim text = Shown(Function(c, s) c.physicaltherapyFormDisplay(s, "20261201", "20261231", "1", "", False, ""))
+        Assert.Contains("참고gd04", text)
+        Assert.Contains("약gd04", text)
+        Assert.DoesNotContain("hgd02", text)
+        text = Shown(Function(c, s) c.physicaltherapyFormDisplay(s, "20261201", "20261231", "1", "", True, ""))
+        Assert.Contains("참고hgd02", text)
+        Assert.Contains("약hgd02", text)
+        Assert.DoesNotContain("gd04", text)
+        Assert.Contains("2026-12-06|경과좋음", Shown(Function(c, s) c.ptProgressFormDisplay(s, "20261201", "20261231", "1")))
+        Shown(Function(c, s) c.physicaltherapyFormDisplay(s, "20261206", "20261231", "1", "", False, ""), False)
+        Shown(Function(c, s) c.ptProgressFormDisplay(s, "20261207", "20261231", "1"), False)
+    End Sub
+
+    <Fact>
+    Public Sub ListedRecordsShowTheirRows()
+        Dim text = Shown(Function(c, s) c.breportFormDisplay(s, Rec("03", "90", A("breport"), "20261207")))
+        Assert.Contains("2026-12-07", text)
+        Assert.Contains("CHEST PA", text)
+        Assert.Contains("판독결과정상|판독의이", text)
+        text = Shown(Function(c, s) c.BesikListFormDisplay(s, Rec("03", "80", 0, "20261208")))
+        Assert.Contains("2026-12-08", text)
+        Assert.Contains("죽식", text)
+        Assert.Contains("당뇨식", text)
+        text = Shown(Function(c, s) c.FoodMMngFormDisplay(s, Rec("03", "81", 0, "20261208")))
+        Assert.Contains("2026년 12월 08일", text)
+        Assert.Contains("영양메모", text)
+        Assert.Contains("수술경과내용", Shown(Function(c, s) c.ProgressDisplay(s, "O", "20261201", "20261231", "1")))
+        text = Shown(Function(c, s) c.psyFormDisplay(s, Rec("06", "NN001", A("psy"), "20261217")))
+        Assert.Contains("2026-12-17|개인치료|상담내용", text)
+    End Sub
+
+    <Fact>
+    Public Sub OperationRecordAddsItsSheet()
+        Dim spr As New FpSpread
+        Dim added As frmEMRViewer.DelgSheetAdd = Function(sp, e)
+                                                     sp.Sheets.Add(New SheetView With {.SheetName = "spr" & e.Seq})
+                                                     sp.ActiveSheetIndex = sp.Sheets.Count - 1
+                                                     Return True
+                                                 End Function
+        Assert.True(New clsSprDisp(Chart, "20261231", "", False).OperationSubDisplay(spr, Rec("03", "101", A("os"), "20261216"), A("os"), added))
+        Assert.Equal("spr1", spr.ActiveSheet.SheetName)
+        Assert.Equal("충수절제술", spr.ActiveSheet.Cells(5, 1).Value)
+        Assert.Equal("2026-12-16", spr.ActiveSheet.Cells(2, 1).Value)
+    End Sub
+
+    <Fact>
+    Public Sub PlugInRecordsShowTheRecordsOwnValues()
+        Assert.Contains("D-950", Shown(Function(c, s) c.DRGDisplay(s, A("drg"))))
+        Dim text = Shown(Function(c, s) c.ldlFormDisplay(s, "090", A("ldl"), 1))
+        Assert.StartsWith("폐렴점검표", text)
+        Assert.Contains("폐렴소견", text)
+        Assert.Contains("첩약처방", Shown(Function(c, s) c.CheopFormDisplay(s, "20261213", A("cheop"))))
+        Dim too = Rec("03", "60", A("gd20"), "20261221")
+        too.ciSeq = too.ciList(0)
+        text = Shown(Function(c, s) c.ToosukGumsaDisplay(s, too, Nothing))
+        Assert.Contains("2026-12-21", text)
+        Assert.Contains("Kt/V|1.45", text)
+    End Sub
+
+    <Fact>
+    Public Sub FormRecordsShowTheirValues()
+        Dim text = Shown(Function(c, s) c.cfAddFormDisplay(s, "T950", "20261201", "20261212", Chart))
+        Assert.Contains("기타서식", text)
+        Assert.Contains("2026-12-12|저장할 열 선택|True|항목하나|필드값", text)
+        Assert.Contains("작성자 이름|입력자박|작성자 서명|<image>", text)
+        Assert.Contains("503호", text)
+        text = Shown(Function(c, s) c.InputDisplay("S", s, "20261201", "20261231"))
+        Assert.Contains("i9b시력|i9b안압", text)
+        Assert.Contains("2026-12-14", text)
+        Assert.Contains("0.8|15", text)
+        Shown(Function(c, s) c.cfAddFormDisplay(s, "T950", "20261213", "20261231", Chart), False)
+    End Sub
+
+    <Fact>
+    Public Sub ImageRecordsPutTheirImageOnTheSheet()
+        Assert.Equal("<image>", Shown(Function(c, s) c.EyeOpDisplay(s, A("eyeop"))))
+        Dim emrf = Rec("05", "0001", A("ecf"), "20261218")
+        emrf.mrfKind = "SCAN"
+        Assert.Equal("<image>", Shown(Function(c, s) c.EMRFormFormDisplay(s, emrf)))
+        Dim tablet = Rec("90", "01", A("tp"), "20261219")
+        tablet.Autos = {CLng(A("ti"))}
+        Assert.Equal("<image>", Shown(Function(c, s)
+                                          c.TabletImageDisplay(s, tablet)
+                                          Return True
+                                      End Function))
+        Assert.Equal("<image>", Shown(Function(c, s) c.appimagesDisplay(s, A("ai"))))
+    End Sub
+End Class
