@@ -1,7 +1,6 @@
 Imports System.Reflection
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
-Imports DevComponents.DotNetBar
 Imports garviLin.modEMRStructure
 Imports pelnodexModCommon
 Imports pelnodexVarSetup.clsVarSetup
@@ -39,12 +38,12 @@ Public Class RecordDisplayTestsB
         TestDb.Exec("INSERT INTO hosp.ptprogress (pp_chart, pp_ymd, pp_weibgu, pp_progress) VALUES (@p0, '20261206', '1', '경과좋음')", Chart)
         TestDb.Exec("INSERT INTO hosp.breport (bre_chart, bre_ymd, bre_weibgu, bre_saup, bre_result, bre_docname, bre_myung) VALUES (@p0, '20261207', '1', '1', '판독결과정상', '판독의이', 'CHEST PA')", Chart)
         Auto("breport", "SELECT bre_auto FROM hosp.breport WHERE bre_chart = @p0")
-        TestDb.Exec("INSERT INTO hosp.besiklist (bl_chart, bl_saup, bl_ymd, bl_b_gubun, bl_b_name, bl_l_gubun, bl_l_name, bl_ymemo) VALUES (@p0, '1', '20261208', '0201', '죽식', '0501', '당뇨식', '영양메모')", Chart)
+        TestDb.Exec("INSERT INTO hosp.besiklist (bl_chart, bl_saup, bl_ymd, bl_b_gubun, bl_b_name, bl_l_gubun, bl_l_name, bl_ymemo) VALUES (@p0, '01', '20261208', '0201', '죽식', '0501', '당뇨식', '영양메모')", Chart)
         TestDb.Exec("INSERT INTO hosp.progressnote (prog_chart, prog_saup, prog_ymd, prog_gubun, prog_weibgu, prog_progress) VALUES (@p0, '1', '20261209', 'O', '1', '수술경과내용')", Chart)
         ' Plug-in records (clsDRG, clsEMRJiwon, the dialysis repository).
         TestDb.Exec("INSERT INTO hosp.drgreport (drr_chart, drr_saup, drr_startymd, drr_yuhyung) VALUES (@p0, '1', '20261210', 'D-950')", Chart)
         Auto("drg", "SELECT drr_auto FROM hosp.drgreport WHERE drr_chart = @p0")
-        TestDb.Exec("INSERT INTO hosp.ltcdrglist (ldl_chart, ldl_saup, ldl_ymd, ldl_index, ldl_version, ldl_etc1) VALUES (@p0, '1', '20261211', '1', '090', '폐렴소견')", Chart)
+        TestDb.Exec("INSERT INTO hosp.ltcdrglist (ldl_chart, ldl_saup, ldl_ymd, ldl_startymd, ldl_index, ldl_version, ldl_etc1) VALUES (@p0, '1', '20261211', '20261211', '1', '090', '폐렴소견')", Chart)
         Auto("ldl", "SELECT ldl_auto FROM hosp.ltcdrglist WHERE ldl_chart = @p0")
         TestDb.Exec("INSERT INTO hosp.hch202612 (ch_gdauto, ch_saup, ch_chart, ch_ymd, ch_jrauto, ch_jyauto, ch_gubun, ch_myung) VALUES (@p1, '1', @p0, '20261213', 95001, 95002, '17', '첩약처방')", Chart, A("hgd01"))
         Auto("cheop", "SELECT ch_auto FROM hosp.hch202612 WHERE ch_chart = @p0")
@@ -94,9 +93,9 @@ Public Class RecordDisplayTestsB
         End Using
     End Function
 
-    Private Shared Function Rec(index As String, code As String, auto As Integer, ymd As String) As emrListRecord
-        Return New emrListRecord With {.Index = index, .Code = code, .Auto = auto, .Chart = Chart, .Saup = "1", .Ymd = ymd, .sSymd = "20261201", .sEymd = "20261231", .Seq = 1,
-            .ciList = New List(Of ChartInfo) From {New ChartInfo With {.Auto = auto, .Saup = "1", .Chart = Chart, .Ymd = ymd, .Weibgu = "1", .Seq = 1}}}
+    Private Shared Function Rec(index As String, code As String, auto As Integer, ymd As String, Optional saup As String = "1") As emrListRecord
+        Return New emrListRecord With {.Index = index, .Code = code, .Auto = auto, .Chart = Chart, .Saup = saup, .Ymd = ymd, .sSymd = "20261201", .sEymd = "20261231", .Seq = 1,
+            .ciList = New List(Of ChartInfo) From {New ChartInfo With {.Auto = auto, .Saup = saup, .Chart = Chart, .Ymd = ymd, .Weibgu = "1", .Seq = 1}}}
     End Function
 
     ''' <summary>Runs one display as FormDisplay_sub does (a fresh 50-column active sheet) and returns its texts.</summary>
@@ -104,14 +103,18 @@ Public Class RecordDisplayTestsB
         Dim spr As New FpSpread
         spr.Sheets.Add(New SheetView With {.SheetName = "spr1", .RowCount = 0, .ColumnCount = 50})
         Assert.Equal(expect, display(New clsSprDisp(Chart, "20261231", "", False), spr))
-        Dim sv = spr.ActiveSheet, texts As New List(Of String)
+        Return Texts(spr, spr.ActiveSheet)
+    End Function
+
+    Private Shared Function Texts(spr As Object, sv As SheetView) As String
+        Dim list As New List(Of String)
         For r = 0 To sv.RowCount - 1
             For c = 0 To sv.ColumnCount - 1
                 Dim v = sv.Cells(r, c).Value
-                If TypeOf v Is Image Then texts.Add("<image>") Else If v IsNot Nothing Then texts.Add(v.ToString())
+                If TypeOf v Is Image Then list.Add("<image>") Else If v IsNot Nothing Then list.Add(v.ToString())
             Next
         Next
-        Return String.Join("|", texts)
+        Return String.Join("|", list)
     End Function
     <Fact>
     Public Sub JiwonRecordsShowTheDepartmentsOrders()
@@ -155,11 +158,11 @@ Public Class RecordDisplayTestsB
         Assert.Contains("2026-12-07", text)
         Assert.Contains("CHEST PA", text)
         Assert.Contains("판독결과정상|판독의이", text)
-        text = Shown(Function(c, s) c.BesikListFormDisplay(s, Rec("03", "80", 0, "20261208")))
+        text = Shown(Function(c, s) c.BesikListFormDisplay(s, Rec("03", "80", 0, "20261208", "01")))
         Assert.Contains("2026-12-08", text)
         Assert.Contains("죽식", text)
         Assert.Contains("당뇨식", text)
-        text = Shown(Function(c, s) c.FoodMMngFormDisplay(s, Rec("03", "81", 0, "20261208")))
+        text = Shown(Function(c, s) c.FoodMMngFormDisplay(s, Rec("03", "81", 0, "20261208", "01")))
         Assert.Contains("2026년 12월 08일", text)
         Assert.Contains("영양메모", text)
         Assert.Contains("수술경과내용", Shown(Function(c, s) c.ProgressDisplay(s, "O", "20261201", "20261231", "1")))
@@ -222,5 +225,90 @@ Public Class RecordDisplayTestsB
                                           Return True
                                       End Function))
         Assert.Equal("<image>", Shown(Function(c, s) c.appimagesDisplay(s, A("ai"))))
+    End Sub
+    <Fact>
+    Public Sub ViewerListsTheKindsAndRunsTheirTabs()
+        TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name) VALUES ('i9b1', '지원보기')")
+        TestDb.Exec("REPLACE INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i9b1', 'EMR뷰어', '1', '1')")
+        TestDb.Exec("DELETE FROM hosp.ns WHERE ns_chart = @p0", Chart)
+        TestDb.Exec("INSERT INTO hosp.ns (ns_chart, ns_ymd, ns_time, ns_neyong1) VALUES (@p0, '20261222', '202612220900', '낙상주의')", Chart)
+        Dim ws = modCommon.WSREC, toosuk = modCommon.BaseListR.투석실.투석오더사용여부
+        modCommon.WSREC.YakukYn = True : modCommon.WSREC.JusasilYn = True : modCommon.WSREC.GumsasilYn = True : modCommon.WSREC.IhakYn = True
+        modCommon.WSREC.XrayYn = True : modCommon.WSREC.Setup104 = "Y" : modCommon.WSREC.Setup191 = "3" : modCommon.WSREC.Setup153 = "Y" : modCommon.WSREC.JuyoKwamok = "1"
+        modCommon.BaseListR.투석실.투석오더사용여부 = True
+        modCommon.BaseListR.공통서식사용여부.cfAddForm.Add("T950") : modCommon.BaseListR.공통서식사용여부.cfAddUse.Add("1")
+        Dim seen As New List(Of String)
+        Dim watcher As New Timer With {.Interval = 50}
+        AddHandler watcher.Tick, Sub()
+                                     For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                         seen.Add(f.Text) : f.DialogResult = DialogResult.Cancel
+                                     Next
+                                 End Sub
+        watcher.Start()
+        Try
+            Using frm As New frmEMRViewer
+                Dim user As New userRecord With {.ID = "i9b1"}
+                modCommon.authReadFromID(user, "EMR뷰어")
+                frm.CurrentUser = user
+                frm.ChartLoading(Chart, "", False, True, True, "20261201", "20261231")
+                frm.Show()
+                frm.SelectCheckEvent(Nothing)
+                frm.cmdSearch_Click(frm.cmdSearch, EventArgs.Empty)
+
+                Dim list = frm.sprEMRList.Sheets(0), col = list.Columns("C").Index
+                Dim rows = Enumerable.Range(0, list.RowCount).Where(Function(r) TypeOf list.Cells(r, col).Tag Is emrListRecord).
+                    ToDictionary(Function(r) DirectCast(list.Cells(r, col).Tag, emrListRecord).Index & "/" & DirectCast(list.Cells(r, col).Tag, emrListRecord).Code, Function(r) r)
+                For Each k In {"02/50", "02/52", "03/10", "03/16", "03/17", "03/20", "03/30", "03/36", "03/40", "03/41", "03/46", "03/50", "03/60", "03/70", "03/79",
+                               "03/80", "03/81", "03/90", "07/T950", "03/100", "03/101", "06/NN001", "05/0001", "90/01", "99/1"}
+                    Assert.True(rows.ContainsKey(k), k & " not listed: " & String.Join(",", rows.Keys))
+                Next
+
+                Dim tabs = DirectCast(frm.Controls.Find("tabList", True)(0), DevComponents.DotNetBar.TabStrip)
+                Dim spr = DirectCast(frm.Controls.Find("sprList", True)(0), FpSpread)
+                Dim open = Sub(k As String) frm.GetType().GetMethod("FormDisplay", Flags).Invoke(frm, {spr, rows(k), True})
+                Dim raise = Sub(c As Control, m As String, e As EventArgs) GetType(Control).GetMethod(m, Flags).Invoke(c, {e})
+                For Each k In {"03/10", "03/90", "99/1", "02/01"}
+                    open(k)
+                Next
+                Assert.Equal(4, tabs.Tabs.Count)
+                Assert.Contains("낙상주의", Texts(spr, spr.ActiveSheet))
+                ' Switching tabs switches the sheet; the wheel moves along the strip.
+                tabs.SelectedTab = tabs.Tabs(0)
+                Assert.Contains("약gd01", Texts(spr, spr.ActiveSheet))
+                tabs.SelectedTab = tabs.Tabs(1)
+                Assert.Contains("판독결과정상", Texts(spr, spr.ActiveSheet))
+                raise(tabs, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 5, 5, -120))
+                Assert.Equal(2, tabs.SelectedTabIndex)
+                Assert.Equal("spr" & Mid(tabs.SelectedTab.Name, 4), spr.ActiveSheet.SheetName)
+                ' Double-clicking the image cell opens the image viewer.
+                raise(spr, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                ' Ctrl+F on a 간호기록지 tab opens the keyword search.
+                tabs.SelectedTab = tabs.Tabs(3)
+                raise(spr, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.F))
+                Application.DoEvents()
+                Assert.Contains("이미지", seen)
+                Assert.Equal(2, seen.Count)
+                ' The close box closes the tab and its sheet.
+                Dim box = tabs.Tabs(0).DisplayRectangle
+                raise(tabs, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, box.Right - 10, box.Height \ 2, 0))
+                Assert.Equal(3, tabs.Tabs.Count)
+                Assert.Equal(3, spr.Sheets.Count)
+                ' A display that fails closes its tab again.
+                TestDb.Exec("DELETE FROM hosp.progressnote WHERE prog_chart = @p0", Chart)
+                open("03/100")
+                Assert.Equal(3, tabs.Tabs.Count)
+                ' "선택된 항목만 보기" closes the others first.
+                DirectCast(frm.Controls.Find("chk선택된항목만보기", True)(0), CheckBox).Checked = True
+                open("03/41")
+                Assert.Equal(1, tabs.Tabs.Count)
+                Assert.Contains("경과좋음", Texts(spr, spr.ActiveSheet))
+                frm.Close()
+            End Using
+        Finally
+            watcher.Dispose()
+            modCommon.WSREC = ws
+            modCommon.BaseListR.투석실.투석오더사용여부 = toosuk
+            modCommon.BaseListR.공통서식사용여부.cfAddForm.Remove("T950") : modCommon.BaseListR.공통서식사용여부.cfAddUse.RemoveAt(modCommon.BaseListR.공통서식사용여부.cfAddUse.Count - 1)
+        End Try
     End Sub
 End Class

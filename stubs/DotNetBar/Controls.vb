@@ -69,6 +69,16 @@ Namespace DevComponents.DotNetBar.Controls
             SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer, True)
         End Sub
 
+        ''' <summary>The position; a value past either end stays at that end, as DotNetBar's bar keeps it.</summary>
+        Public Shadows Property Value As Integer
+            Get
+                Return MyBase.Value
+            End Get
+            Set(v As Integer)
+                MyBase.Value = Math.Max(Minimum, Math.Min(Maximum, v))
+            End Set
+        End Property
+
         Public Property ProgressType As eProgressItemType
             Get
                 Return _progressType
