@@ -226,10 +226,63 @@ Public Class RecordDisplayTestsB
                                       End Function))
         Assert.Equal("<image>", Shown(Function(c, s) c.appimagesDisplay(s, A("ai"))))
     End Sub
-    <Fact>
-    Public Sub ViewerListsTheKindsAndRunsTheirTabs()
+    ''' <summary>The viewer on the patient and period, searched, as the host entry opens it.</summary>
+    Private Shared Function Viewer() As frmEMRViewer
         TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name) VALUES ('i9b1', '지원보기')")
         TestDb.Exec("REPLACE INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i9b1', 'EMR뷰어', '1', '1')")
+        Dim frm As New frmEMRViewer, user As New userRecord With {.ID = "i9b1"}
+        modCommon.authReadFromID(user, "EMR뷰어")
+        frm.CurrentUser = user
+        frm.ChartLoading(Chart, "", False, True, True, "20261201", "20261231")
+        frm.Show()
+        frm.SelectCheckEvent(Nothing)
+        frm.cmdSearch_Click(frm.cmdSearch, EventArgs.Empty)
+        Return frm
+    End Function
+
+    ''' <summary>The listed rows by Index/Code.</summary>
+    Private Shared Function Listed(frm As frmEMRViewer) As Dictionary(Of String, Integer)
+        Dim list = frm.sprEMRList.Sheets(0), col = list.Columns("C").Index
+        Return Enumerable.Range(0, list.RowCount).Where(Function(r) TypeOf list.Cells(r, col).Tag Is emrListRecord).
+            ToDictionary(Function(r) DirectCast(list.Cells(r, col).Tag, emrListRecord).Index & "/" & DirectCast(list.Cells(r, col).Tag, emrListRecord).Code, Function(r) r)
+    End Function
+
+    ''' <summary>Opens a listed row as its double click does (FormDisplay on sprList).</summary>
+    Private Shared Sub Display(frm As frmEMRViewer, row As Integer)
+        frm.GetType().GetMethod("FormDisplay", Flags).Invoke(frm, {frm.Controls.Find("sprList", True)(0), row, True})
+    End Sub
+
+    <Fact>
+    Public Sub SettingsPanelOptionsChangeTheSheet()
+        TestDb.Exec("DELETE FROM jinryo1.jr202612 WHERE jr_chart = @p0", Chart)
+        TestDb.Exec("DELETE FROM jinryo1.js202612 WHERE js_chart = @p0", Chart)
+        TestDb.Exec("REPLACE INTO hosp.doctor (doctor_code, doctor_saup, doctor_name, doctor_kwamok, doctor_ymd) VALUES ('i9bD', '1', '박의사', '01', '20000101')")
+        TestDb.Exec("INSERT INTO jinryo1.jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal) VALUES ('1', @p0, '20261203', '2', '1', 'i9bD')", Chart)
+        For Each sk In {"1|J00|급성비인두염|주", "2|R05|기침|부"}
+            Dim f = sk.Split("|"c)
+            TestDb.Exec("INSERT INTO jinryo1.js202612 (js_saup, js_chart, js_ymd, js_weibgu, js_yuhyung, js_jinchal, js_dup, js_skcode, js_etc4, js_etc1) VALUES ('1', @p0, '20261203', '2', '1', 'i9bD', @p1, @p2, @p3, @p4)", Chart, f(0), f(1), f(2), f(3))
+        Next
+        Using frm = Viewer()
+            Dim row = Listed(frm)("01/01"), spr = DirectCast(frm.Controls.Find("sprList", True)(0), FpSpread)
+            Dim check = Sub(name As String) DirectCast(frm.Controls.Find(name, True)(0), CheckBox).Checked = True
+            check("chk선택된항목만보기")
+            Display(frm, row)
+            Assert.Contains("급성비인두염", Texts(spr, spr.ActiveSheet))
+            Assert.Contains("기침", Texts(spr, spr.ActiveSheet))
+            check("chk주상병만출력")
+            Display(frm, row)
+            Assert.Contains("급성비인두염", Texts(spr, spr.ActiveSheet))
+            Assert.DoesNotContain("기침", Texts(spr, spr.ActiveSheet))
+            check("chk상병출력안함")
+            Display(frm, row)
+            Assert.DoesNotContain("급성비인두염", Texts(spr, spr.ActiveSheet))
+            Assert.Equal(1, spr.Sheets.Count)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewerListsTheKindsAndRunsTheirTabs()
         TestDb.Exec("DELETE FROM hosp.ns WHERE ns_chart = @p0", Chart)
         TestDb.Exec("INSERT INTO hosp.ns (ns_chart, ns_ymd, ns_time, ns_neyong1) VALUES (@p0, '20261222', '202612220900', '낙상주의')", Chart)
         Dim ws = modCommon.WSREC, toosuk = modCommon.BaseListR.투석실.투석오더사용여부
@@ -246,18 +299,8 @@ Public Class RecordDisplayTestsB
                                  End Sub
         watcher.Start()
         Try
-            Using frm As New frmEMRViewer
-                Dim user As New userRecord With {.ID = "i9b1"}
-                modCommon.authReadFromID(user, "EMR뷰어")
-                frm.CurrentUser = user
-                frm.ChartLoading(Chart, "", False, True, True, "20261201", "20261231")
-                frm.Show()
-                frm.SelectCheckEvent(Nothing)
-                frm.cmdSearch_Click(frm.cmdSearch, EventArgs.Empty)
-
-                Dim list = frm.sprEMRList.Sheets(0), col = list.Columns("C").Index
-                Dim rows = Enumerable.Range(0, list.RowCount).Where(Function(r) TypeOf list.Cells(r, col).Tag Is emrListRecord).
-                    ToDictionary(Function(r) DirectCast(list.Cells(r, col).Tag, emrListRecord).Index & "/" & DirectCast(list.Cells(r, col).Tag, emrListRecord).Code, Function(r) r)
+            Using frm = Viewer()
+                Dim rows = Listed(frm)
                 For Each k In {"02/50", "02/52", "03/10", "03/16", "03/17", "03/20", "03/30", "03/36", "03/40", "03/41", "03/46", "03/50", "03/60", "03/70", "03/79",
                                "03/80", "03/81", "03/90", "07/T950", "03/100", "03/101", "06/NN001", "05/0001", "90/01", "99/1"}
                     Assert.True(rows.ContainsKey(k), k & " not listed: " & String.Join(",", rows.Keys))
@@ -265,7 +308,7 @@ Public Class RecordDisplayTestsB
 
                 Dim tabs = DirectCast(frm.Controls.Find("tabList", True)(0), DevComponents.DotNetBar.TabStrip)
                 Dim spr = DirectCast(frm.Controls.Find("sprList", True)(0), FpSpread)
-                Dim open = Sub(k As String) frm.GetType().GetMethod("FormDisplay", Flags).Invoke(frm, {spr, rows(k), True})
+                Dim open = Sub(k As String) Display(frm, rows(k))
                 Dim raise = Sub(c As Control, m As String, e As EventArgs) GetType(Control).GetMethod(m, Flags).Invoke(c, {e})
                 For Each k In {"03/10", "03/90", "99/1", "02/01"}
                     open(k)
@@ -299,9 +342,9 @@ Public Class RecordDisplayTestsB
                 Assert.Equal(3, tabs.Tabs.Count)
                 ' "선택된 항목만 보기" closes the others first.
                 DirectCast(frm.Controls.Find("chk선택된항목만보기", True)(0), CheckBox).Checked = True
-                open("03/41")
+                open("06/NN001")
                 Assert.Equal(1, tabs.Tabs.Count)
-                Assert.Contains("경과좋음", Texts(spr, spr.ActiveSheet))
+                Assert.Contains("상담내용", Texts(spr, spr.ActiveSheet))
                 frm.Close()
             End Using
         Finally
