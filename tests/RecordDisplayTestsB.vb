@@ -1,6 +1,5 @@
 Imports System.Reflection
 Imports FarPoint.Win.Spread
-Imports FarPoint.Win.Spread.CellType
 Imports garviLin.modEMRStructure
 Imports pelnodexModCommon
 Imports pelnodexVarSetup.clsVarSetup
@@ -103,10 +102,10 @@ Public Class RecordDisplayTestsB
         Dim spr As New FpSpread
         spr.Sheets.Add(New SheetView With {.SheetName = "spr1", .RowCount = 0, .ColumnCount = 50})
         Assert.Equal(expect, display(New clsSprDisp(Chart, "20261231", "", False), spr))
-        Return Texts(spr, spr.ActiveSheet)
+        Return Texts(spr.ActiveSheet)
     End Function
 
-    Private Shared Function Texts(spr As Object, sv As SheetView) As String
+    Private Shared Function Texts(sv As SheetView) As String
         Dim list As New List(Of String)
         For r = 0 To sv.RowCount - 1
             For c = 0 To sv.ColumnCount - 1
@@ -120,7 +119,7 @@ Public Class RecordDisplayTestsB
     Public Sub JiwonRecordsShowTheDepartmentsOrders()
         ' 약국 01, 주사실 02, 검사실 03 (with its lab result) and 방사선 05 read ch, never the 한방 hch.
         For Each g In {"01", "02", "03", "05"}
-            Dim text = Shown(Function(c, s) c.jiwonFormDisplay(s, g, "20261201", "20261231", "1", "", ""))
+            Dim text = Shown(Function(c, s) c.jiwonFormDisplay(s, g, "20261201", "20261231", "1"))
             Assert.Contains(Chart & "|수진자명 :|지원환자", text)
             Assert.Contains("2026-12-05", text)
             Assert.Contains(If(g = "03", "혈당검사|123|70-110", "약gd" & g), text)
@@ -128,7 +127,7 @@ Public Class RecordDisplayTestsB
         Next
         ' 탕제실 01 and 한방검사실 03 read hch.
         For Each g In {"01", "03"}
-            Dim text = Shown(Function(c, s) c.hjiwonFormDisplay(s, g, "20261201", "20261231", "1", "", ""))
+            Dim text = Shown(Function(c, s) c.hjiwonFormDisplay(s, g, "20261201", "20261231", "1"))
             Assert.Contains("약hgd" & g, text)
             Assert.DoesNotContain("약gd", text)
         Next
@@ -267,15 +266,15 @@ Public Class RecordDisplayTestsB
             Dim check = Sub(name As String) DirectCast(frm.Controls.Find(name, True)(0), CheckBox).Checked = True
             check("chk선택된항목만보기")
             Display(frm, row)
-            Assert.Contains("급성비인두염", Texts(spr, spr.ActiveSheet))
-            Assert.Contains("기침", Texts(spr, spr.ActiveSheet))
+            Assert.Contains("급성비인두염", Texts(spr.ActiveSheet))
+            Assert.Contains("기침", Texts(spr.ActiveSheet))
             check("chk주상병만출력")
             Display(frm, row)
-            Assert.Contains("급성비인두염", Texts(spr, spr.ActiveSheet))
-            Assert.DoesNotContain("기침", Texts(spr, spr.ActiveSheet))
+            Assert.Contains("급성비인두염", Texts(spr.ActiveSheet))
+            Assert.DoesNotContain("기침", Texts(spr.ActiveSheet))
             check("chk상병출력안함")
             Display(frm, row)
-            Assert.DoesNotContain("급성비인두염", Texts(spr, spr.ActiveSheet))
+            Assert.DoesNotContain("급성비인두염", Texts(spr.ActiveSheet))
             Assert.Equal(1, spr.Sheets.Count)
             frm.Close()
         End Using
@@ -301,8 +300,9 @@ Public Class RecordDisplayTestsB
         Try
             Using frm = Viewer()
                 Dim rows = Listed(frm)
-                For Each k In {"02/50", "02/52", "03/10", "03/16", "03/17", "03/20", "03/30", "03/36", "03/40", "03/41", "03/46", "03/50", "03/60", "03/70", "03/79",
-                               "03/80", "03/81", "03/90", "07/T950", "03/100", "03/101", "06/NN001", "05/0001", "90/01", "99/1"}
+                Dim kinds = {"02/50", "02/52", "03/10", "03/16", "03/17", "03/20", "03/30", "03/36", "03/40", "03/41", "03/46", "03/50", "03/60", "03/70", "03/79",
+                             "03/80", "03/81", "03/90", "07/T950", "03/100", "03/101", "05/0001", "90/01", "99/1", "06/NN001"}
+                For Each k In kinds
                     Assert.True(rows.ContainsKey(k), k & " not listed: " & String.Join(",", rows.Keys))
                 Next
 
@@ -314,12 +314,12 @@ Public Class RecordDisplayTestsB
                     open(k)
                 Next
                 Assert.Equal(4, tabs.Tabs.Count)
-                Assert.Contains("낙상주의", Texts(spr, spr.ActiveSheet))
+                Assert.Contains("낙상주의", Texts(spr.ActiveSheet))
                 ' Switching tabs switches the sheet; the wheel moves along the strip.
                 tabs.SelectedTab = tabs.Tabs(0)
-                Assert.Contains("약gd01", Texts(spr, spr.ActiveSheet))
+                Assert.Contains("약gd01", Texts(spr.ActiveSheet))
                 tabs.SelectedTab = tabs.Tabs(1)
-                Assert.Contains("판독결과정상", Texts(spr, spr.ActiveSheet))
+                Assert.Contains("판독결과정상", Texts(spr.ActiveSheet))
                 raise(tabs, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 5, 5, -120))
                 Assert.Equal(2, tabs.SelectedTabIndex)
                 Assert.Equal("spr" & Mid(tabs.SelectedTab.Name, 4), spr.ActiveSheet.SheetName)
@@ -340,11 +340,13 @@ Public Class RecordDisplayTestsB
                 TestDb.Exec("DELETE FROM hosp.progressnote WHERE prog_chart = @p0", Chart)
                 open("03/100")
                 Assert.Equal(3, tabs.Tabs.Count)
-                ' "선택된 항목만 보기" closes the others first.
+                ' "선택된 항목만 보기" closes the others first; every listed kind opens in its tab.
                 DirectCast(frm.Controls.Find("chk선택된항목만보기", True)(0), CheckBox).Checked = True
-                open("06/NN001")
-                Assert.Equal(1, tabs.Tabs.Count)
-                Assert.Contains("상담내용", Texts(spr, spr.ActiveSheet))
+                For Each k In kinds.Except({"03/100"})
+                    open(k)
+                    Assert.True(tabs.Tabs.Count = 1 AndAlso spr.Sheets.Count = 1, k)
+                Next
+                Assert.Contains("상담내용", Texts(spr.ActiveSheet))
                 frm.Close()
             End Using
         Finally
