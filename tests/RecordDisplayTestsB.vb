@@ -4,10 +4,7 @@ Imports garviLin.modEMRStructure
 Imports pelnodexModCommon
 Imports pelnodexVarSetup.clsVarSetup
 
-''' <summary>
-''' Record kinds 26-51 (지원실, 검안실, 영양실, 수술, 정신치료, plug-in and image records) drawn through
-''' clsSprDisp as frmEMRViewer.FormDisplay_sub calls it, from rows made here, and the viewer's tabs.
-''' </summary>
+''' <summary>Record kinds 26-51 drawn through clsSprDisp as FormDisplay_sub calls it, and the viewer's tabs.</summary>
 Public Class RecordDisplayTestsB
     Private Const Chart As String = "00000950"
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
@@ -39,18 +36,20 @@ Public Class RecordDisplayTestsB
         Auto("breport", "SELECT bre_auto FROM hosp.breport WHERE bre_chart = @p0")
         TestDb.Exec("INSERT INTO hosp.besiklist (bl_chart, bl_saup, bl_ymd, bl_b_gubun, bl_b_name, bl_l_gubun, bl_l_name, bl_ymemo) VALUES (@p0, '01', '20261208', '0201', '죽식', '0501', '당뇨식', '영양메모')", Chart)
         TestDb.Exec("INSERT INTO hosp.progressnote (prog_chart, prog_saup, prog_ymd, prog_gubun, prog_weibgu, prog_progress) VALUES (@p0, '1', '20261209', 'O', '1', '수술경과내용')", Chart)
-        ' Plug-in records (clsDRG, clsEMRJiwon, the dialysis repository).
+        ' Plug-in records.
         TestDb.Exec("INSERT INTO hosp.drgreport (drr_chart, drr_saup, drr_startymd, drr_yuhyung) VALUES (@p0, '1', '20261210', 'D-950')", Chart)
         Auto("drg", "SELECT drr_auto FROM hosp.drgreport WHERE drr_chart = @p0")
         TestDb.Exec("INSERT INTO hosp.ltcdrglist (ldl_chart, ldl_saup, ldl_ymd, ldl_startymd, ldl_index, ldl_version, ldl_etc1) VALUES (@p0, '1', '20261211', '20261211', '1', '090', '폐렴소견')", Chart)
         Auto("ldl", "SELECT ldl_auto FROM hosp.ltcdrglist WHERE ldl_chart = @p0")
+        TestDb.Exec("INSERT INTO hosp.ltcdrglist (ldl_chart, ldl_startymd, ldl_index, ldl_version) VALUES (@p0, '20261211', '0', '080')", Chart)
+        Auto("ldl0", "SELECT ldl_auto FROM hosp.ltcdrglist WHERE ldl_chart = @p0")
         TestDb.Exec("INSERT INTO hosp.hch202612 (ch_gdauto, ch_saup, ch_chart, ch_ymd, ch_jrauto, ch_jyauto, ch_gubun, ch_myung) VALUES (@p1, '1', @p0, '20261213', 95001, 95002, '17', '첩약처방')", Chart, A("hgd01"))
         Auto("cheop", "SELECT ch_auto FROM hosp.hch202612 WHERE ch_chart = @p0")
         TestDb.Exec("INSERT INTO hosp.hcheopdata (cd_saup, cd_ymd, cd_jrauto, cd_jyauto, cd_myung) VALUES ('1', '20261213', 95001, 95002, @p0)", Chart)
         TestDb.Exec("INSERT INTO cs2002.gd20 (gd_chart, gd_saup, gd_ymd, gd_weibgu) VALUES (@p0, '1', '20261221', '1')", Chart)
         Auto("gd20", "SELECT gd_auto FROM cs2002.gd20 WHERE gd_chart = @p0")
         TestDb.Exec("INSERT INTO cs2002.toorecord (tr_gdauto, tr_chart, tr_ymd, tr_data) VALUES (@p0, @p1, '20261221', '{""Kt/V"":""1.45""}')", A("gd20"), Chart)
-        ' Forms: a configured common form (makefixform + fixedform), 검안실 input, 수술, 정신치료.
+        ' Forms.
         TestDb.Exec("INSERT INTO hosp.makefixform (mff_code, mff_name, mff_typecode, mff_cell, mff_celltype, mff_smlname, mff_num) VALUES ('T950', '기타서식', 'O', 3, 'txt', '항목하나', 1)")
         TestDb.Exec("INSERT INTO hosp.bsh (bsh_chart, bsh_ibymd, bsh_ymd, bsh_bscode, bsh_status) VALUES (@p0, '20261201', '20261201', '0010503', '1')", Chart)
         TestDb.Exec("INSERT INTO hosp.fixedform (ff_chart, ff_gubun, ff_ymd, ff_ibymd, ff_sebugubun, ff_inuser, ff_field1, ff_insign) VALUES (@p0, 'T950', '20261212', '20261201', 'O', '입력자박', '필드값', @p1)", Chart, Png())
@@ -97,7 +96,7 @@ Public Class RecordDisplayTestsB
             .ciList = New List(Of ChartInfo) From {New ChartInfo With {.Auto = auto, .Saup = saup, .Chart = Chart, .Ymd = ymd, .Weibgu = "1", .Seq = 1}}}
     End Function
 
-    ''' <summary>Runs one display as FormDisplay_sub does (a fresh 50-column active sheet) and returns its texts.</summary>
+    ''' <summary>One display on a fresh 50-column sheet, as FormDisplay_sub gives it; the sheet's texts.</summary>
     Private Shared Function Shown(display As Func(Of clsSprDisp, FpSpread, Boolean), Optional expect As Boolean = True) As String
         Dim spr As New FpSpread
         spr.Sheets.Add(New SheetView With {.SheetName = "spr1", .RowCount = 0, .ColumnCount = 50})
@@ -115,6 +114,7 @@ Public Class RecordDisplayTestsB
         Next
         Return String.Join("|", list)
     End Function
+
     <Fact>
     Public Sub JiwonRecordsShowTheDepartmentsOrders()
         ' 약국 01, 주사실 02, 검사실 03 (with its lab result) and 방사선 05 read ch, never the 한방 hch.
@@ -139,12 +139,10 @@ Public Class RecordDisplayTestsB
     <Fact>
     Public Sub PhysicalTherapyShowsItsOrdersAndProgress()
         Dim text = Shown(Function(c, s) c.physicaltherapyFormDisplay(s, "20261201", "20261231", "1", "", False, ""))
-        Assert.Contains("참고gd04", text)
-        Assert.Contains("약gd04", text)
+        Assert.Contains("2026-12-05|입원|*참고*|참고gd04|처  리|약gd04", text)
         Assert.DoesNotContain("hgd02", text)
         text = Shown(Function(c, s) c.physicaltherapyFormDisplay(s, "20261201", "20261231", "1", "", True, ""))
-        Assert.Contains("참고hgd02", text)
-        Assert.Contains("약hgd02", text)
+        Assert.Contains("참고hgd02|처  리|약hgd02", text)
         Assert.DoesNotContain("gd04", text)
         Assert.Contains("2026-12-06|경과좋음", Shown(Function(c, s) c.ptProgressFormDisplay(s, "20261201", "20261231", "1")))
         Shown(Function(c, s) c.physicaltherapyFormDisplay(s, "20261206", "20261231", "1", "", False, ""), False)
@@ -154,16 +152,11 @@ Public Class RecordDisplayTestsB
     <Fact>
     Public Sub ListedRecordsShowTheirRows()
         Dim text = Shown(Function(c, s) c.breportFormDisplay(s, Rec("03", "90", A("breport"), "20261207")))
-        Assert.Contains("2026-12-07", text)
-        Assert.Contains("CHEST PA", text)
-        Assert.Contains("판독결과정상|판독의이", text)
+        Assert.Contains("2026-12-07|입원|||CHEST PA||판독결과정상|판독의이", text)
         text = Shown(Function(c, s) c.BesikListFormDisplay(s, Rec("03", "80", 0, "20261208", "01")))
-        Assert.Contains("2026-12-08", text)
-        Assert.Contains("죽식", text)
-        Assert.Contains("당뇨식", text)
+        Assert.Contains("2026-12-08|False||죽식||||False||당뇨식", text)
         text = Shown(Function(c, s) c.FoodMMngFormDisplay(s, Rec("03", "81", 0, "20261208", "01")))
-        Assert.Contains("2026년 12월 08일", text)
-        Assert.Contains("영양메모", text)
+        Assert.Contains("2026년 12월 08일|False|죽식|False|당뇨식|False||False||False|영양메모", text)
         Assert.Contains("수술경과내용", Shown(Function(c, s) c.ProgressDisplay(s, "O", "20261201", "20261231", "1")))
         text = Shown(Function(c, s) c.psyFormDisplay(s, Rec("06", "NN001", A("psy"), "20261217")))
         Assert.Contains("2026-12-17|개인치료|상담내용", text)
@@ -189,11 +182,13 @@ Public Class RecordDisplayTestsB
         Dim text = Shown(Function(c, s) c.ldlFormDisplay(s, "090", A("ldl"), 1))
         Assert.StartsWith("폐렴점검표", text)
         Assert.Contains("폐렴소견", text)
+        ' Before version 090 the 환자평가표 is drawn here, not by the plug-in.
+        Assert.Contains("환 자 평 가 표|" & Chart, Shown(Function(c, s) c.ldlFormDisplay(s, "080", A("ldl0"), 0)))
         Assert.Contains("첩약처방", Shown(Function(c, s) c.CheopFormDisplay(s, "20261213", A("cheop"))))
         Dim too = Rec("03", "60", A("gd20"), "20261221")
         too.ciSeq = too.ciList(0)
         text = Shown(Function(c, s) c.ToosukGumsaDisplay(s, too, Nothing))
-        Assert.Contains("2026-12-21", text)
+        Assert.Contains("2026-12-21|차트번호|" & Chart, text)
         Assert.Contains("Kt/V|1.45", text)
     End Sub
 
@@ -205,9 +200,7 @@ Public Class RecordDisplayTestsB
         Assert.Contains("작성자 이름|입력자박|작성자 서명|<image>", text)
         Assert.Contains("503호", text)
         text = Shown(Function(c, s) c.InputDisplay("S", s, "20261201", "20261231"))
-        Assert.Contains("i9b시력|i9b안압", text)
-        Assert.Contains("2026-12-14", text)
-        Assert.Contains("0.8|15", text)
+        Assert.Contains("i9b시력|i9b안압|2026-12-14|||||0.8|15", text)
         Shown(Function(c, s) c.cfAddFormDisplay(s, "T950", "20261213", "20261231", Chart), False)
     End Sub
 
