@@ -26,28 +26,28 @@ Public Class RecordDisplayTestsB
         ' 지원실: one order header and one order line per department; 한방 ones in hgd/hch.
         For Each g In {"gd01", "gd02", "gd03", "gd04", "gd05", "hgd01", "hgd02", "hgd03"}
             TestDb.Exec("INSERT INTO hosp." & g & " (gd_chart, gd_saup, gd_ymd, gd_weibgu, gd_chamgo) VALUES (@p0, '1', '20261205', '1', @p1)", Chart, "참고" & g)
-            Dim gd = Auto(g, "SELECT gd_auto FROM hosp." & g & " WHERE gd_chart = @p0")
+            Dim gd = Auto(g)
             TestDb.Exec("INSERT INTO " & If(g(0) = "h"c, "hosp.hch202612", "hosp.ch202612") & " (ch_gdauto, ch_saup, ch_chart, ch_ymd, ch_weibgu, ch_gubun, ch_chk, ch_yscode, ch_myung, ch_ilto, ch_haesu, ch_chongto) " &
                         "VALUES (@p1, '1', @p0, '20261205', '1', @p2, '1', 'YS', @p3, 1, 2, 3)", Chart, gd, g.Substring(g.Length - 2), "약" & g)
         Next
         TestDb.Exec("INSERT INTO hosp.la202612 (la_chart, la_gdauto, la_chauto, la_key, la_subcode, la_submyung, la_values, la_jungsang) SELECT @p0, ch_gdauto, ch_auto, CONCAT('XXXXX', @p0, 'XXXXXXX20261205'), 'LSUB', '혈당검사', '123', '70-110' FROM hosp.ch202612 WHERE ch_chart = @p0 AND ch_gubun = '03'", Chart)
         TestDb.Exec("INSERT INTO hosp.ptprogress (pp_chart, pp_ymd, pp_weibgu, pp_progress) VALUES (@p0, '20261206', '1', '경과좋음')", Chart)
         TestDb.Exec("INSERT INTO hosp.breport (bre_chart, bre_ymd, bre_weibgu, bre_saup, bre_result, bre_docname, bre_myung) VALUES (@p0, '20261207', '1', '1', '판독결과정상', '판독의이', 'CHEST PA')", Chart)
-        Auto("breport", "SELECT bre_auto FROM hosp.breport WHERE bre_chart = @p0")
+        Auto("breport")
         TestDb.Exec("INSERT INTO hosp.besiklist (bl_chart, bl_saup, bl_ymd, bl_b_gubun, bl_b_name, bl_l_gubun, bl_l_name, bl_ymemo) VALUES (@p0, '01', '20261208', '0201', '죽식', '0501', '당뇨식', '영양메모')", Chart)
         TestDb.Exec("INSERT INTO hosp.progressnote (prog_chart, prog_saup, prog_ymd, prog_gubun, prog_weibgu, prog_progress) VALUES (@p0, '1', '20261209', 'O', '1', '수술경과내용')", Chart)
         ' Plug-in records.
         TestDb.Exec("INSERT INTO hosp.drgreport (drr_chart, drr_saup, drr_startymd, drr_yuhyung) VALUES (@p0, '1', '20261210', 'D-950')", Chart)
-        Auto("drg", "SELECT drr_auto FROM hosp.drgreport WHERE drr_chart = @p0")
+        Auto("drg")
         TestDb.Exec("INSERT INTO hosp.ltcdrglist (ldl_chart, ldl_saup, ldl_ymd, ldl_startymd, ldl_index, ldl_version, ldl_etc1) VALUES (@p0, '1', '20261211', '20261211', '1', '090', '폐렴소견')", Chart)
-        Auto("ldl", "SELECT ldl_auto FROM hosp.ltcdrglist WHERE ldl_chart = @p0")
+        Auto("ldl")
         TestDb.Exec("INSERT INTO hosp.ltcdrglist (ldl_chart, ldl_startymd, ldl_index, ldl_version) VALUES (@p0, '20261211', '0', '080')", Chart)
-        Auto("ldl0", "SELECT ldl_auto FROM hosp.ltcdrglist WHERE ldl_chart = @p0")
+        Auto("ldl0")
         TestDb.Exec("INSERT INTO hosp.hch202612 (ch_gdauto, ch_saup, ch_chart, ch_ymd, ch_jrauto, ch_jyauto, ch_gubun, ch_myung) VALUES (@p1, '1', @p0, '20261213', 95001, 95002, '17', '첩약처방')", Chart, A("hgd01"))
-        Auto("cheop", "SELECT ch_auto FROM hosp.hch202612 WHERE ch_chart = @p0")
+        Auto("cheop")
         TestDb.Exec("INSERT INTO hosp.hcheopdata (cd_saup, cd_ymd, cd_jrauto, cd_jyauto, cd_myung) VALUES ('1', '20261213', 95001, 95002, @p0)", Chart)
         TestDb.Exec("INSERT INTO cs2002.gd20 (gd_chart, gd_saup, gd_ymd, gd_weibgu) VALUES (@p0, '1', '20261221', '1')", Chart)
-        Auto("gd20", "SELECT gd_auto FROM cs2002.gd20 WHERE gd_chart = @p0")
+        Auto("gd20")
         TestDb.Exec("INSERT INTO cs2002.toorecord (tr_gdauto, tr_chart, tr_ymd, tr_data) VALUES (@p0, @p1, '20261221', '{""Kt/V"":""1.45""}')", A("gd20"), Chart)
         ' Forms.
         TestDb.Exec("INSERT INTO hosp.makefixform (mff_code, mff_name, mff_typecode, mff_cell, mff_celltype, mff_smlname, mff_num) VALUES ('T950', '기타서식', 'O', 3, 'txt', '항목하나', 1)")
@@ -56,31 +56,31 @@ Public Class RecordDisplayTestsB
         TestDb.Exec("INSERT INTO hosp.input (in_gubun, in_header, in_var0, in_var1) VALUES ('S', '1', 'i9b시력', 'i9b안압')")
         TestDb.Exec("INSERT INTO hosp.input (in_chart, in_gubun, in_header, in_ymd, in_var0, in_var1) VALUES (@p0, 'S', '0', '20261214', '0.8', '15')", Chart)
         TestDb.Exec("INSERT INTO hosp.operation (op_chart, op_saup, op_symd, op_weibgu) VALUES (@p0, '1', '20261216', '1')", Chart)
-        Auto("op", "SELECT op_auto FROM hosp.operation WHERE op_chart = @p0")
+        Auto("op")
         TestDb.Exec("INSERT INTO hosp.operationsub (os_opauto, os_opname) VALUES (@p0, '충수절제술')", A("op"))
-        A("os") = CInt(TestDb.Rows("SELECT os_auto FROM hosp.operationsub WHERE os_opauto = @p0", A("op")).Rows(0)(0))
+        Auto("os")
         TestDb.Exec("INSERT INTO hosp.psysingletherapy (ps_chart, ps_saup, ps_gubun, ps_weibgu, ps_ymd, ps_content, ps_program) VALUES (@p0, '1', 'NN001', '1', '20261217', '상담내용', '개인치료')", Chart)
-        Auto("psy", "SELECT ps_auto FROM hosp.psysingletherapy WHERE ps_chart = @p0")
+        Auto("psy")
         ' Image records.
         TestDb.Exec("INSERT INTO hosp.eyeop (eo_chart, eo_ymd, eo_image) VALUES (@p0, '20261215', @p1)", Chart, Png())
-        Auto("eyeop", "SELECT eo_auto FROM hosp.eyeop WHERE eo_chart = @p0")
+        Auto("eyeop")
         TestDb.Exec("INSERT INTO emr.emrchartforms (ecf_chart, ecf_saup, ecf_mrfcode, ecf_ymd, ecf_weibgu) VALUES (@p0, '1', '0001', '20261218', '1')", Chart)
-        Auto("ecf", "SELECT ecf_auto FROM emr.emrchartforms WHERE ecf_chart = @p0")
+        Auto("ecf")
         TestDb.Exec("INSERT INTO emr.EMRF0001 (emrf_ecfauto, emrf_dup, emrf_image) VALUES (@p0, 1, @p1)", A("ecf"), Png())
         TestDb.Exec("INSERT INTO emr.tablet_patient (tp_chart, tp_kind, tp_ymd) VALUES (@p0, '1', '20261219')", Chart)
-        Auto("tp", "SELECT tp_auto FROM emr.tablet_patient WHERE tp_chart = @p0")
+        Auto("tp")
         TestDb.Exec("INSERT INTO emr.tablet_image (ti_tpauto, ti_dup, ti_image) VALUES (@p0, 1, @p1)", A("tp"), Png())
-        A("ti") = CInt(TestDb.Rows("SELECT ti_auto FROM emr.tablet_image WHERE ti_tpauto = @p0", A("tp")).Rows(0)(0))
+        Auto("ti")
         Dim gz As New IO.MemoryStream
         Using z As New IO.Compression.GZipStream(gz, IO.Compression.CompressionMode.Compress)
             z.Write(Png(), 0, Png().Length)
         End Using
         TestDb.Exec("INSERT INTO emr.appimages (ai_chart, ai_saup, ai_ymd, ai_num, ai_image) VALUES (@p0, '1', '20261220', '1', @p1)", Chart, gz.ToArray())
-        Auto("ai", "SELECT ai_auto FROM emr.appimages WHERE ai_chart = @p0")
+        Auto("ai")
     End Sub
 
-    Private Function Auto(key As String, sql As String) As Integer
-        A(key) = CInt(TestDb.Rows(sql & " ORDER BY 1 DESC LIMIT 1", Chart).Rows(0)(0))
+    Private Function Auto(key As String) As Integer
+        A(key) = CInt(TestDb.Rows("SELECT LAST_INSERT_ID()").Rows(0)(0))
         Return A(key)
     End Function
 
@@ -210,6 +210,18 @@ Public Class RecordDisplayTestsB
         Dim emrf = Rec("05", "0001", A("ecf"), "20261218")
         emrf.mrfKind = "SCAN"
         Assert.Equal("<image>", Shown(Function(c, s) c.EMRFormFormDisplay(s, emrf)))
+        ' A written EMR서식 (no scan) shows its saved sheet.
+        Dim file = IO.Path.GetTempFileName(), form As New FpSpread
+        form.Sheets.Add(New SheetView With {.RowCount = 1, .ColumnCount = 1})
+        form.Sheets(0).Cells(0, 0).Value = "서식내용"
+        form.Save(file, False)
+        TestDb.Exec("UPDATE emr.EMRF0001 SET emrf_image = NULL, emrf_file = @p1 WHERE emrf_ecfauto = @p0", A("ecf"), IO.File.ReadAllBytes(file))
+        Dim basePath = modCommon.BasePath
+        modCommon.BasePath = IO.Path.GetTempPath()
+        IO.Directory.CreateDirectory(modCommon.BasePath & "\temp")
+        emrf.mrfKind = ""
+        Assert.Equal("서식내용", Shown(Function(c, s) c.EMRFormFormDisplay(s, emrf)))
+        modCommon.BasePath = basePath
         Dim tablet = Rec("90", "01", A("tp"), "20261219")
         tablet.Autos = {CLng(A("ti"))}
         Assert.Equal("<image>", Shown(Function(c, s)
@@ -277,9 +289,12 @@ Public Class RecordDisplayTestsB
     Public Sub ViewerListsTheKindsAndRunsTheirTabs()
         TestDb.Exec("DELETE FROM hosp.ns WHERE ns_chart = @p0", Chart)
         TestDb.Exec("INSERT INTO hosp.ns (ns_chart, ns_ymd, ns_time, ns_neyong1) VALUES (@p0, '20261222', '202612220900', '낙상주의')", Chart)
-        Dim ws = modCommon.WSREC, toosuk = modCommon.BaseListR.투석실.투석오더사용여부
-        modCommon.WSREC.YakukYn = True : modCommon.WSREC.JusasilYn = True : modCommon.WSREC.GumsasilYn = True : modCommon.WSREC.IhakYn = True
-        modCommon.WSREC.XrayYn = True : modCommon.WSREC.Setup104 = "Y" : modCommon.WSREC.Setup191 = "3" : modCommon.WSREC.Setup153 = "Y" : modCommon.WSREC.JuyoKwamok = "1"
+        Dim ws = modCommon.WSREC, bl = modCommon.BaseListR
+        With modCommon.WSREC
+            .YakukYn = True : .JusasilYn = True : .GumsasilYn = True : .IhakYn = True : .XrayYn = True
+            .Setup104 = "Y" : .Setup191 = "3" : .Setup153 = "Y" : .JuyoKwamok = "1"
+        End With
+        modCommon.BaseListR = New BaseListRecord
         modCommon.BaseListR.투석실.투석오더사용여부 = True
         modCommon.BaseListR.공통서식사용여부.cfAddForm.Add("T950") : modCommon.BaseListR.공통서식사용여부.cfAddUse.Add("1")
         Dim seen As New List(Of String)
@@ -296,7 +311,7 @@ Public Class RecordDisplayTestsB
                 Dim kinds = {"02/50", "02/52", "03/10", "03/16", "03/17", "03/20", "03/30", "03/36", "03/40", "03/41", "03/46", "03/50", "03/60", "03/70", "03/79",
                              "03/80", "03/81", "03/90", "07/T950", "03/100", "03/101", "05/0001", "90/01", "99/1", "06/NN001"}
                 For Each k In kinds
-                    Assert.True(rows.ContainsKey(k), k & " not listed: " & String.Join(",", rows.Keys))
+                    Assert.True(rows.ContainsKey(k), k)
                 Next
 
                 Dim tabs = DirectCast(frm.Controls.Find("tabList", True)(0), DevComponents.DotNetBar.TabStrip)
@@ -344,9 +359,7 @@ Public Class RecordDisplayTestsB
             End Using
         Finally
             watcher.Dispose()
-            modCommon.WSREC = ws
-            modCommon.BaseListR.투석실.투석오더사용여부 = toosuk
-            modCommon.BaseListR.공통서식사용여부.cfAddForm.Remove("T950") : modCommon.BaseListR.공통서식사용여부.cfAddUse.RemoveAt(modCommon.BaseListR.공통서식사용여부.cfAddUse.Count - 1)
+            modCommon.WSREC = ws : modCommon.BaseListR = bl
         End Try
     End Sub
 End Class
