@@ -66,7 +66,7 @@ Partial Public Class clsSprDisp
             SqlStr &= vbLf & " AND ps_ymd = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(cI.Ymd) & "' "
             SqlStr &= vbLf & " AND ps_cancel <> '1' "
 
-            Dim Dt As DataTable = My_SELECT(DbConnection, SqlStr)
+            Dim Dt As DataTable = My_SELECT(DbConnection, SqlStr, WSREC.DBDir)
             ' A session with no matching, uncancelled row is skipped rather than failing the
             ' display.
             If Dt.Rows.Count = 0 Then
@@ -171,7 +171,7 @@ Partial Public Class clsSprDisp
         SqlStr = " SELECT pg_docsign FROM psygrouptherapy "
         SqlStr &= vbLf & vbLf & " WHERE pg_auto = " & pgAuto & " "
 
-        Dim Dt As DataTable = My_SELECT(DbConnection, SqlStr)
+        Dim Dt As DataTable = My_SELECT(DbConnection, SqlStr, WSREC.DBDir)
         If Dt.Rows.Count > 0 Then
             ' Only the first matching group row is used. With no row, Nothing is returned.
             psyGroupSignSeek = Blob_To_Str(Dt.Rows(0)!pg_docsign)
