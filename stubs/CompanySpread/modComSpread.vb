@@ -214,25 +214,27 @@ Namespace pelnodexModComSpread
             Next
         End Sub
 
-        ''' <summary>Writes the active sheet to a file the user picks: .xlsx through ClosedXML when that assembly loads, else .csv.
-        ''' withHeader adds the column-header labels as the first row.</summary>
+        ''' <summary>Writes the active sheet to an .xlsx file the user picks, through ClosedXML. withHeader adds the
+        ''' column-header labels as the first row.</summary>
         Public Sub SaveExcel(title As String, spr As FpSpread, withHeader As Boolean)
-            Dim sheet = spr.ActiveSheet
-            Dim table = SheetTable(sheet, withHeader)
-            Dim xl As Reflection.Assembly = Nothing
-            Try
-                xl = Reflection.Assembly.Load("ClosedXML")
-            Catch ex As IO.IOException
-            End Try
+            Dim table = SheetTable(spr.ActiveSheet, withHeader)
             Using dlg As New SaveFileDialog With {
-                .Title = title, .FileName = $"{title}_{Date.Now:yyyyMMdd}",
-                .Filter = If(xl IsNot Nothing, "Excel 통합 문서 (*.xlsx)|*.xlsx|", "") & "CSV (쉼표로 분리) (*.csv)|*.csv"}
+                .Title = title, .FileName = $"{title}_{Date.Now:yyyyMMdd}", .Filter = "Excel 통합 문서 (*.xlsx)|*.xlsx"}
                 If dlg.ShowDialog(spr.FindForm()) <> DialogResult.OK Then Exit Sub
-                If xl IsNot Nothing AndAlso LCase(IO.Path.GetExtension(dlg.FileName)) = ".xlsx" Then
-                    WriteXlsx(xl, dlg.FileName, title, table)
-                Else
-                    WriteCsv(dlg.FileName, table)
-                End If
+                Using wb As New ClosedXML.Excel.XLWorkbook
+                    Dim ws = wb.Worksheets.Add(If(title = "", "Sheet1", Left(title, 31)))
+                    For r = 0 To table.Count - 1
+                        For c = 0 To table(r).Length - 1
+                            Dim v = table(r)(c)
+                            If v Is Nothing Then Continue For
+                            Dim cell = ws.Cell(r + 1, c + 1)
+                            If TypeOf v Is String Then cell.Style.NumberFormat.Format = "@"
+                            cell.Value = If(TypeOf v Is Boolean OrElse TypeOf v Is Date OrElse IsNumeric(v) AndAlso Not TypeOf v Is String, v, CStr(v))
+                        Next
+                    Next
+                    ws.Columns().AdjustToContents()
+                    wb.SaveAs(dlg.FileName)
+                End Using
             End Using
         End Sub
 
@@ -255,30 +257,6 @@ Namespace pelnodexModComSpread
             Next
             Return table
         End Function
-
-        Private Sub WriteXlsx(xl As Reflection.Assembly, fileName As String, sheetName As String, table As List(Of Object()))
-            Dim wb As Object = Activator.CreateInstance(xl.GetType("ClosedXML.Excel.XLWorkbook"))
-            Dim ws As Object = wb.Worksheets.Add(If(sheetName = "", "Sheet1", Left(sheetName, 31)))
-            For r = 0 To table.Count - 1
-                For c = 0 To table(r).Length - 1
-                    Dim v = table(r)(c)
-                    If v Is Nothing Then Continue For
-                    Dim cell As Object = ws.Cell(r + 1, c + 1)
-                    If TypeOf v Is String Then cell.Style.NumberFormat.Format = "@"
-                    cell.Value = If(TypeOf v Is Boolean OrElse TypeOf v Is Date OrElse IsNumeric(v) AndAlso Not TypeOf v Is String, v, CStr(v))
-                Next
-            Next
-            ws.Columns().AdjustToContents()
-            wb.SaveAs(fileName)
-        End Sub
-
-        Private Sub WriteCsv(fileName As String, table As List(Of Object()))
-            Dim sb As New Text.StringBuilder
-            For Each line In table
-                sb.AppendLine(String.Join(",", line.Select(Function(v) """" & Replace(If(v Is Nothing, "", CStr(v)), """", """""") & """")))
-            Next
-            IO.File.WriteAllText(fileName, sb.ToString(), New Text.UTF8Encoding(True))
-        End Sub
 
     End Module
 
