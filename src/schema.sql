@@ -2315,61 +2315,13 @@ CREATE TABLE IF NOT EXISTS `jinryo1`.`jy202612` (
 -- =====================================================================================
 
 -- visits per month; frmEMRViewer.4 jinryoListInsert, frmEMRViewer.5 _Wol, clsSprDisp.3 GetJinR, frm진료환자리스트 (frm_______.vb)
-CREATE TABLE IF NOT EXISTS `mis1`.`jr202612` (
-  `jr_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `jr_birthday` VARCHAR(8) NOT NULL DEFAULT '',
-  `jr_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `jr_chojae` VARCHAR(255) NOT NULL DEFAULT '',
-  `jr_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `jr_docsign` LONGBLOB NULL,
-  `jr_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `jr_jungno` VARCHAR(50) NOT NULL DEFAULT '',
-  `jr_kwamok` VARCHAR(50) NOT NULL DEFAULT '',
-  `jr_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `jr_sex` VARCHAR(10) NOT NULL DEFAULT '',
-  `jr_suname` VARCHAR(255) NOT NULL DEFAULT '',
-  `jr_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
-  `jr_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `jr_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`jr_auto`),
-  KEY `ix_jr_chart` (`jr_chart`),
-  KEY `ix_jr_ymd` (`jr_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `mis1`.`jr202612` LIKE `jinryo1`.`jr202612`;
 
 -- diagnoses per month; ____.vb jsRead (초진차트)
-CREATE TABLE IF NOT EXISTS `mis1`.`js202612` (
-  `js_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `js_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `js_dup` INT NOT NULL DEFAULT 0,
-  `js_etc1` VARCHAR(255) NOT NULL DEFAULT '',
-  `js_etc4` VARCHAR(255) NOT NULL DEFAULT '',
-  `js_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `js_kwamok` VARCHAR(50) NOT NULL DEFAULT '',
-  `js_part` VARCHAR(255) NOT NULL DEFAULT '',
-  `js_sanghae` VARCHAR(255) NOT NULL DEFAULT '',
-  `js_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `js_skcode` VARCHAR(255) NOT NULL DEFAULT '',
-  `js_specialcode` VARCHAR(255) NOT NULL DEFAULT '',
-  `js_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
-  `js_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `js_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`js_auto`),
-  KEY `ix_js_chart` (`js_chart`),
-  KEY `ix_js_ymd` (`js_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `mis1`.`js202612` LIKE `jinryo1`.`js202612`;
 
 -- prescriptions per month; clsSprDisp.18 jiwonMiProcessCheck, modEMRManagement jyNameSeek
-CREATE TABLE IF NOT EXISTS `mis1`.`jy202612` (
-  `jy_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `jy_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `jy_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `jy_gschk` VARCHAR(255) NOT NULL DEFAULT '',
-  `jy_myung` VARCHAR(255) NOT NULL DEFAULT '',
-  `jy_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  PRIMARY KEY (`jy_auto`),
-  KEY `ix_jy_chart` (`jy_chart`),
-  KEY `ix_jy_ymd` (`jy_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `mis1`.`jy202612` LIKE `jinryo1`.`jy202612`;
 
 -- =====================================================================================
 -- cs2002 (dialysis, literal "cs2002")
