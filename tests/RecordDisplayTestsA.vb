@@ -247,6 +247,8 @@ Public Class RecordDisplayTestsA
         Ins("INSERT INTO hosp.nsiosheet (io_chart, io_ymd, io_in_fluidname) VALUES (@p0, @p1, '수액N')")
         Ins("INSERT INTO hosp.fixedform (ff_chart, ff_ymd, ff_gubun, ff_weibgu) VALUES (@p0, @p1, 'G1', '1')")
         Ins("INSERT INTO hosp.restraint (rr_chart, rr_ymd) VALUES (@p0, @p1)")
+        Ins("INSERT INTO hosp.fixedform (ff_chart, ff_ymd, ff_gubun, ff_weibgu) VALUES (@p0, @p1, 'D2', '1')")
+        TestDb.Exec("DELETE FROM hosp.baselist WHERE bl_gubun = 'cf' AND bl_code = 'I9AD2'")
         Using answer As New DialogAnswer(DialogResult.OK)
             Call New clsEMRManagement().EMRViewer(Nothing, New userRecord With {.ID = "i9a"}, Chart, "", Nothing, "20261201", "20261231", "0")
         End Using
@@ -256,12 +258,19 @@ Public Class RecordDisplayTestsA
             Dim rows = Enumerable.Range(0, list.RowCount).Where(Function(r) TypeOf list.Cells(r, col).Tag Is emrListRecord).ToList()
             Dim codes = rows.Select(Function(r) DirectCast(list.Cells(r, col).Tag, emrListRecord)).Select(Function(e) e.Index & "/" & e.Code).ToArray()
             Assert.Equal(New String() {"01/00", "02/06", "02/RR", "07/70"}, codes)
+            ' MMSE2 is listed only while baselist has its cf/D2 row.
+            TestDb.Exec("INSERT INTO hosp.baselist (bl_gubun, bl_code, bl_myung) VALUES ('cf', 'I9AD2', 'D2')")
+            viewer.cmdSearch.PerformClick()
+            Assert.Contains("07/401", Enumerable.Range(0, list.RowCount).Where(Function(r) TypeOf list.Cells(r, col).Tag Is emrListRecord).
+                            Select(Function(r) DirectCast(list.Cells(r, col).Tag, emrListRecord)).Select(Function(e) e.Index & "/" & e.Code))
+            viewer.cmdSearch.PerformClick()
             ' The list's own double-click handler opens the I/O sheet row in a tab.
             Const Flags = BindingFlags.NonPublic Or BindingFlags.Instance
             viewer.GetType().GetMethod("sprEMRList_CellDoubleClick", Flags).Invoke(viewer, {viewer.sprEMRList, CellClickArgs(rows(1))})
             Dim sprList = DirectCast(viewer.GetType().GetProperty("sprList", Flags).GetValue(viewer), FpSpread)
             Assert.Contains("수액N", Texts(sprList.ActiveSheet))
         Finally
+            TestDb.Exec("DELETE FROM hosp.baselist WHERE bl_gubun = 'cf' AND bl_code = 'I9AD2'")
             viewer.Close()
         End Try
     End Sub
