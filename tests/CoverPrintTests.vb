@@ -106,16 +106,6 @@ Public Class CoverPrintTests
         Return DirectCast(frm.GetType().GetField("_" & name, Flags).GetValue(frm), T)
     End Function
 
-    Private Shared Function PdfText(file As String) As String
-        Dim info As New ProcessStartInfo("pdftotext", $"-enc UTF-8 ""{file}"" -") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
-        Using p = Process.Start(info)
-            Dim output = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output
-        End Using
-    End Function
-
     ''' <summary>Types the text into the InputBox that opens while it lives and presses its OK.</summary>
     Private NotInheritable Class InputAnswer
         Implements IDisposable

@@ -72,14 +72,4 @@ Public Class DocumentPrintTests
         End Using
         Directory.Delete(folder, True)
     End Sub
-
-    Private Shared Function PdfText(file As String) As String
-        Dim info As New ProcessStartInfo("pdftotext", $"-enc UTF-8 ""{file}"" -") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
-        Using p = Process.Start(info)
-            Dim output = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output
-        End Using
-    End Function
 End Class

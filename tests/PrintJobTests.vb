@@ -169,14 +169,4 @@ Public Class PrintJobTests
     Private Shared Function NewPdfs(folder As String, since As Date) As String()
         Return Directory.GetFiles(folder, "*.pdf").Where(Function(f) File.GetLastWriteTime(f) >= since).ToArray()
     End Function
-
-    Private Shared Function PdfText(file As String) As String
-        Dim info As New ProcessStartInfo("pdftotext", $"-enc UTF-8 ""{file}"" -") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
-        Using p = Process.Start(info)
-            Dim output = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output
-        End Using
-    End Function
 End Class

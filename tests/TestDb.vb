@@ -58,3 +58,16 @@ Friend NotInheritable Class DialogAnswer
         _timer.Dispose()
     End Sub
 End Class
+
+''' <summary>The text of a PDF file, as pdftotext (poppler-utils) reads it.</summary>
+Friend Module TestPdf
+    Friend Function PdfText(file As String) As String
+        Dim info As New ProcessStartInfo("pdftotext", $"-enc UTF-8 ""{file}"" -") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8}
+        Using p = Process.Start(info)
+            Dim output = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return output
+        End Using
+    End Function
+End Module
