@@ -111,12 +111,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`kt` (
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
 -- common codes (kt_code 16xx departments, 19xx therapy, 42xx uses); frmEMRViewer.3 YongdoComboSet, clsSprDisp.3/8, clsSprDispGS (hkt = hanbang)
-CREATE TABLE IF NOT EXISTS `hosp`.`hkt` (
-  `kt_code` VARCHAR(50) NOT NULL DEFAULT '',
-  `kt_kita` VARCHAR(255) NOT NULL DEFAULT '',
-  `kt_myung` VARCHAR(255) NOT NULL DEFAULT '',
-  KEY `ix_kt_code` (`kt_code`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hkt` LIKE `hosp`.`kt`;
 
 -- admission/discharge episodes; frm입퇴원리스트 (frm______.vb), frm____.vb
 CREATE TABLE IF NOT EXISTS `hosp`.`it` (
@@ -179,12 +174,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`sjc` (
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
 -- diagnosis index per chart (hsjc = hanbang); modEMRManagement
-CREATE TABLE IF NOT EXISTS `hosp`.`hsjc` (
-  `sjc_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `sjc_index` VARCHAR(50) NOT NULL DEFAULT '',
-  `sjc_jc` VARCHAR(255) NOT NULL DEFAULT '',
-  KEY `ix_sjc_chart` (`sjc_chart`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hsjc` LIKE `hosp`.`sjc`;
 
 -- diagnosis (disease) code master (hsk = hanbang); modEMRManagement skNameSeek
 CREATE TABLE IF NOT EXISTS `hosp`.`sk` (
@@ -195,12 +185,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`sk` (
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
 -- diagnosis (disease) code master (hsk = hanbang); modEMRManagement skNameSeek
-CREATE TABLE IF NOT EXISTS `hosp`.`hsk` (
-  `sk_code` VARCHAR(50) NOT NULL DEFAULT '',
-  `sk_kormyung` VARCHAR(255) NOT NULL DEFAULT '',
-  `sk_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  KEY `ix_sk_code` (`sk_code`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hsk` LIKE `hosp`.`sk`;
 
 -- fee code master (hjk = hanbang); modEMRManagement
 CREATE TABLE IF NOT EXISTS `hosp`.`jk` (
@@ -211,12 +196,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`jk` (
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
 -- fee code master (hjk = hanbang); modEMRManagement
-CREATE TABLE IF NOT EXISTS `hosp`.`hjk` (
-  `jk_code` VARCHAR(50) NOT NULL DEFAULT '',
-  `jk_ycode` VARCHAR(255) NOT NULL DEFAULT '',
-  `jk_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  KEY `ix_jk_code` (`jk_code`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hjk` LIKE `hosp`.`jk`;
 
 -- bed room codes; modEMRManagement
 CREATE TABLE IF NOT EXISTS `hosp`.`br` (
@@ -369,26 +349,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ns` (
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
 -- nursing notes (outpatient); frmEMRViewer.8 nsListInsert, clsSprDisp.5 nsFormDisplay
-CREATE TABLE IF NOT EXISTS `hosp`.`nso` (
-  `ns_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `ns_bscode` VARCHAR(50) NOT NULL DEFAULT '',
-  `ns_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `ns_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `ns_dup` INT NOT NULL DEFAULT 0,
-  `ns_etc2` VARCHAR(255) NOT NULL DEFAULT '',
-  `ns_etc3` VARCHAR(255) NOT NULL DEFAULT '',
-  `ns_ibymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `ns_insign` LONGBLOB NULL,
-  `ns_neyong1` TEXT NOT NULL DEFAULT '',
-  `ns_neyong2` TEXT NOT NULL DEFAULT '',
-  `ns_nurse` VARCHAR(50) NOT NULL DEFAULT '',
-  `ns_time` VARCHAR(14) NOT NULL DEFAULT '',
-  `ns_username` VARCHAR(50) NOT NULL DEFAULT '',
-  `ns_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  PRIMARY KEY (`ns_auto`),
-  KEY `ix_ns_chart` (`ns_chart`),
-  KEY `ix_ns_ymd` (`ns_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`nso` LIKE `hosp`.`ns`;
 
 -- fixed forms (MMSE/GDS/CDR/fall/bedsore/...; ff_field1..100); frmEMRViewer.10 cfListInsert, clsSprDisp.26/27/29
 CREATE TABLE IF NOT EXISTS `hosp`.`fixedform` (
@@ -588,45 +549,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`md` (
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
 -- medication/injection records (hanbang); frmEMRViewer.8 mdListInsert, clsSprDisp.30 mdFormDisplay
-CREATE TABLE IF NOT EXISTS `hosp`.`hmd` (
-  `md_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `md_chamgo` TEXT NOT NULL DEFAULT '',
-  `md_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `md_chk1` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_chk2` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_chk3` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_chk4` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_chk5` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_chk6` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `md_dup` INT NOT NULL DEFAULT 0,
-  `md_etc1` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_hcode` VARCHAR(50) NOT NULL DEFAULT '',
-  `md_ilto` DECIMAL(12,3) NOT NULL DEFAULT 0,
-  `md_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `md_jyauto` BIGINT NOT NULL DEFAULT 0,
-  `md_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `md_time1` VARCHAR(14) NOT NULL DEFAULT '',
-  `md_time2` VARCHAR(14) NOT NULL DEFAULT '',
-  `md_time3` VARCHAR(14) NOT NULL DEFAULT '',
-  `md_time4` VARCHAR(14) NOT NULL DEFAULT '',
-  `md_time5` VARCHAR(14) NOT NULL DEFAULT '',
-  `md_time6` VARCHAR(14) NOT NULL DEFAULT '',
-  `md_user1` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_user2` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_user3` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_user4` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_user5` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_user6` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_weymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `md_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `md_yongbup` VARCHAR(255) NOT NULL DEFAULT '',
-  `md_yscode` VARCHAR(50) NOT NULL DEFAULT '',
-  `md_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`md_auto`),
-  KEY `ix_md_chart` (`md_chart`),
-  KEY `ix_md_ymd` (`md_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hmd` LIKE `hosp`.`md`;
 
 -- vital signs; frmEMRViewer.10 vsListInsert, clsSprDisp.31
 CREATE TABLE IF NOT EXISTS `hosp`.`vs` (
@@ -696,35 +619,10 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ntps` (
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
 -- nursing & treatment records (hanbang); frmEMRViewer.8 ntpListInsert, clsSprDisp.32
-CREATE TABLE IF NOT EXISTS `hosp`.`hntp` (
-  `ntp_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `ntp_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `ntp_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `ntp_nurse` VARCHAR(50) NOT NULL DEFAULT '',
-  `ntp_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `ntp_username` VARCHAR(50) NOT NULL DEFAULT '',
-  `ntp_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `ntp_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`ntp_auto`),
-  KEY `ix_ntp_chart` (`ntp_chart`),
-  KEY `ix_ntp_ymd` (`ntp_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hntp` LIKE `hosp`.`ntp`;
 
 -- nursing & treatment record items (hanbang), joined on ntps_ntpauto = ntp_auto; clsSprDisp.32
-CREATE TABLE IF NOT EXISTS `hosp`.`hntps` (
-  `ntps_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `ntps_check` VARCHAR(10) NOT NULL DEFAULT '',
-  `ntps_code` VARCHAR(50) NOT NULL DEFAULT '',
-  `ntps_dup` INT NOT NULL DEFAULT 0,
-  `ntps_etc1` VARCHAR(255) NOT NULL DEFAULT '',
-  `ntps_myung` TEXT NOT NULL DEFAULT '',
-  `ntps_ntpauto` BIGINT NOT NULL DEFAULT 0,
-  `ntps_section` VARCHAR(50) NOT NULL DEFAULT '',
-  `ntps_sectionname` VARCHAR(255) NOT NULL DEFAULT '',
-  `ntps_shift` VARCHAR(50) NOT NULL DEFAULT '',
-  `ntps_time` VARCHAR(14) NOT NULL DEFAULT '',
-  PRIMARY KEY (`ntps_auto`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hntps` LIKE `hosp`.`ntps`;
 
 -- clinical observation (TPR) sheet; frmEMRViewer.9 ntprListInsert, clsSprDisp.34
 CREATE TABLE IF NOT EXISTS `hosp`.`nstpr` (
@@ -1526,151 +1424,25 @@ CREATE TABLE IF NOT EXISTS `hosp`.`gd01` (
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
 -- support-department order headers (gd02); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
-CREATE TABLE IF NOT EXISTS `hosp`.`gd02` (
-  `gd_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `gd_chamgo` TEXT NOT NULL DEFAULT '',
-  `gd_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_cusername` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_nai` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_sex` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_suname` VARCHAR(255) NOT NULL DEFAULT '',
-  `gd_time` VARCHAR(14) NOT NULL DEFAULT '',
-  `gd_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `gd_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`gd_auto`),
-  KEY `ix_gd_chart` (`gd_chart`),
-  KEY `ix_gd_ymd` (`gd_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`gd02` LIKE `hosp`.`gd01`;
 
 -- support-department order headers (gd03); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
-CREATE TABLE IF NOT EXISTS `hosp`.`gd03` (
-  `gd_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `gd_chamgo` TEXT NOT NULL DEFAULT '',
-  `gd_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_cusername` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_nai` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_sex` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_suname` VARCHAR(255) NOT NULL DEFAULT '',
-  `gd_time` VARCHAR(14) NOT NULL DEFAULT '',
-  `gd_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `gd_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`gd_auto`),
-  KEY `ix_gd_chart` (`gd_chart`),
-  KEY `ix_gd_ymd` (`gd_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`gd03` LIKE `hosp`.`gd01`;
 
 -- support-department order headers (gd04); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
-CREATE TABLE IF NOT EXISTS `hosp`.`gd04` (
-  `gd_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `gd_chamgo` TEXT NOT NULL DEFAULT '',
-  `gd_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_cusername` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_nai` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_sex` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_suname` VARCHAR(255) NOT NULL DEFAULT '',
-  `gd_time` VARCHAR(14) NOT NULL DEFAULT '',
-  `gd_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `gd_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`gd_auto`),
-  KEY `ix_gd_chart` (`gd_chart`),
-  KEY `ix_gd_ymd` (`gd_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`gd04` LIKE `hosp`.`gd01`;
 
 -- support-department order headers (gd05); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
-CREATE TABLE IF NOT EXISTS `hosp`.`gd05` (
-  `gd_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `gd_chamgo` TEXT NOT NULL DEFAULT '',
-  `gd_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_cusername` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_nai` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_sex` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_suname` VARCHAR(255) NOT NULL DEFAULT '',
-  `gd_time` VARCHAR(14) NOT NULL DEFAULT '',
-  `gd_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `gd_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`gd_auto`),
-  KEY `ix_gd_chart` (`gd_chart`),
-  KEY `ix_gd_ymd` (`gd_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`gd05` LIKE `hosp`.`gd01`;
 
 -- support-department order headers (hgd01); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
-CREATE TABLE IF NOT EXISTS `hosp`.`hgd01` (
-  `gd_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `gd_chamgo` TEXT NOT NULL DEFAULT '',
-  `gd_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_cusername` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_nai` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_sex` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_suname` VARCHAR(255) NOT NULL DEFAULT '',
-  `gd_time` VARCHAR(14) NOT NULL DEFAULT '',
-  `gd_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `gd_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`gd_auto`),
-  KEY `ix_gd_chart` (`gd_chart`),
-  KEY `ix_gd_ymd` (`gd_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hgd01` LIKE `hosp`.`gd01`;
 
 -- support-department order headers (hgd02); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
-CREATE TABLE IF NOT EXISTS `hosp`.`hgd02` (
-  `gd_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `gd_chamgo` TEXT NOT NULL DEFAULT '',
-  `gd_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_cusername` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_nai` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_sex` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_suname` VARCHAR(255) NOT NULL DEFAULT '',
-  `gd_time` VARCHAR(14) NOT NULL DEFAULT '',
-  `gd_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `gd_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`gd_auto`),
-  KEY `ix_gd_chart` (`gd_chart`),
-  KEY `ix_gd_ymd` (`gd_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hgd02` LIKE `hosp`.`gd01`;
 
 -- support-department order headers (hgd03); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
-CREATE TABLE IF NOT EXISTS `hosp`.`hgd03` (
-  `gd_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `gd_chamgo` TEXT NOT NULL DEFAULT '',
-  `gd_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_cusername` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_nai` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_sex` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_suname` VARCHAR(255) NOT NULL DEFAULT '',
-  `gd_time` VARCHAR(14) NOT NULL DEFAULT '',
-  `gd_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `gd_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`gd_auto`),
-  KEY `ix_gd_chart` (`gd_chart`),
-  KEY `ix_gd_ymd` (`gd_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hgd03` LIKE `hosp`.`gd01`;
 
 -- Monthly order-detail tables ch<yyyyMM> / hch<yyyyMM> and lab results la<yyyyMM> live in hosp (the code reads them in WSREC.DBDir).
 -- Create other months with: CREATE TABLE IF NOT EXISTS hosp.ch202701 LIKE hosp.ch202612;
@@ -1715,43 +1487,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ch202612` (
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
 -- hanbang order details per month; clsSprDisp.17/23, frmEMRViewer.5 CheopListInsert, frmEMRViewer.cs
-CREATE TABLE IF NOT EXISTS `hosp`.`hch202612` (
-  `ch_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `ch_gdauto` BIGINT NOT NULL DEFAULT 0,
-  `ch_jrauto` BIGINT NOT NULL DEFAULT 0,
-  `ch_jyauto` BIGINT NOT NULL DEFAULT 0,
-  `ch_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `ch_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `ch_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `ch_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
-  `ch_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  `ch_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `ch_gubun` VARCHAR(10) NOT NULL DEFAULT '',
-  `ch_chk` VARCHAR(10) NOT NULL DEFAULT '',
-  `ch_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `ch_yscode` VARCHAR(50) NOT NULL DEFAULT '',
-  `ch_myung` VARCHAR(255) NOT NULL DEFAULT '',
-  `ch_subcode` VARCHAR(50) NOT NULL DEFAULT '',
-  `ch_submyung` VARCHAR(255) NOT NULL DEFAULT '',
-  `ch_ilto` DECIMAL(12,3) NOT NULL DEFAULT 0,
-  `ch_haesu` DECIMAL(12,3) NOT NULL DEFAULT 0,
-  `ch_chongto` DECIMAL(12,3) NOT NULL DEFAULT 0,
-  `ch_yongbup` VARCHAR(255) NOT NULL DEFAULT '',
-  `ch_sutakchk` VARCHAR(255) NOT NULL DEFAULT '',
-  `ch_mcodegubun` VARCHAR(255) NOT NULL DEFAULT '',
-  `ch_savechk` VARCHAR(255) NOT NULL DEFAULT '',
-  `ch_etc4` VARCHAR(255) NOT NULL DEFAULT '',
-  `ch_etc5` VARCHAR(255) NOT NULL DEFAULT '',
-  `ch_acdate` VARCHAR(20) NOT NULL DEFAULT '',
-  `ch_indate` VARCHAR(20) NOT NULL DEFAULT '',
-  `ch_opdate` VARCHAR(20) NOT NULL DEFAULT '',
-  `ch_values` VARCHAR(255) NOT NULL DEFAULT '',
-  `ch_sebugubun` VARCHAR(255) NOT NULL DEFAULT '',
-  `ch_opuser` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`ch_auto`),
-  KEY `ix_ch_chart` (`ch_chart`),
-  KEY `ix_ch_gdauto` (`ch_gdauto`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hch202612` LIKE `hosp`.`ch202612`;
 
 -- lab results per month; clsSprDisp.18
 CREATE TABLE IF NOT EXISTS `hosp`.`la202612` (
@@ -1801,19 +1537,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ptlist` (
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
 -- physical therapy plan rows (pl_chauto = ch_auto); clsSprDispGS physicaltherapyFormDisplay
-CREATE TABLE IF NOT EXISTS `hosp`.`hptlist` (
-  `pl_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `pl_chauto` BIGINT NOT NULL DEFAULT 0,
-  `pl_chk` VARCHAR(10) NOT NULL DEFAULT '',
-  `pl_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `pl_etime` VARCHAR(14) NOT NULL DEFAULT '',
-  `pl_opsign` LONGBLOB NULL,
-  `pl_opuser` VARCHAR(50) NOT NULL DEFAULT '',
-  `pl_stime` VARCHAR(14) NOT NULL DEFAULT '',
-  `pl_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  PRIMARY KEY (`pl_auto`),
-  KEY `ix_pl_ymd` (`pl_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `hosp`.`hptlist` LIKE `hosp`.`ptlist`;
 
 -- physical therapy progress; frmEMRViewer.9 ptprogressInsert, clsSprDisp.21
 CREATE TABLE IF NOT EXISTS `hosp`.`ptprogress` (
@@ -2328,25 +2052,7 @@ CREATE TABLE IF NOT EXISTS `mis1`.`jy202612` LIKE `jinryo1`.`jy202612`;
 -- =====================================================================================
 
 -- dialysis orders; frmEMRViewer.4 ToosukInsert (DpQuery of pelnodexModels.Cs2002.Gd)
-CREATE TABLE IF NOT EXISTS `cs2002`.`gd20` (
-  `gd_auto` BIGINT NOT NULL AUTO_INCREMENT,
-  `gd_chamgo` TEXT NOT NULL DEFAULT '',
-  `gd_chart` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_cusername` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_dc` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_nai` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_saup` VARCHAR(50) NOT NULL DEFAULT '',
-  `gd_sex` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_suname` VARCHAR(255) NOT NULL DEFAULT '',
-  `gd_time` VARCHAR(14) NOT NULL DEFAULT '',
-  `gd_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
-  `gd_ymd` VARCHAR(8) NOT NULL DEFAULT '',
-  `gd_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
-  PRIMARY KEY (`gd_auto`),
-  KEY `ix_gd_chart` (`gd_chart`),
-  KEY `ix_gd_ymd` (`gd_ymd`)
-) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
+CREATE TABLE IF NOT EXISTS `cs2002`.`gd20` LIKE `hosp`.`gd01`;
 
 -- dialysis record read by the ToorecordRepository stand-in (FindByGdAuto); columns beyond tr_gdauto are the stand-in's choice
 CREATE TABLE IF NOT EXISTS `cs2002`.`toorecord` (
