@@ -303,6 +303,10 @@ Partial Public Class clsSprDisp
 
             Dim 보험약Filter As Predicate(Of emrChamgoRecord)
 
+            Dim notes As New ChamgoRowsWriter(Nothing) With {.Context = New SheetContext(Nothing) With {.Sheet = shObj,
+                .Context = New FormState(Nothing) With {.Form = JinR, .Sheet = shObj, .Owner = Me}}}
+            notes.Refresh2 = AddressOf notes.Context.AppendRow
+
             '// 보험진료 출력
             보험약Filter = Function(ecR) ecR.ChGubun = "3"
             If Not JinR.ListejR Is Nothing AndAlso JinR.ListejR.Count > 0 Then
@@ -388,9 +392,11 @@ Partial Public Class clsSprDisp
                     End If
                 Next eJR
             End If
+            notes.WriteRows(보험약Filter)
 
             ''Self/기타 처방.
             보험약Filter = Function(ecR) ecR.ChGubun <> "3"
+            notes.WriteRows(보험약Filter)
         End If
         ''진료상세내역출력
         If Not sprObj Is Nothing AndAlso Not sprObj.IsDisposed Then
@@ -417,7 +423,7 @@ Partial Public Class clsSprDisp
             Dim ym As String = Format(month, "yyyyMM")
             If Not TableExists(db, "jr" & ym) Then Continue For
             lblProgress_Read(ym)
-            Dim keys = ParamRows("SELECT jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal FROM " & db & ".jr" & ym &
+            Dim keys = ParamRows("SELECT jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, MAX(jr_writedate) jr_writedate FROM " & db & ".jr" & ym &
                 " WHERE jr_saup = @Saup AND jr_chart = @Chart AND jr_ymd >= @Symd AND jr_ymd <= @Eymd AND jr_dc <> '1'" & filter &
                 " GROUP BY jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal ORDER BY jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal", param)
             For Each k As DataRow In keys.Rows
@@ -427,11 +433,21 @@ Partial Public Class clsSprDisp
                 ' that day reads back the first one: it is skipped.
                 If String.IsNullOrEmpty(loader.Form.Ymd) OrElse ctx.Forms.Exists(AddressOf loader.MatchesForm) Then Continue For
                 Dim firstOfDay = Not ctx.Forms.Exists(Function(f) f.Ymd = loader.Form.Ymd)
-                loader.Form.ListejR = New List(Of emrJinryoRecord)
+                loader.Form.writeDate = Trim(k!jr_writedate & "")
+                loader.Form.ListejR = JinryoOrders(db, ym, Saup, loader.Form, byDoctor(loader.Form.Weibgu), Hanbang, NotMichunggu, NotMukum, NotChamgo, Trust)
                 loader.Form.ListesR = New List(Of emrSkRecord)
+                loader.Form.ListecR = New List(Of emrChamgoRecord)
                 ctx.Forms.Add(loader.Form)
-                ' PRN orders are kept per chart and day, so they go with the day's first visit.
-                If firstOfDay Then loader.LoadOrders()
+                ' PRN orders are kept per chart and day, so they go with the day's first visit, after
+                ' its own orders. They are no 위탁 lines, so "위탁진료관리만" leaves them out.
+                If firstOfDay AndAlso Trust <> "2" Then loader.LoadOrders()
+                ' Each order's 참고사항 is printed as a note row under the orders.
+                If Not NotChamgo Then
+                    For Each o In loader.Form.ListejR.Where(Function(x) Trim(x.chamgo & "") <> "")
+                        loader.Form.ListecR.Add(New emrChamgoRecord With {.Chart = loader.Form.Chart, .Ymd = loader.Form.Ymd, .Weibgu = loader.Form.Weibgu, .Yuhyung = loader.Form.Yuhyung,
+                            .Jinchal = loader.Form.Jinchal, .Seq = o.Seq, .Dup = o.Seq, .spCode = o.ysCode, .Chamgo = o.chamgo, .ChGubun = o.Gu})
+                    Next
+                End If
             Next
 
             If NotSangbyung OrElse Not TableExists(db, "js" & ym) Then Continue For
@@ -467,16 +483,45 @@ Partial Public Class clsSprDisp
     End Function
 
     ''' <summary>
-    ''' Puts a blank 50-column sheet in place of the active one, under the old sheet's name and
-    ''' tag, so anything that finds the sheet by those values still works.
+    ''' Puts a blank 50-column sheet in place of the active one, under the old sheet's name, tag
+    ''' and header visibility, so anything that finds the sheet by those values still works.
     ''' </summary>
     Private Shared Sub ReplaceActiveSheet(sprObj As FpSpread)
-        Dim sv As New SheetView With {.ColumnCount = 50, .SheetName = sprObj.ActiveSheet.SheetName, .Tag = sprObj.ActiveSheet.Tag}
+        Dim sv As New SheetView With {.ColumnCount = 50, .SheetName = sprObj.ActiveSheet.SheetName, .Tag = sprObj.ActiveSheet.Tag,
+            .RowHeaderVisible = sprObj.ActiveSheet.RowHeaderVisible, .ColumnHeaderVisible = sprObj.ActiveSheet.ColumnHeaderVisible}
         sv.Columns(0, 49).Width = 20
         sprObj.Sheets.Remove(sprObj.ActiveSheet)
         sprObj.Sheets.Add(sv)
         sprObj.ActiveSheet = sv
     End Sub
+
+    ''' <summary>
+    ''' The visit's own order lines from the month's jy table, in jy_dup order. The settings panel
+    ''' leaves out 미청구 lines (jy_michunggu "1"), 묶음 lines (jy_mcodegubun "M") and, by Trust,
+    ''' 위탁 lines (jy_sutakchk "1": "1" without them, "2" only them); NotChamgo drops the notes.
+    ''' </summary>
+    Private Function JinryoOrders(db As String, ym As String, Saup As String, f As EMRJinryoForm, byDoctor As Boolean, Hanbang As Boolean,
+                                  NotMichunggu As Boolean, NotMukum As Boolean, NotChamgo As Boolean, Trust As String) As List(Of emrJinryoRecord)
+        Dim orders As New List(Of emrJinryoRecord)
+        If Not TableExists(db, "jy" & ym) Then Return orders
+        Dim sql = "SELECT * FROM " & db & ".jy" & ym & " WHERE jy_saup = @Saup AND jy_chart = @Chart AND jy_ymd = @Ymd AND jy_weibgu = @Weibgu AND jy_yuhyung = @Yuhyung AND jy_dc <> '1'" &
+            If(byDoctor, " AND jy_jinchal = @Jinchal", "") & If(NotMichunggu, " AND jy_michunggu <> '1'", "") & If(NotMukum, " AND jy_mcodegubun <> 'M'", "") &
+            If(Trust = "1", " AND jy_sutakchk <> '1'", If(Trust = "2", " AND jy_sutakchk = '1'", "")) & " ORDER BY jy_dup, jy_auto"
+        For Each dr As DataRow In ParamRows(sql, New With {Key .Saup = Saup, Key .Chart = f.Chart, Key .Ymd = f.Ymd, Key .Weibgu = f.Weibgu, Key .Yuhyung = f.Yuhyung, Key .Jinchal = f.Jinchal}).Rows
+            Dim o As New emrJinryoRecord With {.jyAuto = dr!jy_auto, .Seq = orders.Count + 1, .ysCode = Trim(dr!jy_yscode), .ysName = Trim(dr!jy_myung), .Gu = Trim(dr!jy_gu),
+                .Wecode = Trim(dr!jy_wecode), .Ilto = dr!jy_ilto, .Haesu = dr!jy_haesu, .Chongto = dr!jy_chongto, .Yongbup = Trim(dr!jy_yongbup), .chamgo = If(NotChamgo, "", Trim(dr!jy_chamgo)),
+                .er = Trim(dr!jy_er), .gubun = Trim(dr!jy_gubun), .hCode = Trim(dr!jy_hcode), .mCode = Trim(dr!jy_mcode),
+                .hyCode1 = Trim(dr!jy_hycode1), .hyCode2 = Trim(dr!jy_hycode2), .hyCode3 = Trim(dr!jy_hycode3)}
+            o.yCode = yCodeSeek(o.ysCode, f.Ymd, Hanbang)
+            o.yongbupName = YongBupBrNameSeek(o.hCode, o.Yongbup)
+            o.hyName1 = If(o.hyCode1 = "", "", hyNameSeek(o.hyCode1))
+            o.hyName2 = If(o.hyCode2 = "", "", hyNameSeek(o.hyCode2))
+            o.hyName3 = If(o.hyCode3 = "", "", hyNameSeek(o.hyCode3))
+            o.hyNames = String.Join(",", {o.hyName1, o.hyName2, o.hyName3}.Where(Function(n) n <> ""))
+            orders.Add(o)
+        Next
+        Return orders
+    End Function
 
     ''' <summary>
     ''' Runs one SELECT with the public properties of param as @-parameters.

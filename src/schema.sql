@@ -1991,6 +1991,7 @@ CREATE TABLE IF NOT EXISTS `jinryo1`.`jr202612` (
   `jr_sex` VARCHAR(10) NOT NULL DEFAULT '',
   `jr_suname` VARCHAR(255) NOT NULL DEFAULT '',
   `jr_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
+  `jr_writedate` VARCHAR(14) NOT NULL DEFAULT '',
   `jr_ymd` VARCHAR(8) NOT NULL DEFAULT '',
   `jr_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
   PRIMARY KEY (`jr_auto`),
@@ -2020,14 +2021,38 @@ CREATE TABLE IF NOT EXISTS `jinryo1`.`js202612` (
   KEY `ix_js_ymd` (`js_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- prescriptions per month; clsSprDisp.18 jiwonMiProcessCheck, modEMRManagement jyNameSeek
+-- prescriptions per month; clsSprDisp.18 jiwonMiProcessCheck, modEMRManagement jyNameSeek, clsSprDisp.2 jinryoFormDisplay
+-- (the visit's order lines, by visit key and jy_dup; jy_michunggu '1' 미청구, jy_mcodegubun 'M' 묶음, jy_sutakchk '1' 위탁)
 CREATE TABLE IF NOT EXISTS `jinryo1`.`jy202612` (
   `jy_auto` BIGINT NOT NULL AUTO_INCREMENT,
+  `jy_chamgo` TEXT NOT NULL DEFAULT '',
   `jy_chart` VARCHAR(50) NOT NULL DEFAULT '',
+  `jy_chongto` INT NOT NULL DEFAULT 0,
   `jy_dc` VARCHAR(10) NOT NULL DEFAULT '',
+  `jy_dup` INT NOT NULL DEFAULT 0,
+  `jy_er` VARCHAR(10) NOT NULL DEFAULT '',
   `jy_gschk` VARCHAR(255) NOT NULL DEFAULT '',
+  `jy_gu` VARCHAR(10) NOT NULL DEFAULT '',
+  `jy_gubun` VARCHAR(10) NOT NULL DEFAULT '',
+  `jy_haesu` INT NOT NULL DEFAULT 0,
+  `jy_hcode` VARCHAR(10) NOT NULL DEFAULT '',
+  `jy_hycode1` VARCHAR(50) NOT NULL DEFAULT '',
+  `jy_hycode2` VARCHAR(50) NOT NULL DEFAULT '',
+  `jy_hycode3` VARCHAR(50) NOT NULL DEFAULT '',
+  `jy_ilto` DOUBLE NOT NULL DEFAULT 0,
+  `jy_jinchal` VARCHAR(50) NOT NULL DEFAULT '',
+  `jy_mcode` VARCHAR(10) NOT NULL DEFAULT '',
+  `jy_mcodegubun` VARCHAR(10) NOT NULL DEFAULT '',
+  `jy_michunggu` VARCHAR(10) NOT NULL DEFAULT '',
   `jy_myung` VARCHAR(255) NOT NULL DEFAULT '',
+  `jy_saup` VARCHAR(50) NOT NULL DEFAULT '',
+  `jy_sutakchk` VARCHAR(10) NOT NULL DEFAULT '',
+  `jy_wecode` VARCHAR(10) NOT NULL DEFAULT '',
+  `jy_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
   `jy_ymd` VARCHAR(8) NOT NULL DEFAULT '',
+  `jy_yongbup` VARCHAR(50) NOT NULL DEFAULT '',
+  `jy_yscode` VARCHAR(50) NOT NULL DEFAULT '',
+  `jy_yuhyung` VARCHAR(50) NOT NULL DEFAULT '',
   PRIMARY KEY (`jy_auto`),
   KEY `ix_jy_chart` (`jy_chart`),
   KEY `ix_jy_ymd` (`jy_ymd`)

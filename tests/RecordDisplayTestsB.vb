@@ -17,7 +17,7 @@ Public Class RecordDisplayTestsB
                        "hosp.ptprogress WHERE pp_chart", "hosp.breport WHERE bre_chart", "hosp.besiklist WHERE bl_chart", "hosp.progressnote WHERE prog_chart", "hosp.drgreport WHERE drr_chart",
                        "hosp.ltcdrglist WHERE ldl_chart", "hosp.fixedform WHERE ff_chart", "hosp.input WHERE in_chart", "hosp.eyeop WHERE eo_chart", "hosp.operation WHERE op_chart",
                        "hosp.psysingletherapy WHERE ps_chart", "hosp.hcheopdata WHERE cd_myung", "emr.emrchartforms WHERE ecf_chart", "emr.tablet_patient WHERE tp_chart",
-                       "emr.appimages WHERE ai_chart", "cs2002.gd20 WHERE gd_chart", "cs2002.toorecord WHERE tr_chart"}
+                       "emr.appimages WHERE ai_chart", "cs2002.gd20 WHERE gd_chart", "cs2002.toorecord WHERE tr_chart", "jinryo1.jy202612 WHERE jy_chart", "hosp.odr WHERE or_chart"}
             TestDb.Exec("DELETE FROM " & t & " = @p0", Chart)
         Next
         TestDb.Exec("DELETE FROM hosp.makefixform WHERE mff_code = 'T950'")
@@ -256,12 +256,41 @@ Public Class RecordDisplayTestsB
         frm.GetType().GetMethod("FormDisplay", Flags).Invoke(frm, {frm.Controls.Find("sprList", True)(0), row, True})
     End Sub
 
-    <Fact>
-    Public Sub SettingsPanelOptionsChangeTheSheet()
+    ''' <summary>One outpatient visit of 20261203 with its diagnoses and jy order lines ("code|name|column=value ...").</summary>
+    Private Shared Sub JinryoVisit(ParamArray orders() As String)
         TestDb.Exec("DELETE FROM jinryo1.jr202612 WHERE jr_chart = @p0", Chart)
         TestDb.Exec("DELETE FROM jinryo1.js202612 WHERE js_chart = @p0", Chart)
         TestDb.Exec("REPLACE INTO hosp.doctor (doctor_code, doctor_saup, doctor_name, doctor_kwamok, doctor_ymd) VALUES ('i9bD', '1', '박의사', '01', '20000101')")
-        TestDb.Exec("INSERT INTO jinryo1.jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal) VALUES ('1', @p0, '20261203', '2', '1', 'i9bD')", Chart)
+        TestDb.Exec("INSERT INTO jinryo1.jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_writedate) VALUES ('1', @p0, '20261203', '2', '1', 'i9bD', '20261203093015')", Chart)
+        For i = 0 To orders.Length - 1
+            Dim f = orders(i).Split("|"c), cols = String.Join("", f.Skip(2).Select(Function(x) ", jy_" & x.Split("="c)(0))), vals = String.Join("", f.Skip(2).Select(Function(x) ", '" & x.Split("="c)(1) & "'"))
+            TestDb.Exec("INSERT INTO jinryo1.jy202612 (jy_saup, jy_chart, jy_ymd, jy_weibgu, jy_yuhyung, jy_jinchal, jy_dup, jy_yscode, jy_myung" & cols & ") VALUES ('1', @p0, '20261203', '2', '1', 'i9bD', @p1, @p2, @p3" & vals & ")", Chart, i + 1, f(0), f(1))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub JinryoShowsTheVisitsOrderLinesBeforeItsPrnLineWithoutSheetHeaders()
+        JinryoVisit("YS950|해열진통정|ilto=1|haesu=3|chongto=5|hcode=03|yongbup=1")
+        TestDb.Exec("DELETE FROM hosp.br WHERE br_code = '131'")
+        TestDb.Exec("INSERT INTO hosp.br (br_code, br_myung) VALUES ('131', '1일3회 식후30분')")
+        TestDb.Exec("INSERT INTO hosp.odr (or_chart, or_ymd, or_gubun, or_code, or_myung, or_ilto, or_haesu, or_chongto) VALUES (@p0, '20261203', 'D', 'PRN950', '필요시해열제', 1, 1, 1)", Chart)
+        Using frm = Viewer()
+            Dim spr = DirectCast(frm.Controls.Find("sprList", True)(0), FpSpread)
+            Display(frm, Listed(frm)("01/01"))
+            Dim sv = spr.ActiveSheet
+            Assert.False(sv.RowHeaderVisible)
+            Assert.False(sv.ColumnHeaderVisible)
+            Dim row = Enumerable.Range(0, sv.RowCount).First(Function(r) CStr(sv.Cells(r, 1).Value) = "YS950")
+            Assert.Equal({"해열진통정", "1", "3", "5", "1일3회 식후30분"}, {9, 28, 32, 33, 35}.Select(Function(c) CStr(sv.Cells(row, c).Value)))
+            Assert.Equal("PRN950", sv.Cells(row + 1, 1).Value)
+            Assert.Equal("필요시해열제", sv.Cells(row + 1, 9).Value)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SettingsPanelOptionsChangeTheSheet()
+        JinryoVisit("YSA|보통처방|chamgo=식후복용참고", "YSB|미청구처방|michunggu=1", "YSC|묶음처방|mcodegubun=M", "YSD|위탁검사|sutakchk=1")
         For Each sk In {"1|J00|급성비인두염|주", "2|R05|기침|부"}
             Dim f = sk.Split("|"c)
             TestDb.Exec("INSERT INTO jinryo1.js202612 (js_saup, js_chart, js_ymd, js_weibgu, js_yuhyung, js_jinchal, js_dup, js_skcode, js_etc4, js_etc1) VALUES ('1', @p0, '20261203', '2', '1', 'i9bD', @p1, @p2, @p3, @p4)", Chart, f(0), f(1), f(2), f(3))
@@ -281,6 +310,41 @@ Public Class RecordDisplayTestsB
             Display(frm, row)
             Assert.DoesNotContain("급성비인두염", Texts(spr.ActiveSheet))
             Assert.Equal(1, spr.Sheets.Count)
+            ' The order options, each on its own: shown with every line and the note first.
+            Dim shows = Function(name As String, value As Boolean) As String
+                            Dim box = DirectCast(frm.Controls.Find(name, True)(0), Control)
+                            box.GetType().GetProperty("Checked").SetValue(box, value)
+                            Display(frm, row)
+                            Return Texts(spr.ActiveSheet)
+                        End Function
+            For Each name In {"chk미청구항목조회안함", "chk묶음출력안함", "chk참고사항출력안함", "chk진료기록지작성일시보기"}
+                DirectCast(frm.Controls.Find(name, True)(0), CheckBox).Checked = False
+            Next
+            Dim all = shows("optTrust0", True)
+            For Each name In {"보통처방", "미청구처방", "묶음처방", "위탁검사", "식후복용참고"}
+                Assert.Contains(name, all)
+            Next
+            Assert.DoesNotContain("작성일시 :", all)
+            Assert.DoesNotContain("미청구처방", shows("chk미청구항목조회안함", True))
+            shows("chk미청구항목조회안함", False)
+            Dim noBundle = shows("chk묶음출력안함", True)
+            Assert.DoesNotContain("묶음처방", noBundle)
+            Assert.Contains("미청구처방", noBundle)
+            shows("chk묶음출력안함", False)
+            Dim noNote = shows("chk참고사항출력안함", True)
+            Assert.DoesNotContain("식후복용참고", noNote)
+            Assert.Contains("보통처방", noNote)
+            shows("chk참고사항출력안함", False)
+            Dim noTrust = shows("optTrust1", True)
+            Assert.DoesNotContain("위탁검사", noTrust)
+            Assert.Contains("보통처방", noTrust)
+            Dim onlyTrust = shows("optTrust2", True)
+            Assert.Contains("위탁검사", onlyTrust)
+            Assert.DoesNotContain("보통처방", onlyTrust)
+            shows("optTrust0", True)
+            Dim written = shows("chk진료기록지작성일시보기", True)
+            Assert.Contains("작성일시 :", written)
+            Assert.Contains("2026-12-03 09:30:15", written)
             frm.Close()
         End Using
     End Sub
