@@ -39,8 +39,8 @@ Public Module Program
     ''' <summary>
     ''' Opens modCommon.DbConnection from the "garviLin" connection string, fills the fields of
     ''' WSREC from the "WSREC.&lt;field&gt;" keys and each site n of WorkKwaSuRecords from the
-    ''' "KwaSu&lt;n&gt;.&lt;field&gt;" keys; BasePath is the program's folder and BaseListR is read
-    ''' from the database.
+    ''' "KwaSu&lt;n&gt;.&lt;field&gt;" keys; BasePath is the program's folder (with its temp folder)
+    ''' and BaseListR is read from the database.
     ''' </summary>
     Public Sub LoadHostSettings(config As Configuration)
         modCommon.DbConnection = New MySqlConnection(config.ConnectionStrings.ConnectionStrings("garviLin").ConnectionString)
@@ -53,6 +53,8 @@ Public Module Program
         Next
         modCommon.WorkKwaSuRecords = kwaSu
         modCommon.BasePath = Application.StartupPath
+        ' The host's folder holds its temp folder, where the screens put their working files.
+        IO.Directory.CreateDirectory(IO.Path.Combine(modCommon.BasePath, "temp"))
         modCommon.BaseListDataRead()
     End Sub
 

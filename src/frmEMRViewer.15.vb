@@ -523,9 +523,11 @@ Partial Public Class frmEMRViewer
 
     Private Sub lblSayu_Click(sender As Object, e As EventArgs) Handles lblSayu.Click
         ' As the reason labels of the reading forms do: reloads the print reasons (kt 42xx) and
-        ' selects the saved default reason again.
+        ' selects the saved default reason again; the chosen 용도 stays chosen.
+        Dim yongdo = cmbYongdo.Text
         YongdoComboSet()
         cmbSayu.Text = Trim(If(New My.MySettings().Viewer_출력사유지정, ""))
+        cmbYongdo.Text = yongdo
     End Sub
 
     Private Sub btn화면저장_Click(sender As Object, e As EventArgs) Handles btn화면저장.Click

@@ -131,7 +131,8 @@ Partial Public Class frm열람요청관리
     ''' </summary>
     Private Sub Permit(Approve As Boolean)
         Dim sayu As String = If(Approve, "", Trim(Me.cmbSayu.Text))
-        Dim permitEdate As String = If(Approve, Format(Me.dtiPermit.Value, "yyyyMMddHHmmss"), "")
+        ' A rejected request has no permit end (NULL), so it never counts as an expired permit.
+        Dim permitEdate As Object = If(Approve, CObj(Format(Me.dtiPermit.Value, "yyyyMMddHHmmss")), DBNull.Value)
         pelnodexModCommon.modCommon.DbConnection.ChangeDatabase(pelnodexModCommon.modCommon.WSREC.DBDir)
         With Me.sprList.Sheets(0)
             For R As Integer = 0 To .RowCount - 1

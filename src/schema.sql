@@ -1858,7 +1858,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`reading` (
   `re_dc` VARCHAR(10) NOT NULL DEFAULT '',
   `re_dcdate` VARCHAR(20) NOT NULL DEFAULT '',
   `re_permit` VARCHAR(10) NOT NULL DEFAULT '0',
-  `re_permit_edate` VARCHAR(20) NOT NULL DEFAULT '',
+  `re_permit_edate` VARCHAR(20) NULL DEFAULT NULL,
   `re_permit_id` VARCHAR(50) NOT NULL DEFAULT '',
   `re_permit_indate` VARCHAR(20) NOT NULL DEFAULT '',
   `re_permit_inymd` VARCHAR(8) NOT NULL DEFAULT '',

@@ -112,11 +112,13 @@ Public Class ReadingRequestTests
 
     <Fact>
     Public Sub RejectedOrExpiredRequestsAreNotRead()
-        For Each chart In {"00001201", "00001202"}
-            TestDb.Exec("INSERT INTO reading (re_chart, re_request_id, re_request_symd, re_request_eymd, re_request_inymd, re_request_indate, re_permit, re_permit_edate) " &
-                        "VALUES (@p0, 'i12req', '20240101', '20240131', DATE_FORMAT(NOW(), '%Y%m%d'), DATE_FORMAT(NOW(), '%Y%m%d%H%i%s'), @p1, '20240201000000')",
-                        chart, If(chart = "00001201", "0", "1"))
+        ' Two pending requests (one is rejected below) and an approval that ran out.
+        For Each chart In {"00001201", "00001202", "00001203"}
+            TestDb.Exec("INSERT INTO reading (re_chart, re_request_id, re_request_symd, re_request_eymd, re_request_inymd, re_request_indate, re_permit) " &
+                        "VALUES (@p0, 'i12req', '20240101', '20240131', DATE_FORMAT(NOW(), '%Y%m%d'), DATE_FORMAT(NOW(), '%Y%m%d%H%i%s'), @p1)",
+                        chart, If(chart = "00001202", "1", "0"))
         Next
+        TestDb.Exec("UPDATE reading SET re_permit_edate = '20240201000000' WHERE re_chart = '00001202'")
         Using answer As New DialogAnswer(DialogResult.OK)
             Decide("00001201", False, "목적 불명")
             Assert.Equal("목적 불명", TestDb.Rows("SELECT re_permit_sayu FROM reading WHERE re_chart = '00001201'").Rows(0)(0))
@@ -132,7 +134,9 @@ Public Class ReadingRequestTests
             With req.sprList.Sheets(0)
                 req.opt거절.Checked = True
                 Assert.Equal({"00001201", "목적 불명"}, {.Cells(0, .Columns("요청차트번호").Index).Value, .Cells(0, .Columns("거절사유").Index).Value})
+                ' 기간만료 lists the expired approval alone, not the pending or the rejected request.
                 req.opt기간만료.Checked = True
+                Assert.Equal(1, .RowCount)
                 Assert.Equal({"00001202", Color.Red.Name}, {.Cells(0, .Columns("요청차트번호").Index).Value, .Cells(0, 1).ForeColor.Name})
             End With
         End Using

@@ -216,12 +216,11 @@ Public Class RecordDisplayTestsB
         form.Sheets(0).Cells(0, 0).Value = "서식내용"
         form.Save(file, False)
         TestDb.Exec("UPDATE emr.EMRF0001 SET emrf_image = NULL, emrf_file = @p1 WHERE emrf_ecfauto = @p0", A("ecf"), IO.File.ReadAllBytes(file))
-        Dim basePath = modCommon.BasePath
-        modCommon.BasePath = IO.Path.GetTempPath()
-        IO.Directory.CreateDirectory(modCommon.BasePath & "\temp")
+        ' It goes through <BasePath>\temp, which only the start makes.
+        If IO.Directory.Exists(IO.Path.Combine(modCommon.BasePath, "temp")) Then IO.Directory.Delete(IO.Path.Combine(modCommon.BasePath, "temp"), True)
+        TestDb.Open(True)
         emrf.mrfKind = ""
         Assert.Equal("서식내용", Shown(Function(c, s) c.EMRFormFormDisplay(s, emrf)))
-        modCommon.BasePath = basePath
         Dim tablet = Rec("90", "01", A("tp"), "20261219")
         tablet.Autos = {CLng(A("ti"))}
         Assert.Equal("<image>", Shown(Function(c, s)

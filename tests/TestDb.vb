@@ -10,8 +10,9 @@ Imports pelnodexModCommon
 ''' runs the tests' own SQL with parameters.
 ''' </summary>
 Friend Module TestDb
-    Friend Sub Open()
-        If modCommon.DbConnection IsNot Nothing AndAlso modCommon.DbConnection.State = ConnectionState.Open Then Exit Sub
+    Friend Sub Open(Optional again As Boolean = False)
+        ' An open connection is put back on the main database, wherever the last test left it.
+        If Not again AndAlso modCommon.DbConnection IsNot Nothing AndAlso modCommon.DbConnection.State = ConnectionState.Open Then modCommon.DbConnection.ChangeDatabase(modCommon.WSREC.DBDir) : Exit Sub
         Program.LoadHostSettings(ConfigurationManager.OpenExeConfiguration(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "garviLin.exe")))
     End Sub
 

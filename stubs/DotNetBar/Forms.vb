@@ -44,13 +44,41 @@ Namespace DevComponents.DotNetBar
         Private _tip As ToolTip
         Private _menu As ContextMenuStrip
         Private _downX As Integer = -1
+        Private _symbol As String = ""
+        Private _symbolColor As Color = Color.Empty
+        Private _symbolSize As Single
 
         Public Property Style As eDotNetBarStyle
         Public Property ColorTable As eButtonColor
         Public Property Shape As RoundRectangleShapeDescriptor
-        Public Property Symbol As String = ""
-        Public Property SymbolColor As Color = Color.Empty
+
+        ''' <summary>A FontAwesome 4 code point, drawn in SymbolColor (else the text colour) beside the Text.</summary>
+        Public Property Symbol As String
+            Get
+                Return _symbol
+            End Get
+            Set(value As String)
+                _symbol = If(value, "") : UpdateSymbol()
+            End Set
+        End Property
+
+        Public Property SymbolColor As Color
+            Get
+                Return _symbolColor
+            End Get
+            Set(value As Color)
+                _symbolColor = value : UpdateSymbol()
+            End Set
+        End Property
+
         Public Property SymbolSize As Single
+            Get
+                Return _symbolSize
+            End Get
+            Set(value As Single)
+                _symbolSize = value : UpdateSymbol()
+            End Set
+        End Property
         Public Property ImagePosition As eImagePosition
         Public ReadOnly Property SubItems As New SubItemsCollection
         Public Property SubItemsExpandWidth As Integer = 14
@@ -74,6 +102,27 @@ Namespace DevComponents.DotNetBar
                 _tip.SetToolTip(Me, value)
             End Set
         End Property
+
+        ''' <summary>Shows the Symbol as the button's picture, in the FontAwesome font (Debian's fonts-font-awesome).</summary>
+        Private Sub UpdateSymbol()
+            Image = Nothing
+            If _symbol = "" Then Return
+            Using f As New Font("FontAwesome", If(_symbolSize > 0, _symbolSize, Font.SizeInPoints), GraphicsUnit.Point), probe As New Bitmap(1, 1), pg = Graphics.FromImage(probe)
+                Dim glyph = Drawing.Size.Ceiling(pg.MeasureString(_symbol, f, PointF.Empty, StringFormat.GenericTypographic))
+                Dim bmp As New Bitmap(Math.Max(glyph.Width, 1), Math.Max(glyph.Height, 1))
+                Using g = Graphics.FromImage(bmp), brush As New SolidBrush(If(_symbolColor.IsEmpty, ForeColor, _symbolColor))
+                    g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
+                    g.DrawString(_symbol, f, brush, 0, 0, StringFormat.GenericTypographic)
+                End Using
+                Image = bmp
+            End Using
+            TextImageRelation = TextImageRelation.ImageBeforeText
+        End Sub
+
+        Protected Overrides Sub OnForeColorChanged(e As EventArgs)
+            MyBase.OnForeColorChanged(e)
+            If _symbolColor.IsEmpty Then UpdateSymbol()
+        End Sub
 
         Private ReadOnly Property HasSubItems As Boolean
             Get

@@ -35,6 +35,19 @@ Namespace FarPoint.Win.Spread.CellType
     Public Class RichTextCellType
         Inherits EditBaseCellType
         Public Property Multiline As Boolean
+
+        ''' <summary>
+        ''' An RTF value shows the text it holds (read by Windows Forms' RichTextBox); letters outside
+        ''' ASCII are handed on as RTF's \uN escapes, so the reader keeps them.
+        ''' </summary>
+        Friend Overrides Function FormatValue(value As Object) As String
+            Dim s = MyBase.FormatValue(value)
+            If Not s.StartsWith("{\rtf") Then Return s
+            Using box As New RichTextBox
+                box.Rtf = String.Concat(s.Select(Function(ch) If(AscW(ch) > 127, "\u" & BitConverter.ToInt16(BitConverter.GetBytes(AscW(ch)), 0) & "?", CStr(ch))))
+                Return box.Text
+            End Using
+        End Function
     End Class
 
     Public Class NumberCellType

@@ -41,6 +41,7 @@ Namespace FarPoint.Win.Spread
     Public Enum PrintHeader
         Inherit = 0
         Show = 1
+        Hide = 2
     End Enum
 
     Public Enum PrintOrientation

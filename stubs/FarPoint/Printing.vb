@@ -18,6 +18,8 @@ Namespace FarPoint.Win.Spread
         ''' <summary>Page size and margins in hundredths of an inch.</summary>
         Public ReadOnly PageWidth, PageHeight As Single
         Public ReadOnly Pages As New List(Of Tuple(Of Integer, Integer))
+        ''' <summary>The columns of each page (a sheet wider than the page prints over several, down then over).</summary>
+        Private ReadOnly _pageCols As New List(Of Tuple(Of Integer, Integer))
         Public ReadOnly Scale As Single
         Private ReadOnly _lastCol As Integer
         Private ReadOnly _rp, _cp, _hrp, _rhcp As Single()
@@ -38,8 +40,8 @@ Namespace FarPoint.Win.Spread
             _rhcp = Render.ColumnPositions(sheet.RowHeaderArea)
             _showColHdr = Info.ShowColumnHeader = PrintHeader.Show OrElse (Info.ShowColumnHeader = PrintHeader.Inherit AndAlso sheet.ColumnHeader.Visible)
             _showRowHdr = Info.ShowRowHeader = PrintHeader.Show OrElse (Info.ShowRowHeader = PrintHeader.Inherit AndAlso sheet.RowHeader.Visible)
-            Dim lastRow As Integer
-            UsedRange(sheet, lastRow, _lastCol)
+            Dim lastRow, contentCol As Integer
+            UsedRange(sheet, lastRow, _lastCol, contentCol)
             _headerLines = ParseHeader(Info.Header)
             _footerLines = ParseHeader(Info.Footer)
             _headerH = BlockHeight(_headerLines)
@@ -47,24 +49,40 @@ Namespace FarPoint.Win.Spread
             Dim m = Info.Margin
             Dim contentW = If(_showRowHdr, _rhcp.Last(), 0) + _cp(_lastCol + 1)
             Dim availW = (PageWidth - m.Left - m.Right) * 0.96F
-            Scale = If(contentW > availW AndAlso contentW > 0, availW / contentW, 1)
+            ' Smart printing shrinks the sheet to the page width; otherwise it prints at full size.
+            Scale = If(Info.UseSmartPrint AndAlso contentW > availW AndAlso contentW > 0, availW / contentW, 1)
+            Dim bands As New List(Of Tuple(Of Integer, Integer)) From {Tuple.Create(0, _lastCol)}
+            If contentW * Scale > availW + 0.5F Then
+                bands.Clear()
+                Dim bandStart = 0, room = availW - If(_showRowHdr, _rhcp.Last(), 0)
+                For c = 1 To _lastCol
+                    If _cp(c + 1) - _cp(bandStart) > room Then bands.Add(Tuple.Create(bandStart, c - 1)) : bandStart = c
+                Next
+                bands.Add(Tuple.Create(bandStart, _lastCol))
+                ' Pages of empty columns only are left out.
+                bands.RemoveAll(Function(b) b.Item1 > contentCol)
+            End If
             Dim hdrPx = If(_showColHdr, _hrp.Last(), 0)
             Dim availH = ((PageHeight - m.Top - m.Bottom - m.Header - m.Footer) * 0.96F - _headerH - _footerH) / Scale - hdrPx
             availH = Math.Max(availH, 20)
+            Dim rows As New List(Of Tuple(Of Integer, Integer))
             Dim start = 0
             For r = 0 To lastRow
-                Dim h = _rp(r + 1) - _rp(r)
                 If r > start AndAlso (sheet.Data.RowList(r).PageBreak OrElse _rp(r + 1) - _rp(start) > availH) Then
-                    Pages.Add(Tuple.Create(start, r - 1))
+                    rows.Add(Tuple.Create(start, r - 1))
                     start = r
                 End If
             Next
-            If lastRow >= 0 Then Pages.Add(Tuple.Create(start, lastRow))
-            If Pages.Count = 0 Then Pages.Add(Tuple.Create(0, -1))
+            If lastRow >= 0 Then rows.Add(Tuple.Create(start, lastRow))
+            If rows.Count = 0 Then rows.Add(Tuple.Create(0, -1))
+            For Each band In bands
+                Pages.AddRange(rows)
+                _pageCols.AddRange(rows.Select(Function(x) band))
+            Next
         End Sub
 
-        ''' <summary>The last row and column that hold anything to print (a value, a border, a colour or a span).</summary>
-        Private Shared Sub UsedRange(sheet As SheetView, ByRef lastRow As Integer, ByRef lastCol As Integer)
+        ''' <summary>The last row and column that hold anything to print (a value, a border, a colour or a span); contentCol leaves spans out.</summary>
+        Private Shared Sub UsedRange(sheet As SheetView, ByRef lastRow As Integer, ByRef lastCol As Integer, ByRef contentCol As Integer)
             lastRow = -1 : lastCol = -1
             Dim colIndex As New Dictionary(Of AxisItem, Integer)
             For c = 0 To sheet.ColumnCount - 1
@@ -81,6 +99,7 @@ Namespace FarPoint.Win.Spread
                     lastCol = Math.Max(lastCol, c)
                 Next
             Next
+            contentCol = lastCol
             For Each s In sheet.Data.Spans
                 lastRow = Math.Max(lastRow, Math.Min(s.Row + s.RowCount, sheet.RowCount) - 1)
                 lastCol = Math.Max(lastCol, Math.Min(s.Column + s.ColumnCount, sheet.ColumnCount) - 1)
@@ -99,14 +118,14 @@ Namespace FarPoint.Win.Spread
             DrawHeaderBlock(hf, _headerLines, 0, index)
             Dim bodyTop = top + (_headerH + m.Header * 0.96F) * unit
             Dim s = makeSurface(unit * Scale, left, bodyTop)
-            Dim page = Pages(index)
+            Dim page = Pages(index), cols = _pageCols(index)
             Dim rw = If(_showRowHdr, _rhcp.Last(), 0)
             Dim hh = If(_showColHdr, _hrp.Last(), 0)
             Dim showGrid = Info.ShowGrid
             If _lastCol >= 0 Then
-                If hh > 0 Then Render.DrawBlock(s, Sheet, Sheet.HeaderArea, _hrp, _cp, 0, Sheet.HeaderArea.RowCount - 1, 0, _lastCol, rw, 0, True, True, Info.ShowColor)
+                If hh > 0 Then Render.DrawBlock(s, Sheet, Sheet.HeaderArea, _hrp, _cp, 0, Sheet.HeaderArea.RowCount - 1, cols.Item1, cols.Item2, rw, 0, True, True, Info.ShowColor)
                 If rw > 0 AndAlso page.Item2 >= page.Item1 Then Render.DrawBlock(s, Sheet, Sheet.RowHeaderArea, _rp, _rhcp, page.Item1, page.Item2, 0, Sheet.RowHeaderArea.ColumnCount - 1, 0, hh, True, True, Info.ShowColor)
-                If page.Item2 >= page.Item1 Then Render.DrawBlock(s, Sheet, Sheet.Data, _rp, _cp, page.Item1, page.Item2, 0, _lastCol, rw, hh, False, showGrid AndAlso Info.ShowBorder, Info.ShowColor)
+                If page.Item2 >= page.Item1 Then Render.DrawBlock(s, Sheet, Sheet.Data, _rp, _cp, page.Item1, page.Item2, cols.Item1, cols.Item2, rw, hh, False, showGrid AndAlso Info.ShowBorder, Info.ShowColor)
             End If
             Dim footTop = (PageHeight - m.Bottom) * unit * 0.96F - _footerH * unit
             Dim ff = makeSurface(unit, left, footTop)

@@ -24,12 +24,15 @@ Namespace pelnodexEMRNewViewer
             End Using
         End Sub
 
-        ''' <summary>Print settings of one sheet: header text, print dialog, smart printing and, when a file name is given, PDF output to it.</summary>
+        ''' <summary>Print settings of one sheet: header text, print dialog, smart printing, no row or column headers and, when a file name is given, PDF output to it.</summary>
         Public Sub PrintInfoSetting(spr As FpSpread, sheetIndex As Integer, header As String, showPrintDialog As Boolean, useSmartPrint As Boolean, pdfFileName As String)
             Dim info = spr.Sheets(sheetIndex).PrintInfo
             If header <> "" Then info.Header = header
             info.ShowPrintDialog = showPrintDialog
             info.UseSmartPrint = useSmartPrint
+            ' The printed record leaves out the row and column headers, as the screen does.
+            info.ShowRowHeader = PrintHeader.Hide
+            info.ShowColumnHeader = PrintHeader.Hide
             info.PrintToPdf = pdfFileName <> ""
             info.PdfFileName = pdfFileName
         End Sub
