@@ -34,8 +34,8 @@ Public Class EMRFormListController
             For Each emrForm In emrFormlistModels
                 Save(emrForm)
             Next
+            _view.ShowMessage("저장되었습니다.!!")
         End If
-        _view.ShowMessage("저장되었습니다.!!")
         LoadFormListToSheet()
     End Sub
 
