@@ -168,7 +168,7 @@ Partial Public Class FrmEMRPatientTripList
             ErrLog2(sSql, True)
         End Try
         ' No rows returns False with the grid already cleared.
-        If Myrs.Rows.Count = 0 Then
+        If Myrs Is Nothing OrElse Myrs.Rows.Count = 0 Then
             Myrs = Nothing
             patientTripList = False
             Exit Function
@@ -288,7 +288,7 @@ Partial Public Class FrmEMRPatientTripList
             .UseSmartPrint = True
 
             ' Only the setup button passes True, so printing opens the print dialog first.
-            If prtDialog Then .ShowPrintDialog = True
+            .ShowPrintDialog = prtDialog
             sprList.PrintSheet(0)
             '--------------------------------------End of code algorithm ---------------------------------------
         End With
@@ -328,7 +328,7 @@ Partial Public Class FrmEMRPatientTripList
         Catch ex As Exception
             ErrLog2(sSql, True)
         End Try
-        If Myrs.Rows.Count = 0 Then
+        If Myrs Is Nothing OrElse Myrs.Rows.Count = 0 Then
             Myrs = Nothing
             injukSeek = False
             Exit Function
