@@ -135,7 +135,7 @@ Partial Public Class 초진차트
             iCnt = SetValue("병명", Nothing)
             .Rows(iCnt).Height = 45
 
-            For Each Item In New String() {"C/C", "P/I", "P/Hx", "S/Hx", "F/Hx", "ROS", "PLAN"}
+            For Each Item In New String() {"C/C", "P/I", "P/Hx", "S/Hx", "F/Hx", "ROS", "PLAN", "SE", "LAB", "DIAG"}
                 iCnt = SetValue(Item, Nothing)
                 .Rows(iCnt).Height = 100
                 .Rows(iCnt).Visible = True
