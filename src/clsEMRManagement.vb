@@ -44,7 +44,10 @@ Public Class clsEMRManagement
     Public Function EMRPatientTripList(ByVal tCon As MySqlConnection, ByVal twsRec As SuRec, ByVal twksRec() As KwaSuRec, Optional ByVal tUsrR As userRecord = Nothing, Optional ByVal tappPath As String = "") As Boolean
         Dim FrmEMRPatientTripList As New FrmEMRPatientTripList
 
-        If modCommon.FormActing("frmEMRPatientTripList") Then Return False
+        If modCommon.FormActing("frmEMRPatientTripList") Then
+            FrmEMRPatientTripList.Dispose()
+            Return False
+        End If
 
         modCommon.DbConnection = tCon
         modCommon.WSREC = twsRec
@@ -57,6 +60,7 @@ Public Class clsEMRManagement
 
         If modCommon.WSREC.PassYn AndAlso Trim(tUsrR.Part) <> "9" Then
             modCommon.Msg("관리자인 경우만 사용 할 수 있습니다.!!", MessageBoxButtons.OK, 1, "")
+            FrmEMRPatientTripList.Dispose()
             Return False
         End If
 
@@ -111,6 +115,7 @@ Public Class clsEMRManagement
 
         frm.ShowDialog()
 
+        frm.Dispose()
         frm = Nothing
     End Sub
 
@@ -144,6 +149,7 @@ Public Class clsEMRManagement
         Dim ctrl As New EMRFormListController(frm)
 
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 End Class
