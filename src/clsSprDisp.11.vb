@@ -326,7 +326,7 @@ Partial Public Class clsSprDisp
             AddSpanSet(sprObj.ActiveSheet, 49, 9, 1, 9, IIf(onnhR.Emotion = "1" And onnhR.EmotionText <> "", "(" & onnhR.EmotionText & ")", ""), strFont, CellHorizontalAlignment.Left, CellVerticalAlignment.Center)
             AddSpanSet(sprObj.ActiveSheet, 50, 9, 1, 9, IIf(onnhR.Emotion = "2" And onnhR.EmotionText <> "", "(" & onnhR.EmotionText & ")", ""), strFont, CellHorizontalAlignment.Left, CellVerticalAlignment.Center)
             AddSpanSet(sprObj.ActiveSheet, 51, 10, 1, 8, IIf(onnhR.Emotion = "3" And onnhR.EmotionText <> "", "(" & onnhR.EmotionText & ")", ""), strFont, CellHorizontalAlignment.Left, CellVerticalAlignment.Center)
-            AddSpanSet(sprObj.ActiveSheet, 52, 8, 1, 9, IIf(onnhR.Emotion = "4" And onnhR.EmotionText <> "", "(" & onnhR.EmotionText & ")", ""), strFont, CellHorizontalAlignment.Left, CellVerticalAlignment.Center)
+            AddSpanSet(sprObj.ActiveSheet, 52, 9, 1, 9, IIf(onnhR.Emotion = "4" And onnhR.EmotionText <> "", "(" & onnhR.EmotionText & ")", ""), strFont, CellHorizontalAlignment.Left, CellVerticalAlignment.Center)
 
             AddSpanSet(sprObj.ActiveSheet, 48, 18, 1, 5, " 5) 친구관계", strFont, CellHorizontalAlignment.Left, CellVerticalAlignment.Center)
             CheckBoxSet(sprObj.ActiveSheet, 49, 19, 1, 4, "많   다", strFont, IIf(onnhR.Friendship = "1", True, False), CellHorizontalAlignment.Left, CellVerticalAlignment.Center, "L")
