@@ -156,13 +156,13 @@ Partial Public Class clsSprDisp
             .Cells(68, 1).ForeColor = Color.Red
 
             .AddSpanCell(69, 1, 1, 10)
-            .Cells(69, 1).Value = "  9. 일어나 앉기"
+            .Cells(69, 1).Value = "  9. 방밖으로 나오기"
             .Cells(69, 1).VerticalAlignment = CellVerticalAlignment.Center
             .Cells(69, 1).HorizontalAlignment = CellHorizontalAlignment.Left
             .Cells(69, 1).Font = BasicFont
 
             .AddSpanCell(70, 1, 1, 10)
-            .Cells(70, 1).Value = "  10. 방밖으로 나오기"
+            .Cells(70, 1).Value = "  10. 화장실 사용하기"
             .Cells(70, 1).VerticalAlignment = CellVerticalAlignment.Center
             .Cells(70, 1).HorizontalAlignment = CellHorizontalAlignment.Left
             .Cells(70, 1).Font = BasicFont
