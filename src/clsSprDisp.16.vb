@@ -717,7 +717,7 @@ Partial Public Class clsSprDisp
             .Cells(132, 17).Font = fontNormal
 
             Call .AddSpanCell(132, 18, 1, 6)
-            .Cells(132, 18).Value = "2. 501-100ml"
+            .Cells(132, 18).Value = "2. 501-1000ml"
             .Cells(132, 18).VerticalAlignment = CellVerticalAlignment.Center
             .Cells(132, 18).HorizontalAlignment = CellHorizontalAlignment.Left
             .Cells(132, 18).Font = fontNormal
@@ -745,7 +745,7 @@ Partial Public Class clsSprDisp
             .Cells(132, 31).Font = fontNormal
 
             Call .AddSpanCell(132, 32, 1, 6)
-            .Cells(132, 32).Value = "5. 1501-2000ml"
+            .Cells(132, 32).Value = "4. 1501-2000ml"
             .Cells(132, 32).VerticalAlignment = CellVerticalAlignment.Center
             .Cells(132, 32).HorizontalAlignment = CellHorizontalAlignment.Left
             .Cells(132, 32).Font = fontNormal
@@ -761,7 +761,7 @@ Partial Public Class clsSprDisp
             .Cells(132, 38).Font = fontNormal
 
             Call .AddSpanCell(132, 39, 1, 6)
-            .Cells(132, 39).Value = "6. 2001ml이상"
+            .Cells(132, 39).Value = "5. 2001ml이상"
             .Cells(132, 39).VerticalAlignment = CellVerticalAlignment.Center
             .Cells(132, 39).HorizontalAlignment = CellHorizontalAlignment.Left
             .Cells(132, 39).Font = fontNormal
