@@ -127,6 +127,10 @@ Partial Public Class clsSprDisp
                     Dim retSpd As SheetView = newViewer.axSpreadConvert(fileN)
 
                     If retSpd Is Nothing Then
+                        If IO.File.Exists(fileN) Then
+                            IO.File.Delete(fileN)
+                        End If
+
                         Return False
                     End If
 
