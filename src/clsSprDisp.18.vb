@@ -191,6 +191,8 @@ Partial Public Class clsSprDisp
                                     iiGDI.subCode = Trim(laR.Item("la_subcode") & "")
                                     iiGDI.subMyung = Trim(laR.Item("la_submyung") & "")
                                     iiGDI.Values = Trim(laR.Item("la_values") & "")
+                                    iiGDI.abNormal = "0"
+                                    If IsNumeric(iiGDI.Values) Then iiGDI.abNormal = abnormalCheck(iiGDI.ysCode, iiGDI.subCode, iiGDI.Values, PatientRecord.Sex, PatientRecord.Age)
                                     iiGDI.Jungsang = Trim(laR.Item("la_jungsang") & "")
                                     Dim laInDate As String = Trim(laR.Item("la_indate") & "")
                                     Dim laAcDate As String = Trim(laR.Item("la_acdate") & "")
