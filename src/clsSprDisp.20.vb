@@ -133,7 +133,7 @@ Partial Public Class clsSprDisp
                                         Case 4 : RcBn = 32
                                         Case 5 : RcBn = 38
                                         Case 6 : RcBn = 40
-                                        Case 7 : RcBn = 42
+                                        Case 7 : RcBn = 43
                                         Case 8 : RcBn = 46
                                     End Select
                                     BorderSet(sprObj.ActiveSheet, RcDisp, RcBn, RcDisp, RcBn, Nothing, False, False, True, False)
