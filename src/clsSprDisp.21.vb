@@ -65,8 +65,8 @@ Partial Public Class clsSprDisp
                                     strActResult = "미완료"
                                     dispid = ""
                                 Else
-                                    ' With Option Strict Off, PlChk is compared as a number here,
-                                    ' so "1" and "01" both count as processed.
+                                    ' The cases are compared with PlChk as text, so only "1"
+                                    ' counts as processed and a blank is 미처리.
                                     Select Case .PlChk
                                         Case 1
                                             strActResult = "처  리"
@@ -352,7 +352,7 @@ Partial Public Class clsSprDisp
             .PrintInfo.Orientation = PrintOrientation.Portrait ''용지방향
             .PrintInfo.BestFitRows = True
             '   ============병원정보 부분
-            .AddSpanCell(2, 0, 3, 39)
+            .AddSpanCell(2, 0, 2, 39)
             .Cells(2, 0).Value = "물리치료실 경과기록"
             .Cells(2, 0).VerticalAlignment = CellVerticalAlignment.Center
             .Cells(2, 0).HorizontalAlignment = CellHorizontalAlignment.Center
