@@ -174,6 +174,8 @@ Partial Public Class clsSprDisp
                     If yYmd <> Trim(oejclR(JRow).Date) Then
                         Call modComSpread.AddSpanSet(sprObj.ActiveSheet, MyRow, 1, 1, 4, vbFormat(oejclR(JRow).Date, "0000-00-00"), Nothing, CellHorizontalAlignment.Center, CellVerticalAlignment.Center)
                         yYmd = Trim(oejclR(JRow).Date)
+                        ysCode = ""
+                        ysMyung = ""
                     End If
 
                     '진료실
@@ -188,8 +190,8 @@ Partial Public Class clsSprDisp
                     Select Case Gubun
                         Case "01"
                             ' The code and the name are blanked separately when they repeat the
-                            ' row above. Neither is reset when the date changes, so the same code
-                            ' on the next day also stays blank.
+                            ' row above. Both are reset when the date changes, so the same code
+                            ' on the next day is shown again.
                             If ysCode <> oejclR(JRow).ysCode Then
                                 Call modComSpread.AddSpanSet(sprObj.ActiveSheet, MyRow, 13, 1, 4, oejclR(JRow).ysCode, Nothing, CellHorizontalAlignment.Left, CellVerticalAlignment.Center)
                                 ysCode = oejclR(JRow).ysCode
