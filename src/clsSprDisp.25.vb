@@ -50,6 +50,7 @@ Partial Public Class clsSprDisp
             If sprObj Is Nothing OrElse sprObj.IsDisposed Then Return False
             ' Keeps the UI responsive while each session is queried.
             DoEvents(10)    'psyFormDisplay
+            If sprObj Is Nothing OrElse sprObj.IsDisposed Then Return False
 
             SqlStr = " SELECT * FROM psysingletherapy "
             Select Case elR.Code
@@ -327,7 +328,7 @@ Partial Public Class clsSprDisp
             Call AddSpanSet(sprObj.ActiveSheet, 5, 1, 1, 5, "날짜", , 2, 2)
             Call AddSpanSet(sprObj.ActiveSheet, 5, 6, 1, 13, "프로그램", , 2, 2)
             Call AddSpanSet(sprObj.ActiveSheet, 5, 19, 1, 20, "평    가", , 2, 2)
-            Call AddSpanSet(sprObj.ActiveSheet, 5, 40, 1, 4, "평가자", , 2, 2)
+            Call AddSpanSet(sprObj.ActiveSheet, 5, 39, 1, 4, "평가자", , 2, 2)
             Call AddSpanSet(sprObj.ActiveSheet, 5, 43, 1, 3, "사인", , 2, 2)
             Call AddSpanSet(sprObj.ActiveSheet, 5, 46, 1, 3, "의사사인", , 2, 2)
 
