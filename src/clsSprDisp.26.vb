@@ -91,7 +91,7 @@ Partial Public Class clsSprDisp
             End If
             ' Characters 4 to 7 of the room code are used, with one leading zero dropped and "호"
             ' appended. For example, "0301" becomes "301호".
-            injukinfo.bsCode = Mid(ReadDt.Rows(0)("bscode"), 4, 4)
+            injukinfo.bsCode = Mid(ReadDt.Rows(0)("bscode").ToString(), 4, 4)
             If Left(injukinfo.bsCode, 1) = "0" Then
                 injukinfo.bsCode = Mid(injukinfo.bsCode, 2) + "호"
             Else
