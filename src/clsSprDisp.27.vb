@@ -191,7 +191,7 @@ Partial Public Class clsSprDisp
             '타이틀 ROW 불러오기
             CellX(workSheet, 1 + TitleRow, DataInputCol).Value = True
             CellX(workSheet, 1 + TitleRow, DataInputCol).Tag = dR("ff_auto")
-            CellX(workSheet, 2 + TitleRow, DataInputCol).Value = dR("ff_etc1")
+            If 2 + TitleRow < Srow Then CellX(workSheet, 2 + TitleRow, DataInputCol).Value = dR("ff_etc1")
             CellX(workSheet, workSheet.RowCount - 2, DataInputCol).Value = dR("ff_inuser")
             '완료사인 불려오기
             If Not FFsaves.ffSetSign(dR("ff_auto"), EnumFixedFormSaves.입력) Is Nothing Then
