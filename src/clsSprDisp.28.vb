@@ -516,9 +516,9 @@ Partial Public Class clsSprDisp
 
         ' Scol is ByVal, so advancing it only moves the local start to the next day, and the
         ' caller's value is unchanged. Each pass adds one three-column title span, and the
-        ' loop runs once per sheet column.
-        For Each sp As Object In sheet1.Columns
-            sheet1.AddSpanCell(0 + TitleRow, Scol, 1, 3)
+        ' loop runs once per later day.
+        For i = 1 To Period
+            sheet1.AddSpanCell(0 + TitleRow, Scol + 4, 1, 3)
             Scol = Scol + 4
         Next
         sheet1 = Nothing
