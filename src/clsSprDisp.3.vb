@@ -274,6 +274,12 @@ Partial Public Class clsSprDisp
         Next
 
 
+        If sprObj Is Nothing OrElse sprObj.IsDisposed Then
+            dtMaster.Dispose()
+            dtMaster = Nothing
+            Return False
+        End If
+
         dtMaster.Dispose()
         '기록지정리과정에서 요청 2019-05-20
         With sprObj.ActiveSheet
@@ -456,11 +462,11 @@ Partial Public Class clsSprDisp
 
                     rowIDX = rowIDX + 1
 
-                    ' Splits on LF only. With CRLF text, the CR stays at the end of each line.
+                    ' Splits on LF, or on CR when there is no LF. With CRLF text, the CR stays at the end of each line.
                     Dim codeLines() = oepR(l).Progress.Split(vbLf)
 
 
-                    If codeLines.Count < 0 Then
+                    If codeLines.Count < 2 Then
                         codeLines = oepR(l).Progress.Split(vbCr)
                     End If
 
