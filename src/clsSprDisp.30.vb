@@ -74,7 +74,7 @@ Partial Public Class clsSprDisp
             Call SpreadMake(sprObj)
 
         End If
-        Call mdFormHeaderDisplay(sprObj, Symd, Eymd, False)
+        Call mdFormHeaderDisplay(sprObj, Symd, Eymd, tHanbang)
 
 
         di = 0
@@ -417,7 +417,7 @@ Partial Public Class clsSprDisp
                 emrInputPrintSheet.Tag = lastSheetTag
                 sprObj.Sheets.Remove(sprObj.ActiveSheet)
             Else
-                sprObj = New FarPoint.Win.Spread.FpSpread
+                sprObj.Sheets.Remove(sprObj.ActiveSheet)
             End If
 
             sprObj.Sheets.Add(emrInputPrintSheet)

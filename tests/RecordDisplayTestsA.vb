@@ -119,7 +119,7 @@ Public Class RecordDisplayTestsA
         Dim md = Show(Function(d, s) d.mdFormDisplay(s, Ymd, Ymd, "", False))
         Assert.Contains("md약", md) : Assert.DoesNotContain("hmd약", md) : Assert.Contains("참고", md)
         Dim hmd = Show(Function(d, s) d.mdFormDisplay(s, Ymd, Ymd, "", True))
-        Assert.Contains("hmd약", hmd) : Assert.DoesNotContain("md약", hmd)
+        Assert.Contains("hmd약", hmd) : Assert.DoesNotContain("md약", hmd) : Assert.Contains("【 한  방  투  약  주  사  기  록  지 】", hmd)
     End Sub
 
     <Fact>
