@@ -393,7 +393,7 @@ Partial Public Class clsSprDisp
                     If Not .Shift = Trim(oRs.Rows(r + 1).Item("ntps_shift") & "") Then
                         ListNtps.Add(ntpsListR)
                         ntpsListR = Nothing
-                        ntpsCnt = 0
+                        ntpsCnt = -1
                     End If
                 End If
 
