@@ -183,10 +183,10 @@ Partial Public Class clsSprDisp
 
                 aSheetView = Nothing
 
-                If sprObj IsNot Nothing AndAlso Not sprObj.IsDisposed Then sprObj.ResumeLayout()
             End If
 
         End If
+        If sprObj IsNot Nothing AndAlso Not sprObj.IsDisposed Then sprObj.ResumeLayout()
     End Sub
 
 End Class
