@@ -281,7 +281,7 @@ Partial Public Class clsSprDisp
             For i = 0 To 52
                 middle_row = 1
                 Select Case i
-                    Case 3, 4, 5, 6, 13, 14, 15, 16, 17, 18, 21, 22, 30, 31, 34, 37, 51, 52, 53
+                    Case 3, 4, 5, 6, 13, 14, 15, 16, 17, 18, 20, 21, 22, 30, 31, 34, 37, 51, 52, 53
                         middle_row = 3
                     Case 36, 41
                         middle_row = 8
