@@ -212,6 +212,7 @@ Partial Public Class clsSprDisp
                 ' Unlike case 1, no monitoring rows is not a failure: an empty monitoring form is
                 ' loaded and the function still returns True.
                 If dt.Rows.Count() = 0 Then
+                    If sprObj Is Nothing = True Then SpreadMake(sprObj)
                     Dim emptyFormObje : emptyFormObje = DllReflection("cspPsyTheraphy.dll", "clsPsyTheraphy")
                     emptyFormObje.PsyTheraphyMonitoringFormLoad(sprObj, sprObj.ActiveSheetIndex)
 
@@ -286,7 +287,7 @@ Partial Public Class clsSprDisp
             sprObj.Sheets.Remove(sprObj.ActiveSheet)
 
         Else
-            sprObj = New FpSpread
+            sprObj.Sheets.Remove(sprObj.ActiveSheet)
         End If
 
         sprObj.Sheets.Add(sv)
@@ -328,7 +329,7 @@ Partial Public Class clsSprDisp
             sprObj.Sheets.Remove(sprObj.ActiveSheet)
 
         Else
-            sprObj = New FpSpread
+            sprObj.Sheets.Remove(sprObj.ActiveSheet)
         End If
 
         sprObj.Sheets.Add(sv)
