@@ -142,6 +142,7 @@ Partial Public Class clsSprDisp
             AddSpanSet(Host.Spread.ActiveSheet, rRow, 33, 1, 1, CStr(0), Host.CellFont, CellHorizontalAlignment.Right, CellVerticalAlignment.Center)
             AddSpanSet(Host.Spread.ActiveSheet, rRow, 34, 1, 1, CStr(0), Host.CellFont, CellHorizontalAlignment.Right, CellVerticalAlignment.Center)
             AddSpanSet(Host.Spread.ActiveSheet, rRow, 35, 1, 1, CStr(0), Host.CellFont, CellHorizontalAlignment.Right, CellVerticalAlignment.Center)
+            AddSpanSet(Host.Spread.ActiveSheet, rRow, 36, 1, 1, CStr(0), Host.CellFont, CellHorizontalAlignment.Right, CellVerticalAlignment.Center)
             AddSpanSet(Host.Spread.ActiveSheet, rRow, 37, 1, 1, CStr(0), Host.CellFont, CellHorizontalAlignment.Right, CellVerticalAlignment.Center)
             AddSpanSet(Host.Spread.ActiveSheet, rRow, 38, 1, 1, CStr(0), Host.CellFont, CellHorizontalAlignment.Right, CellVerticalAlignment.Center)
             AddSpanSet(Host.Spread.ActiveSheet, rRow, 39, 1, 1, CStr(0), Host.CellFont, CellHorizontalAlignment.Right, CellVerticalAlignment.Center)
