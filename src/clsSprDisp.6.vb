@@ -20,10 +20,11 @@ Partial Public Class clsSprDisp
         Dim ibJaryo1 As List(Of String) = Nothing
         Dim ibJaryo2 As List(Of String) = Nothing
         Dim RowCnt As Integer = NeyongRowsCountRead(oenR.Neyong1, oenR.Neyong2, ibJaryo1, ibJaryo2, sprObj, TblName)
-        ' Static, so the value survives between calls on this instance: the date is written only
-        ' on the first note of each new date, and following notes of the same day leave the date
-        ' column blank.
+        ' Static, so the value survives between calls on this instance: the date is written on
+        ' the first note of each form and of each new date, and following notes of the same day
+        ' leave the date column blank.
         Static YmdFst As String = ""
+        If Inx = 1 Then YmdFst = ""
         Dim SignImg As Image = Nothing
 
         With sprObj.ActiveSheet
