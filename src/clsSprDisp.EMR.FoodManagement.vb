@@ -96,8 +96,8 @@ Partial Public Class clsSprDisp
 
             ' DoEvents lets the form close mid-loop, so the control is rechecked before each
             ' day is read and drawn.
-            If sprObj Is Nothing OrElse sprObj.IsDisposed Then Return False
             Call DoEvents(10)
+            If sprObj Is Nothing OrElse sprObj.IsDisposed Then Return False
 
             ' A fresh array per day. Slot 0 is a placeholder; the read fills from index 1.
             Dim efmR(0) As EMRFoodManagementRecord
