@@ -111,6 +111,7 @@ Partial Public Class clsSprDisp
             SheetViewDis.Tag = beforeSheetTag
             sprObj.Sheets.Remove(sprObj.ActiveSheet)
         Else
+            sprObj.Dispose()
             sprObj = New FpSpread
         End If
         sprObj.Sheets.Add(SheetViewDis)
