@@ -233,12 +233,12 @@ Partial Public Class clsSprDisp
 
                 Dim bIsNewDate As Boolean = False
 
-                ' A day's rows are flushed on the last row, or from the second row on when the
+                ' A day's rows are flushed on the last row, or when the
                 ' next row has another date.
                 If row_n Is Nothing Then
                     bIsNewDate = True
                 Else
-                    If Ri > 0 AndAlso .ChYmd <> Trim(row_n("ch_ymd") & "") Then
+                    If .ChYmd <> Trim(row_n("ch_ymd") & "") Then
                         bIsNewDate = True
                     End If
                 End If
