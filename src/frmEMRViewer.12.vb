@@ -51,12 +51,18 @@ Partial Public Class frmEMRViewer
                 Dim balhangR = New BalHangRecord
                 Call HistoryInsert_Head(lR.Chart, lR.Search_Symd, lR.Search_Eymd, balhangR)
                 Call SaveEMRPrintLog(lR, PDF)
+                If PDF Then
+                    GetNames_PDF(lR.Chart, lR.Suname, lR.FormMyung, lR.Ymd, PDFSavePath, PDF_FilePath)
+                End If
                 DocumentPrint(PDF, PDF_FilePath, Nothing, balhangR, ti, "")
                 If PDF Then
                     System.Diagnostics.Process.Start("explorer.exe", "/root," & PDFSavePath)
                 End If
 
                 Call LogTitle("진료기록사본증명서")
+                If PDF Then
+                    GetNames_PDF(lR.Chart, lR.Suname, "진료기록사본증명서", lR.Ymd, PDFSavePath, PDF_FilePath)
+                End If
                 Call CoverPrint_Spread(ChartRecord.Chart, balhangR.Num, ti, PDF_FilePath)
             Case Else
                 BarShow(True)
@@ -85,10 +91,9 @@ Partial Public Class frmEMRViewer
                     Call HistoryInsert_Head(chart, Symd, Eymd, balhangR)
                     For i = 0 To tabList.Tabs.Count - 1
                         Dim lR As modEMRStructure.emrListRecord = DirectCast(GetSheetViewByTabName(tabList.Tabs(i).Name).Tag, modEMRStructure.emrListRecord)
-                        ' This runs for every tab, whether or not the tab matches the current
-                        ' group.
-                        Call SaveEMRPrintLog(lR, PDF)
                         If chart = lR.Chart AndAlso Symd = lR.Search_Symd AndAlso Eymd = lR.Search_Eymd Then
+                            ' This runs only for tabs that match the current group.
+                            Call SaveEMRPrintLog(lR, PDF)
                             tabList.SelectedTabIndex = i
                             ' PageCount runs across all groups, so the bar counts against the
                             ' total number of tabs.
@@ -194,6 +199,7 @@ Partial Public Class frmEMRViewer
 #Region "일괄플린트"
     Private Sub btnbatchPrint_Click(sender As Object, e As EventArgs) Handles btnPDF_일괄리스트.Click, btn출력_일괄리스트.Click
         If sprEMRList.ActiveSheetIndex = 1 Then Exit Sub
+        If Not AuthChk(CurrentUser, "EMR뷰어", "P", True) Then Return
         If cmbSayu.Text = "" Then
             Msg("출력 시 출력 사유가 필요합니다. 사유를 입력하세요.!!!", MessageBoxButtons.OK, 1, "")
             cmbSayu.Focus()

@@ -34,21 +34,25 @@ Public Class PrintJobTests
 
     <Fact>
     Public Sub PdfOfTheCurrentTabWritesTheFileTheNumberAndTheLog()
+        Dim folder = Path.Combine(Path.GetTempPath(), "garviLin-i10-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
         Using answer As New DialogAnswer(DialogResult.Yes), frm = OpenViewer("i10p", ChartA)
             OpenRecords(frm)
             Ctl(Of CheckBox)(frm, "chkCover").Checked = True
+            Ctl(Of Control)(frm, "btnEditPDFPath").Text = folder
             frm.cmbSayu.Text = "보험사 제출"
-            Dim since = Date.Now.AddSeconds(-1)
             frm.btnPDF.PerformClick()
 
-            Dim pdf = NewPdfs(Path.Combine(Application.StartupPath, "temp"), since).Single()
-            Assert.Contains(NoteA, PdfText(pdf))
+            Assert.Equal({"경과기록지(2024-01-02).pdf", "진료기록사본증명서(2024-01-02).pdf"},
+                         Directory.GetFiles(folder).Select(AddressOf Path.GetFileName).OrderBy(Function(f) f, StringComparer.Ordinal).ToArray())
+            Assert.Contains(NoteA, PdfText(Path.Combine(folder, "경과기록지(2024-01-02).pdf")))
             Dim bh = TestDb.Rows("SELECT bhl_num, bhl_symd, bhl_eymd, bhl_inuser FROM balhanglist WHERE bhl_chart = @p0", ChartA).Rows.Cast(Of DataRow).Single()
             Assert.Equal({Date.Now.ToString("yyyyMM"), "20240101", "20240131", "i10p"}, {Left(bh(0), 6), bh(1), bh(2), bh(3)})
             Dim log = TestDb.Rows("SELECT pl_gubun, pl_user, pl_subprogram, pl_reason, pl_bigo FROM programlog WHERE pl_chart = @p0", ChartA).Rows.Cast(Of DataRow).Single()
             Assert.Equal({"PDF", "i10p", "경과기록지", "보험사 제출", "김일공 조회기간 : 2024년01월02일 ~ 2024년01월02일"}, log.ItemArray.Select(Function(v) v.ToString()).ToArray())
             frm.Close()
         End Using
+        Directory.Delete(folder, True)
     End Sub
 
     <Fact>
@@ -65,6 +69,8 @@ Public Class PrintJobTests
             Assert.Single(texts, Function(t) t.Contains(NoteA) AndAlso Not t.Contains(NoteB))
             Assert.Single(texts, Function(t) t.Contains(NoteB))
             Assert.Equal(2, TestDb.Rows("SELECT DISTINCT bhl_num FROM balhanglist WHERE bhl_chart IN (@p0, @p1)", ChartA, ChartB).Rows.Count)
+            ' One log row a printed form, written in its own patient's group only.
+            Assert.Equal({ChartA, ChartB}, TestDb.Rows("SELECT pl_chart FROM programlog WHERE pl_chart IN (@p0, @p1) ORDER BY pl_chart", ChartA, ChartB).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()).ToArray())
             frm.Close()
         End Using
     End Sub
@@ -104,6 +110,9 @@ Public Class PrintJobTests
                 OpenRecords(frm)
                 frm.cmbSayu.Text = "보험사 제출"
                 frm.btnPDF.PerformClick()
+                Dim list = frm.sprEMRList.Sheets(0)
+                list.Cells(NoteRows(frm).Single(), list.Columns("C").Index).Value = True
+                frm.btnPDF_일괄리스트.RaiseClick()
                 frm.Close()
             End Using
             Using frm = OpenViewer("i10p", ChartA)
