@@ -233,12 +233,13 @@ Partial Public Class frmEMRViewer
             Return
         End If
         Dim dt As DataTable = frm입퇴원리스트.GetDataTable(ChartRecord.Chart)
-        ' The table is disposed here only when empty; otherwise the dialog is given it.
+        ' The table is disposed here when empty; otherwise the dialog is given it first.
         If dt.Rows.Count = 0 Then Msg("입원 기록이 없습니다.") : dt.Dispose() : Return
         Dim frm As New frm입퇴원리스트(dt)
         frm.ShowDialog()
 
         Dim Symd = frm.SelectedAdmitDate, Eymd = frm.rtTeymd
+        frm.Dispose() : dt.Dispose()
         Dim sd As String = sFormat(Symd, "0000-00-00"), ed As String = sFormat(Eymd, "0000-00-00")
         ' If the admission date does not form a valid date, the date pickers and the search stay
         ' unchanged.
