@@ -144,6 +144,7 @@ Partial Public Class frmEMRViewer
             Exit Sub
         End If
 
+        Dim doneHanbang As New List(Of Boolean)
         For Each r As DataRow In dt.Rows
             Dim RDsaup As String = Trim(r("doctor_saup") & "")
             ' Val returns 0 for empty or non-numeric text, so those saup values are skipped along
@@ -152,6 +153,8 @@ Partial Public Class frmEMRViewer
 
             Dim tHanbang As Boolean = False
             If UCase(WorkKwaSuRecords(RDsaup).kSetup11) = "Y" Then tHanbang = True
+            If doneHanbang.Contains(tHanbang) Then Continue For
+            doneHanbang.Add(tHanbang)
 
             ' Only the Hanbang flag is passed on. mdListInsert filters md_saup by its own fixed
             ' list, not by RDsaup.
