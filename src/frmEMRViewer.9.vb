@@ -389,6 +389,7 @@ AND ((op_y_symd >= '{1}' AND op_y_symd <= '{2}')
             SqlText &= ControlChars.Lf & " AND pp_weibgu = '" & WeibguCode & "' "
         End If
         SqlText &= ControlChars.Lf & " AND pp_dc <> '1' "
+        SqlText &= ControlChars.Lf & " ORDER BY pp_ymd "
 
         dataTable = My_SELECT(DbConnection, SqlText, WSREC.DBDir)
 
