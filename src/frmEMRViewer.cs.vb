@@ -216,7 +216,7 @@ Partial Public Class frmEMRViewer
         If clsList.CanSelect(GubunName) = False Then Exit Sub
 
         '--[시작]----------------------------------------------
-        If TableExist(DbConnection, "", WSREC.DBDir, "firstchart", False) = False Then Exit Sub
+        If TableExist(DbConnection, "", WSREC.DBDir, "bsh", False) = False Then Exit Sub
         Dim iRet As Integer, strSQL As String, dt As DataTable, dr As DataRow
 
         strSQL = String.Format(" 
