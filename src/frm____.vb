@@ -278,8 +278,10 @@ Partial Public Class frm열람요청
             End If
             My_EXECUTE(DbConnection, sqlInsert, WSREC.DBDir)
 
-            ' The log entry is written with 0 instead of the new row's re_auto.
-            Call cls열람.ReadingLogSave("A", 0, mUsrR.ID, "")
+            ' The log entry is written with the re_auto of the row just inserted.
+            Dim DTn As DataTable = My_SELECT(DbConnection, " SELECT LAST_INSERT_ID() ", WSREC.DBDir)
+            Call cls열람.ReadingLogSave("A", DTn.Rows(0)(0), mUsrR.ID, "")
+            DTn.Dispose()
 
             ' The form is cleared only after the insert, so a cancelled or invalid request keeps
             ' the user's input.

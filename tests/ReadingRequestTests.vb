@@ -95,7 +95,7 @@ Public Class ReadingRequestTests
             req.btn요청.PerformClick()
             Dim row = TestDb.Rows("SELECT * FROM reading WHERE re_chart = '00001200'").Rows.Cast(Of DataRow).Single()
             Assert.Equal({"0", "20240101", "20240131", "보험 심사"}, {row("re_permit"), row("re_request_symd"), row("re_request_eymd"), row("re_request_sayu")})
-            Assert.Equal(1, TestDb.Rows("SELECT * FROM readinglog WHERE rl_gubun = 'A' AND rl_userid = 'i12req'").Rows.Count)
+            Assert.Equal(1, TestDb.Rows("SELECT * FROM readinglog WHERE rl_gubun = 'A' AND rl_userid = 'i12req' AND rl_reauto = @p0", row("re_auto")).Rows.Count)
 
             Decide("00001200", True)
             ' Double-clicking the approved request opens its chart and period in the viewer and searches.
