@@ -46,7 +46,7 @@ Module modEMRManagement
         Catch ex As Exception
             ErrLog2(Sql, True)
         End Try
-        If dt.Rows.Count = 0 Then
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             Return ""
         End If
 
@@ -179,7 +179,7 @@ Module modEMRManagement
         Catch ex As Exception
             ErrLog2(tSql, True)
         End Try
-        If dt.Rows.Count = 0 Then
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             Return 0
         Else
             Dim tRows As DataRow() = dt.Select
@@ -260,7 +260,7 @@ Module modEMRManagement
         Catch ex As Exception
             ErrLog2(Sql, True)
         End Try
-        If dt.Rows.Count = 0 Then
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             Return ""
         End If
 
@@ -378,7 +378,7 @@ Module modEMRManagement
         Catch ex As Exception
             ErrLog2(Sql, True)
         End Try
-        If dt.Rows.Count = 0 Then
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             Return ""
         Else
             Return Trim(dt.Select()(0)("jh_saupmyung") & "")
@@ -535,7 +535,7 @@ Module modEMRManagement
         Catch ex As Exception
             ErrLog2(Sql, True)
         End Try
-        If dt.Rows.Count = 0 Then
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             Return ""
         End If
 
@@ -557,7 +557,7 @@ Module modEMRManagement
         Catch ex As Exception
             ErrLog2(Sql, True)
         End Try
-        If dt.Rows.Count = 0 Then
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             Return ""
         End If
 
@@ -606,7 +606,7 @@ Module modEMRManagement
         Catch ex As Exception
             ErrLog2(Sql, True)
         End Try
-        If dt.Rows.Count = 0 Then
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             Return ""
         End If
 
@@ -651,7 +651,7 @@ Module modEMRManagement
         Catch ex As Exception
             ErrLog("pelnodexEMRJiwon", "FrmFoodmanagement.yuhyungSeek()", Sql, True)
         End Try
-        If dt.Rows.Count = 0 Then
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             Return ""
         End If
 
