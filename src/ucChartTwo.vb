@@ -14,7 +14,7 @@ Partial Public Class 인슐린
         Dim urine As String 'Urine
         Dim ysCode As String '코드
         Dim myung As String '명칭
-        Dim volume As Double '용량
+        Dim volume As String '용량
         Dim part As String '부위
         Dim memo As String '메모
     End Structure

@@ -165,8 +165,10 @@ Public Class RecordDisplayTestsA
     <Fact>
     Public Sub InsulinShowsTheDose()
         Ins("INSERT INTO hosp.insulin (is_chart, is_ymd, is_time, is_myung, is_volume, is_blood) VALUES (@p0, @p1, '0700', '인슐린R', '6', '155')")
+        ' A blood sugar check with no dose given leaves the volume empty.
+        Ins("INSERT INTO hosp.insulin (is_chart, is_ymd, is_time, is_volume, is_blood) VALUES (@p0, @p1, '1200', '', '98')")
         Dim texts = Show(Function(d, s) d.InsulinFormDisplay(s, Ymd, Ymd))
-        Assert.Contains("인슐린R", texts) : Assert.Contains("155", texts) : Assert.Contains("07:00", texts)
+        Assert.Contains("인슐린R", texts) : Assert.Contains("155", texts) : Assert.Contains("07:00", texts) : Assert.Contains("98", texts)
     End Sub
 
     <Fact>
