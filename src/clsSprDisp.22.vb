@@ -30,9 +30,9 @@ Partial Public Class clsSprDisp
         Dim oefmR(0) As EMRFoodManagementRecord
         For Each ciR As modEMRStructure.ChartInfo In elR.ciList
             ' DoEvents lets the form close while dates are still being read, so the sheet is
-            ' checked before every date and the run stops with False once it is gone.
-            If sprObj Is Nothing OrElse sprObj.IsDisposed Then Return False
+            ' checked after the pump before every date and the run stops with False once it is gone.
             DoEvents(10)
+            If sprObj Is Nothing OrElse sprObj.IsDisposed Then Return False
             ' Reset to a single empty slot so rows from the previous date are not displayed again.
             ReDim oefmR(0)
             ' Ymd is expected as eight digits in year, month, day order. Val turns it into a
