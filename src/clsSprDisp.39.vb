@@ -254,6 +254,7 @@ Partial Public Class clsSprDisp
                 ' stays the same.
                 Call sprObj.Sheets.Remove(sprObj.ActiveSheet)
             Else
+                sprObj.Dispose()
                 sprObj = New FpSpread
             End If
 
