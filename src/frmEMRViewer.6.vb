@@ -106,6 +106,7 @@ Partial Public Class frmEMRViewer
             sSql += String.Format(" AND bre_jinchal = '{0}' ", sJinchal)
         End If
         sSql += vbLf & " AND bre_dc <> '1' "
+        sSql += vbLf & " ORDER BY bre_ymd "
 
         Dim oDt As DataTable = My_SELECT(DbConnection, sSql, WSREC.DBDir)
 
