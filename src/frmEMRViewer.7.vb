@@ -182,8 +182,9 @@ Partial Public Class frmEMRViewer
         If Me.sJinchal <> "" Then
             sSql &= String.Format(" AND gd_jinchal = '{0}' ", MySqlHelper.EscapeString(Me.sJinchal & ""))
         End If
-        ' With no ORDER BY, ciList follows the row order the server returns.
+        ' Ordered by date, so ciList(0) is the earliest day.
         sSql &= vbLf & " AND gd_dc <> '1' "
+        sSql &= vbLf & " ORDER BY gd_ymd "
         Dim dt As DataTable = My_SELECT(DbConnection, sSql, WSREC.DBDir)
         If dt.Rows.Count = 0 Then
             dt.Dispose()
