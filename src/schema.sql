@@ -9,7 +9,7 @@
 --   mis1     WSREC.MisDir & saup (saup "1"): the same monthly tables for Korean-medicine (hanbang) sites.
 --   cs2002   literal "cs2002" in the code (dialysis: gd20).
 --   claim1   claim batch database: WSREC.Setup38 / Setup39 (Yh "1") and WSREC.GdiskDir / DiskDir (other Yh),
---            each & saup (frm청구환자리스트, frm_______.2.vb); set all four settings to "claim" with saup "1".
+--            each & saup (frm청구환자리스트, frm청구환자리스트.vb); set all four settings to "claim" with saup "1".
 --
 -- Tables defined elsewhere (company stand-in DDL, not here): member, the rights table, login log, program log,
 -- error log, baselist, reading log, emrlist, emrformlist, balhanglist, balhanglistDetail, patienttriplist, settings.
@@ -29,7 +29,7 @@ CREATE DATABASE IF NOT EXISTS `claim1` CHARACTER SET utf8mb4 COLLATE utf8mb4_gen
 -- hosp (WSREC.DBDir)
 -- =====================================================================================
 
--- patient master; modEMRManagement Set_ijR, ____.vb (초진차트), frm_______.vb, WjData stand-in
+-- patient master; modEMRManagement Set_ijR, 초진차트.vb (초진차트), frm진료환자리스트.vb, WjData stand-in
 CREATE TABLE IF NOT EXISTS `hosp`.`wj` (
   `wj_birthday` VARCHAR(8) NOT NULL DEFAULT '',
   `wj_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -47,7 +47,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`wj` (
   KEY `ix_wj_chart` (`wj_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- insurance history; ____.vb baseInjukRead, clsSprDisp.3.vb GetJinR
+-- insurance history; 초진차트.vb baseInjukRead, clsSprDisp.Progress.vb GetJinR
 CREATE TABLE IF NOT EXISTS `hosp`.`bh` (
   `bh_chart` VARCHAR(50) NOT NULL DEFAULT '',
   `bh_chymd` VARCHAR(8) NOT NULL DEFAULT '',
@@ -64,7 +64,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`bh` (
   KEY `ix_bh_chart` (`bh_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- insurer/employer names; ____.vb, clsSprDisp.3.vb, modEMRManagement saupkihoNameSeek
+-- insurer/employer names; 초진차트.vb, clsSprDisp.Progress.vb, modEMRManagement saupkihoNameSeek
 CREATE TABLE IF NOT EXISTS `hosp`.`jh` (
   `jh_saupkiho` VARCHAR(50) NOT NULL DEFAULT '',
   `jh_saupmyung` VARCHAR(255) NOT NULL DEFAULT '',
@@ -88,7 +88,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`kc` (
   KEY `ix_kc_chart` (`kc_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- doctors/departments; modEMRManagement jinchalNameSeek/SignLoad_doctor, clsSprDisp.3.vb, frmEMRViewer.8/11 (GetDic_Saup), DoctorData stand-in
+-- doctors/departments; modEMRManagement jinchalNameSeek/SignLoad_doctor, clsSprDisp.Progress.vb, frmEMRViewer.MedicationNursingInserts/FormListLoad (GetDic_Saup), DoctorData stand-in
 CREATE TABLE IF NOT EXISTS `hosp`.`doctor` (
   `doctor_code` VARCHAR(50) NOT NULL DEFAULT '',
   `doctor_jungji` VARCHAR(255) NOT NULL DEFAULT '',
@@ -102,7 +102,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`doctor` (
   KEY `ix_doctor_code` (`doctor_code`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- common codes (kt_code 16xx departments, 19xx therapy, 42xx uses); frmEMRViewer.3 YongdoComboSet, clsSprDisp.3/8, clsSprDispGS (hkt = hanbang)
+-- common codes (kt_code 16xx departments, 19xx therapy, 42xx uses); frmEMRViewer.FormListSetting YongdoComboSet, clsSprDisp.Progress/SsaadSub, clsSprDispGS (hkt = hanbang)
 CREATE TABLE IF NOT EXISTS `hosp`.`kt` (
   `kt_code` VARCHAR(50) NOT NULL DEFAULT '',
   `kt_kita` VARCHAR(255) NOT NULL DEFAULT '',
@@ -110,10 +110,10 @@ CREATE TABLE IF NOT EXISTS `hosp`.`kt` (
   KEY `ix_kt_code` (`kt_code`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- common codes (kt_code 16xx departments, 19xx therapy, 42xx uses); frmEMRViewer.3 YongdoComboSet, clsSprDisp.3/8, clsSprDispGS (hkt = hanbang)
+-- common codes (kt_code 16xx departments, 19xx therapy, 42xx uses); frmEMRViewer.FormListSetting YongdoComboSet, clsSprDisp.Progress/SsaadSub, clsSprDispGS (hkt = hanbang)
 CREATE TABLE IF NOT EXISTS `hosp`.`hkt` LIKE `hosp`.`kt`;
 
--- admission/discharge episodes; frm입퇴원리스트 (frm______.vb), frm____.vb
+-- admission/discharge episodes; frm입퇴원리스트 (frm입퇴원리스트.vb), frm열람요청.vb
 CREATE TABLE IF NOT EXISTS `hosp`.`it` (
   `it_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `it_bscode` VARCHAR(50) NOT NULL DEFAULT '',
@@ -126,7 +126,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`it` (
   KEY `ix_it_chart` (`it_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- bed/transfer history (Transfer Note); frmEMRViewer.cs TransferNoteInsert, 전과기록지 (_____.vb, BshData stand-in), modEMRManagement, clsSprDisp.29, frm_______.vb
+-- bed/transfer history (Transfer Note); frmEMRViewer.PsyCertificateTransferInserts TransferNoteInsert, 전과기록지 (전과기록지.vb, BshData stand-in), modEMRManagement, clsSprDisp.Hangmok, frm진료환자리스트.vb
 CREATE TABLE IF NOT EXISTS `hosp`.`bsh` (
   `bsh_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `bsh_bscode` VARCHAR(50) NOT NULL DEFAULT '',
@@ -205,14 +205,14 @@ CREATE TABLE IF NOT EXISTS `hosp`.`br` (
   KEY `ix_br_code` (`br_code`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- drug/order code master; clsSprDisp.18 jiwonFormDisplay
+-- drug/order code master; clsSprDisp.Jiwon jiwonFormDisplay
 CREATE TABLE IF NOT EXISTS `hosp`.`ys` (
   `ys_code` VARCHAR(50) NOT NULL DEFAULT '',
   `ys_etc2` VARCHAR(255) NOT NULL DEFAULT '',
   KEY `ix_ys_code` (`ys_code`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- lab reference ranges (gs_*); clsSprDisp.19
+-- lab reference ranges (gs_*); clsSprDisp.JiwonHeader
 CREATE TABLE IF NOT EXISTS `hosp`.`kgs` (
   `gs_childhigh` VARCHAR(255) NOT NULL DEFAULT '',
   `gs_childlow` VARCHAR(255) NOT NULL DEFAULT '',
@@ -232,7 +232,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`emrsign2026` (
   PRIMARY KEY (`es_auto`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- first-visit chart; ____.vb / frmEMRChojiInjuk (초진차트), clsSprDisp.vb, frmEMRViewer.7 FirstChartInsert
+-- first-visit chart; 초진차트.vb / frmEMRChojiInjuk (초진차트), clsSprDisp.vb, frmEMRViewer.JiwonInserts FirstChartInsert
 CREATE TABLE IF NOT EXISTS `hosp`.`firstchart` (
   `fc_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `fc_age` VARCHAR(50) NOT NULL DEFAULT '',
@@ -260,7 +260,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`firstchart` (
   KEY `ix_fc_chart` (`fc_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- progress notes / doctor orders / op progress; frmEMRViewer.9 progressListInsert, clsSprDisp.3 ProgressDisplay
+-- progress notes / doctor orders / op progress; frmEMRViewer.TherapyProgressInserts progressListInsert, clsSprDisp.Progress ProgressDisplay
 CREATE TABLE IF NOT EXISTS `hosp`.`progressnote` (
   `prog_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `prog_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -281,7 +281,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`progressnote` (
   KEY `ix_prog_ymd` (`prog_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- orders (PRN); frmEMRViewer.9 prnListInsert, clsSprDisp.4, clsSprDisp.43 (OdrData stand-in)
+-- orders (PRN); frmEMRViewer.TherapyProgressInserts prnListInsert, clsSprDisp.PrnConsult, clsSprDisp.Records (OdrData stand-in)
 CREATE TABLE IF NOT EXISTS `hosp`.`odr` (
   `or_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `or_chamgo` TEXT NOT NULL DEFAULT '',
@@ -308,7 +308,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`odr` (
   KEY `ix_or_ymd` (`or_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- consultations; frmEMRViewer.6 consultListInsert, clsSprDisp.4 consultFormDisplay
+-- consultations; frmEMRViewer.ConsultNursingInserts consultListInsert, clsSprDisp.PrnConsult consultFormDisplay
 CREATE TABLE IF NOT EXISTS `hosp`.`consult` (
   `con_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `con_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -326,7 +326,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`consult` (
   KEY `ix_con_ymd` (`con_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- nursing notes (inpatient); frmEMRViewer.8 nsListInsert, clsSprDisp.5 nsFormDisplay
+-- nursing notes (inpatient); frmEMRViewer.MedicationNursingInserts nsListInsert, clsSprDisp.ConsultNs nsFormDisplay
 CREATE TABLE IF NOT EXISTS `hosp`.`ns` (
   `ns_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ns_bscode` VARCHAR(50) NOT NULL DEFAULT '',
@@ -348,10 +348,10 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ns` (
   KEY `ix_ns_ymd` (`ns_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- nursing notes (outpatient); frmEMRViewer.8 nsListInsert, clsSprDisp.5 nsFormDisplay
+-- nursing notes (outpatient); frmEMRViewer.MedicationNursingInserts nsListInsert, clsSprDisp.ConsultNs nsFormDisplay
 CREATE TABLE IF NOT EXISTS `hosp`.`nso` LIKE `hosp`.`ns`;
 
--- fixed forms (MMSE/GDS/CDR/fall/bedsore/...; ff_field1..100); frmEMRViewer.10 cfListInsert, clsSprDisp.26/27/29
+-- fixed forms (MMSE/GDS/CDR/fall/bedsore/...; ff_field1..100); frmEMRViewer.VitalFixedFormInserts cfListInsert, clsSprDisp.CfAdd/HdataInput/Hangmok
 CREATE TABLE IF NOT EXISTS `hosp`.`fixedform` (
   `ff_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ff_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -482,7 +482,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`fixedformsign` (
   PRIMARY KEY (`ffs_auto`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- user-made fixed form definitions; clsSprDisp.27/28/29, modEMRManagement
+-- user-made fixed form definitions; clsSprDisp.HdataInput/TgSets/Hangmok, modEMRManagement
 CREATE TABLE IF NOT EXISTS `hosp`.`makefixform` (
   `mff_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `mff_backcolor` VARCHAR(255) NOT NULL DEFAULT '',
@@ -507,7 +507,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`makefixform` (
   KEY `ix_mff_code` (`mff_code`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- medication/injection records (western); frmEMRViewer.8 mdListInsert, clsSprDisp.30 mdFormDisplay
+-- medication/injection records (western); frmEMRViewer.MedicationNursingInserts mdListInsert, clsSprDisp.MdInputEyeOp mdFormDisplay
 CREATE TABLE IF NOT EXISTS `hosp`.`md` (
   `md_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `md_chamgo` TEXT NOT NULL DEFAULT '',
@@ -548,10 +548,10 @@ CREATE TABLE IF NOT EXISTS `hosp`.`md` (
   KEY `ix_md_ymd` (`md_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- medication/injection records (hanbang); frmEMRViewer.8 mdListInsert, clsSprDisp.30 mdFormDisplay
+-- medication/injection records (hanbang); frmEMRViewer.MedicationNursingInserts mdListInsert, clsSprDisp.MdInputEyeOp mdFormDisplay
 CREATE TABLE IF NOT EXISTS `hosp`.`hmd` LIKE `hosp`.`md`;
 
--- vital signs; frmEMRViewer.10 vsListInsert, clsSprDisp.31
+-- vital signs; frmEMRViewer.VitalFixedFormInserts vsListInsert, clsSprDisp.Vs
 CREATE TABLE IF NOT EXISTS `hosp`.`vs` (
   `vs_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `vs_aspiration` VARCHAR(255) NOT NULL DEFAULT '',
@@ -587,7 +587,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`vs` (
   KEY `ix_vs_ymd` (`vs_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- nursing & treatment records (western); frmEMRViewer.8 ntpListInsert, clsSprDisp.32
+-- nursing & treatment records (western); frmEMRViewer.MedicationNursingInserts ntpListInsert, clsSprDisp.VsSubNtp
 CREATE TABLE IF NOT EXISTS `hosp`.`ntp` (
   `ntp_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ntp_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -602,7 +602,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ntp` (
   KEY `ix_ntp_ymd` (`ntp_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- nursing & treatment record items (western), joined on ntps_ntpauto = ntp_auto; clsSprDisp.32
+-- nursing & treatment record items (western), joined on ntps_ntpauto = ntp_auto; clsSprDisp.VsSubNtp
 CREATE TABLE IF NOT EXISTS `hosp`.`ntps` (
   `ntps_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ntps_check` VARCHAR(10) NOT NULL DEFAULT '',
@@ -618,13 +618,13 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ntps` (
   PRIMARY KEY (`ntps_auto`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- nursing & treatment records (hanbang); frmEMRViewer.8 ntpListInsert, clsSprDisp.32
+-- nursing & treatment records (hanbang); frmEMRViewer.MedicationNursingInserts ntpListInsert, clsSprDisp.VsSubNtp
 CREATE TABLE IF NOT EXISTS `hosp`.`hntp` LIKE `hosp`.`ntp`;
 
--- nursing & treatment record items (hanbang), joined on ntps_ntpauto = ntp_auto; clsSprDisp.32
+-- nursing & treatment record items (hanbang), joined on ntps_ntpauto = ntp_auto; clsSprDisp.VsSubNtp
 CREATE TABLE IF NOT EXISTS `hosp`.`hntps` LIKE `hosp`.`ntps`;
 
--- clinical observation (TPR) sheet; frmEMRViewer.9 ntprListInsert, clsSprDisp.34
+-- clinical observation (TPR) sheet; frmEMRViewer.TherapyProgressInserts ntprListInsert, clsSprDisp.Ntpr
 CREATE TABLE IF NOT EXISTS `hosp`.`nstpr` (
   `ntpr_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ntpr_artificialkeep` TEXT NOT NULL DEFAULT '',
@@ -750,7 +750,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`nstpr` (
   KEY `ix_ntpr_ymd` (`ntpr_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- I/O sheet; frmEMRViewer.6 IOSheetListInsert, clsSprDisp.37
+-- I/O sheet; frmEMRViewer.ConsultNursingInserts IOSheetListInsert, clsSprDisp.IOSheet
 CREATE TABLE IF NOT EXISTS `hosp`.`nsiosheet` (
   `io_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `io_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -789,7 +789,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`nsiosheet` (
   KEY `ix_io_ymd` (`io_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- insulin records; frmEMRViewer.7 InsulinListInsert, ucChartTwo.vb (인슐린)
+-- insulin records; frmEMRViewer.JiwonInserts InsulinListInsert, ucChartTwo.vb (인슐린)
 CREATE TABLE IF NOT EXISTS `hosp`.`insulin` (
   `is_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `is_blood` VARCHAR(255) NOT NULL DEFAULT '',
@@ -808,7 +808,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`insulin` (
   KEY `ix_is_ymd` (`is_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- admission nursing record; frmEMRViewer.6 insListInsert, clsSprDisp.6
+-- admission nursing record; frmEMRViewer.ConsultNursingInserts insListInsert, clsSprDisp.NsIns
 CREATE TABLE IF NOT EXISTS `hosp`.`ins` (
   `ins_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ins_allergy` VARCHAR(255) NOT NULL DEFAULT '',
@@ -872,7 +872,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ins` (
   KEY `ix_ins_ymd` (`ins_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- admission/discharge record; frmEMRViewer.9 ssaadListInsert, clsSprDisp.7
+-- admission/discharge record; frmEMRViewer.TherapyProgressInserts ssaadListInsert, clsSprDisp.Ssaad
 CREATE TABLE IF NOT EXISTS `hosp`.`ssaad` (
   `aad_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `aad_after` VARCHAR(255) NOT NULL DEFAULT '',
@@ -935,7 +935,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ssaad` (
   KEY `ix_aad_ymd` (`aad_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- nursing summary (간원서); frmEMRViewer.10 ssganListInsert, clsSprDisp.9
+-- nursing summary (간원서); frmEMRViewer.VitalFixedFormInserts ssganListInsert, clsSprDisp.TabletSsGan
 CREATE TABLE IF NOT EXISTS `hosp`.`ssgan` (
   `gan_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `gan_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -951,7 +951,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ssgan` (
   KEY `ix_gan_ymd` (`gan_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- psychiatric nursing history; frmEMRViewer.8 nsnhListInsert, clsSprDisp.10
+-- psychiatric nursing history; frmEMRViewer.MedicationNursingInserts nsnhListInsert, clsSprDisp.Nsnh
 CREATE TABLE IF NOT EXISTS `hosp`.`nsnh` (
   `nnh_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `nnh_actuality` TEXT NOT NULL DEFAULT '',
@@ -1060,7 +1060,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`nsnh` (
   KEY `ix_nnh_ymd` (`nnh_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- leave/overnight requests; frmEMRViewer.8 StayOverListInsert, 외출외박신청서 (_______.2.vb, StayOverListData stand-in; columns = model fields read there)
+-- leave/overnight requests; frmEMRViewer.MedicationNursingInserts StayOverListInsert, 외출외박신청서 (외출외박신청서.vb, StayOverListData stand-in; columns = model fields read there)
 CREATE TABLE IF NOT EXISTS `hosp`.`stayoverlist` (
   `sol_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `sol_saup` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1095,7 +1095,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`stayoverlist` (
   KEY `ix_sol_chart` (`sol_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- seclusion/restraint records; frmEMRViewer.10 RestRaintInsert, clsSprDisp.40 RRDisplay (rest of the form is the cspPsyTheraphy stand-in)
+-- seclusion/restraint records; frmEMRViewer.VitalFixedFormInserts RestRaintInsert, clsSprDisp.RestraintDrgStayOverTransfer RRDisplay (rest of the form is the cspPsyTheraphy stand-in)
 CREATE TABLE IF NOT EXISTS `hosp`.`restraint` (
   `rr_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `rr_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1108,7 +1108,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`restraint` (
   KEY `ix_rr_ymd` (`rr_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- restraint monitoring rows (rrm_rrauto = rr_auto); clsSprDisp.40 RRDisplay
+-- restraint monitoring rows (rrm_rrauto = rr_auto); clsSprDisp.RestraintDrgStayOverTransfer RRDisplay
 CREATE TABLE IF NOT EXISTS `hosp`.`restraintmonitoring` (
   `rrm_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `rrm_dc` VARCHAR(10) NOT NULL DEFAULT '',
@@ -1116,7 +1116,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`restraintmonitoring` (
   PRIMARY KEY (`rrm_auto`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- DRG check reports; frmEMRViewer.7 DRGListInsert
+-- DRG check reports; frmEMRViewer.JiwonInserts DRGListInsert
 CREATE TABLE IF NOT EXISTS `hosp`.`drgreport` (
   `drr_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `drr_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1128,7 +1128,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`drgreport` (
   KEY `ix_drr_chart` (`drr_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- long-term-care DRG patient assessment; frmEMRViewer.8 ldrgListInsert, clsSprDisp.12/13
+-- long-term-care DRG patient assessment; frmEMRViewer.MedicationNursingInserts ldrgListInsert, clsSprDisp.Ldl/LdlRead
 CREATE TABLE IF NOT EXISTS `hosp`.`ltcdrglist` (
   `ldl_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ldl_a10_a` INT NOT NULL DEFAULT 0,
@@ -1402,7 +1402,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ltcdrglist` (
   KEY `ix_ldl_ymd` (`ldl_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- support-department order headers (gd01); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
+-- support-department order headers (gd01); frmEMRViewer.JiwonInserts JiwonListInsert, frmEMRViewer.TherapyProgressInserts, clsSprDispGS, frmEMRViewer.FormListInserts CheopListInsert
 CREATE TABLE IF NOT EXISTS `hosp`.`gd01` (
   `gd_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `gd_chamgo` TEXT NOT NULL DEFAULT '',
@@ -1423,31 +1423,31 @@ CREATE TABLE IF NOT EXISTS `hosp`.`gd01` (
   KEY `ix_gd_ymd` (`gd_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- support-department order headers (gd02); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
+-- support-department order headers (gd02); frmEMRViewer.JiwonInserts JiwonListInsert, frmEMRViewer.TherapyProgressInserts, clsSprDispGS, frmEMRViewer.FormListInserts CheopListInsert
 CREATE TABLE IF NOT EXISTS `hosp`.`gd02` LIKE `hosp`.`gd01`;
 
--- support-department order headers (gd03); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
+-- support-department order headers (gd03); frmEMRViewer.JiwonInserts JiwonListInsert, frmEMRViewer.TherapyProgressInserts, clsSprDispGS, frmEMRViewer.FormListInserts CheopListInsert
 CREATE TABLE IF NOT EXISTS `hosp`.`gd03` LIKE `hosp`.`gd01`;
 
--- support-department order headers (gd04); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
+-- support-department order headers (gd04); frmEMRViewer.JiwonInserts JiwonListInsert, frmEMRViewer.TherapyProgressInserts, clsSprDispGS, frmEMRViewer.FormListInserts CheopListInsert
 CREATE TABLE IF NOT EXISTS `hosp`.`gd04` LIKE `hosp`.`gd01`;
 
--- support-department order headers (gd05); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
+-- support-department order headers (gd05); frmEMRViewer.JiwonInserts JiwonListInsert, frmEMRViewer.TherapyProgressInserts, clsSprDispGS, frmEMRViewer.FormListInserts CheopListInsert
 CREATE TABLE IF NOT EXISTS `hosp`.`gd05` LIKE `hosp`.`gd01`;
 
--- support-department order headers (hgd01); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
+-- support-department order headers (hgd01); frmEMRViewer.JiwonInserts JiwonListInsert, frmEMRViewer.TherapyProgressInserts, clsSprDispGS, frmEMRViewer.FormListInserts CheopListInsert
 CREATE TABLE IF NOT EXISTS `hosp`.`hgd01` LIKE `hosp`.`gd01`;
 
--- support-department order headers (hgd02); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
+-- support-department order headers (hgd02); frmEMRViewer.JiwonInserts JiwonListInsert, frmEMRViewer.TherapyProgressInserts, clsSprDispGS, frmEMRViewer.FormListInserts CheopListInsert
 CREATE TABLE IF NOT EXISTS `hosp`.`hgd02` LIKE `hosp`.`gd01`;
 
--- support-department order headers (hgd03); frmEMRViewer.7 JiwonListInsert, frmEMRViewer.9, clsSprDispGS, frmEMRViewer.5 CheopListInsert
+-- support-department order headers (hgd03); frmEMRViewer.JiwonInserts JiwonListInsert, frmEMRViewer.TherapyProgressInserts, clsSprDispGS, frmEMRViewer.FormListInserts CheopListInsert
 CREATE TABLE IF NOT EXISTS `hosp`.`hgd03` LIKE `hosp`.`gd01`;
 
 -- Monthly order-detail tables ch<yyyyMM> / hch<yyyyMM> and lab results la<yyyyMM> live in hosp (the code reads them in WSREC.DBDir).
 -- Create other months with: CREATE TABLE IF NOT EXISTS hosp.ch202701 LIKE hosp.ch202612;
 
--- order details per month; clsSprDisp.18 jiwonFormDisplay, clsSprDisp.21, clsSprDispGS
+-- order details per month; clsSprDisp.Jiwon jiwonFormDisplay, clsSprDisp.PtProgress, clsSprDispGS
 CREATE TABLE IF NOT EXISTS `hosp`.`ch202612` (
   `ch_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ch_gdauto` BIGINT NOT NULL DEFAULT 0,
@@ -1486,10 +1486,10 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ch202612` (
   KEY `ix_ch_gdauto` (`ch_gdauto`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- hanbang order details per month; clsSprDisp.17/23, frmEMRViewer.5 CheopListInsert, frmEMRViewer.cs
+-- hanbang order details per month; clsSprDisp.CheopEMRForm/FoodOperationHjiwon, frmEMRViewer.FormListInserts CheopListInsert, frmEMRViewer.PsyCertificateTransferInserts
 CREATE TABLE IF NOT EXISTS `hosp`.`hch202612` LIKE `hosp`.`ch202612`;
 
--- lab results per month; clsSprDisp.18
+-- lab results per month; clsSprDisp.Jiwon
 CREATE TABLE IF NOT EXISTS `hosp`.`la202612` (
   `la_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `la_acdate` VARCHAR(20) NOT NULL DEFAULT '',
@@ -1509,7 +1509,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`la202612` (
   KEY `ix_la_chart` (`la_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- hanbang herbal prescriptions (joined to hch on jrauto/jyauto/saup/ymd); clsSprDisp.17, frmEMRViewer.5/cs
+-- hanbang herbal prescriptions (joined to hch on jrauto/jyauto/saup/ymd); clsSprDisp.CheopEMRForm, frmEMRViewer.FormListInserts/PsyCertificateTransferInserts
 CREATE TABLE IF NOT EXISTS `hosp`.`hcheopdata` (
   `cd_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `cd_jrauto` BIGINT NOT NULL DEFAULT 0,
@@ -1539,7 +1539,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ptlist` (
 -- physical therapy plan rows (pl_chauto = ch_auto); clsSprDispGS physicaltherapyFormDisplay
 CREATE TABLE IF NOT EXISTS `hosp`.`hptlist` LIKE `hosp`.`ptlist`;
 
--- physical therapy progress; frmEMRViewer.9 ptprogressInsert, clsSprDisp.21
+-- physical therapy progress; frmEMRViewer.TherapyProgressInserts ptprogressInsert, clsSprDisp.PtProgress
 CREATE TABLE IF NOT EXISTS `hosp`.`ptprogress` (
   `pp_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `pp_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1557,7 +1557,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`ptprogress` (
   KEY `ix_pp_ymd` (`pp_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- radiology reports; frmEMRViewer.6 breportListInsert, clsSprDisp.18/20
+-- radiology reports; frmEMRViewer.ConsultNursingInserts breportListInsert, clsSprDisp.Jiwon/JiwonSubBreport
 CREATE TABLE IF NOT EXISTS `hosp`.`breport` (
   `bre_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `bre_balhangymd` VARCHAR(8) NOT NULL DEFAULT '',
@@ -1583,7 +1583,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`breport` (
   KEY `ix_bre_ymd` (`bre_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- eye-exam results (in_header 1 = header row; in_var0..in_var99 = InputModel.var(i)); frmEMRViewer.6 InputInsert, 검안실검사결과 (_______.vb, InputData stand-in)
+-- eye-exam results (in_header 1 = header row; in_var0..in_var99 = InputModel.var(i)); frmEMRViewer.ConsultNursingInserts InputInsert, 검안실검사결과 (검안실검사결과.vb, InputData stand-in)
 CREATE TABLE IF NOT EXISTS `hosp`.`input` (
   `in_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `in_gubun` VARCHAR(10) NOT NULL DEFAULT '',
@@ -1699,7 +1699,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`input` (
   KEY `ix_in_chart` (`in_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- SMILE OP records (image drawn by the PrintManager stand-in); frmEMRViewer.5 EyeOpInsert, clsSprDisp.30 EyeOpDisplay
+-- SMILE OP records (image drawn by the PrintManager stand-in); frmEMRViewer.FormListInserts EyeOpInsert, clsSprDisp.MdInputEyeOp EyeOpDisplay
 CREATE TABLE IF NOT EXISTS `hosp`.`eyeop` (
   `eo_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `eo_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1710,7 +1710,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`eyeop` (
   KEY `ix_eo_chart` (`eo_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- meal/diet records; frmEMRViewer.6/7, clsSprDisp.22, clsSprDisp.EMR.FoodManagement
+-- meal/diet records; frmEMRViewer.ConsultNursingInserts/JiwonInserts, clsSprDisp.BesikList, clsSprDisp.EMR.FoodManagement
 CREATE TABLE IF NOT EXISTS `hosp`.`besiklist` (
   `bl_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `bl_b_bgubun` VARCHAR(255) NOT NULL DEFAULT '',
@@ -1758,7 +1758,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`besiklist` (
   KEY `ix_bl_ymd` (`bl_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- operations; frmEMRViewer.9 OperationSubInsert, clsSprDisp.23 (OperationData stand-in)
+-- operations; frmEMRViewer.TherapyProgressInserts OperationSubInsert, clsSprDisp.FoodOperationHjiwon (OperationData stand-in)
 CREATE TABLE IF NOT EXISTS `hosp`.`operation` (
   `op_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `op_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1773,7 +1773,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`operation` (
   KEY `ix_op_chart` (`op_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- operation details (os_opauto = op_auto); frmEMRViewer.9, clsSprDisp.23 (OperationSubData stand-in)
+-- operation details (os_opauto = op_auto); frmEMRViewer.TherapyProgressInserts, clsSprDisp.FoodOperationHjiwon (OperationSubData stand-in)
 CREATE TABLE IF NOT EXISTS `hosp`.`operationsub` (
   `os_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `os_opauto` BIGINT NOT NULL DEFAULT 0,
@@ -1781,7 +1781,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`operationsub` (
   PRIMARY KEY (`os_auto`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- psychotherapy sessions; frmEMRViewer.cs PsyTherapyInsert, clsSprDisp.25
+-- psychotherapy sessions; frmEMRViewer.PsyCertificateTransferInserts PsyTherapyInsert, clsSprDisp.Psy
 CREATE TABLE IF NOT EXISTS `hosp`.`psysingletherapy` (
   `ps_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ps_cancel` VARCHAR(10) NOT NULL DEFAULT '',
@@ -1802,21 +1802,21 @@ CREATE TABLE IF NOT EXISTS `hosp`.`psysingletherapy` (
   KEY `ix_ps_ymd` (`ps_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- group psychotherapy (pg_docsign); clsSprDisp.25
+-- group psychotherapy (pg_docsign); clsSprDisp.Psy
 CREATE TABLE IF NOT EXISTS `hosp`.`psygrouptherapy` (
   `pg_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `pg_docsign` LONGBLOB NULL,
   PRIMARY KEY (`pg_auto`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- certificate form names; frmEMRViewer.3 SelectCheckEvent
+-- certificate form names; frmEMRViewer.FormListSetting SelectCheckEvent
 CREATE TABLE IF NOT EXISTS `hosp`.`certificateform` (
   `cf_form` VARCHAR(50) NOT NULL DEFAULT '',
   `cf_formname` VARCHAR(255) NOT NULL DEFAULT '',
   KEY `ix_cf_form` (`cf_form`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- issued certificates; frmEMRViewer.cs CertiFicateFormListInsert
+-- issued certificates; frmEMRViewer.PsyCertificateTransferInserts CertiFicateFormListInsert
 CREATE TABLE IF NOT EXISTS `hosp`.`certificatelist` (
   `cl_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `cl_saup` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1834,7 +1834,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`certificatelist` (
   KEY `ix_cl_chart` (`cl_chart`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- claim batches per month (cl_ym); frm청구환자리스트 (frm_______.2.vb)
+-- claim batches per month (cl_ym); frm청구환자리스트 (frm청구환자리스트.vb)
 CREATE TABLE IF NOT EXISTS `hosp`.`chasulist` (
   `cl_ym` VARCHAR(6) NOT NULL DEFAULT '',
   `cl_yh` VARCHAR(255) NOT NULL DEFAULT '',
@@ -1851,7 +1851,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`chasulist` (
   KEY `ix_cl_ym` (`cl_ym`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- record-reading requests/permits; frm열람요청 (frm____.vb), frm열람요청관리 (frm______.4.vb), cls열람 stand-in
+-- record-reading requests/permits; frm열람요청 (frm열람요청.vb), frm열람요청관리 (frm열람요청관리.vb), cls열람 stand-in
 CREATE TABLE IF NOT EXISTS `hosp`.`reading` (
   `re_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `re_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1877,7 +1877,7 @@ CREATE TABLE IF NOT EXISTS `hosp`.`reading` (
 -- emr (literal "emr")
 -- =====================================================================================
 
--- EMR form catalogue; frmEMRViewer.3/5/11, modEMRManagement, EMRFormListController (MRFormData stand-in)
+-- EMR form catalogue; frmEMRViewer.FormListSetting/FormListInserts/FormListLoad, modEMRManagement, EMRFormListController (MRFormData stand-in)
 CREATE TABLE IF NOT EXISTS `emr`.`mrform` (
   `mrf_code` VARCHAR(50) NOT NULL DEFAULT '',
   `mrf_deficiency` VARCHAR(255) NOT NULL DEFAULT '',
@@ -1890,7 +1890,7 @@ CREATE TABLE IF NOT EXISTS `emr`.`mrform` (
   KEY `ix_mrf_code` (`mrf_code`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- per-user EMR forms (only checked with TableExists in frmEMRViewer.5)
+-- per-user EMR forms (only checked with TableExists in frmEMRViewer.FormListInserts)
 CREATE TABLE IF NOT EXISTS `emr`.`emrusersform` (
   `euf_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `euf_userid` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1899,7 +1899,7 @@ CREATE TABLE IF NOT EXISTS `emr`.`emrusersform` (
   PRIMARY KEY (`euf_auto`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- EMR form instances; frmEMRViewer.5 FormListInsert, clsSprDisp.17
+-- EMR form instances; frmEMRViewer.FormListInserts FormListInsert, clsSprDisp.CheopEMRForm
 CREATE TABLE IF NOT EXISTS `emr`.`emrchartforms` (
   `ecf_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ecf_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1915,10 +1915,10 @@ CREATE TABLE IF NOT EXISTS `emr`.`emrchartforms` (
   KEY `ix_ecf_ymd` (`ecf_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- Per-form data tables: "emrf" & code (frmEMRViewer.5) and "EMRF" & code (clsSprDisp.17 ecfRead) -- lower_case_table_names=0 makes these two
+-- Per-form data tables: "emrf" & code (frmEMRViewer.FormListInserts) and "EMRF" & code (clsSprDisp.CheopEMRForm ecfRead) -- lower_case_table_names=0 makes these two
 -- different names on Linux. Written once for the example form code 0001 in both spellings; create others LIKE emr.emrf0001.
 
--- example EMR form data table (emrf<mrf_code>); frmEMRViewer.5, clsSprDisp.17
+-- example EMR form data table (emrf<mrf_code>); frmEMRViewer.FormListInserts, clsSprDisp.CheopEMRForm
 CREATE TABLE IF NOT EXISTS `emr`.`emrf0001` (
   `emrf_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `emrf_ecfauto` BIGINT NOT NULL DEFAULT 0,
@@ -1931,7 +1931,7 @@ CREATE TABLE IF NOT EXISTS `emr`.`emrf0001` (
 
 CREATE TABLE IF NOT EXISTS `emr`.`EMRF0001` LIKE `emr`.`emrf0001`;
 
--- tablet image notes; frmEMRViewer.5 TabletPatientInsert
+-- tablet image notes; frmEMRViewer.FormListInserts TabletPatientInsert
 CREATE TABLE IF NOT EXISTS `emr`.`tablet_patient` (
   `tp_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `tp_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1942,7 +1942,7 @@ CREATE TABLE IF NOT EXISTS `emr`.`tablet_patient` (
   KEY `ix_tp_ymd` (`tp_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- tablet images (ti_tpauto = tp_auto); TabletImageData stand-in (frmEMRViewer.5, TabletImageDisplay); table name chosen here
+-- tablet images (ti_tpauto = tp_auto); TabletImageData stand-in (frmEMRViewer.FormListInserts, TabletImageDisplay); table name chosen here
 CREATE TABLE IF NOT EXISTS `emr`.`tablet_image` (
   `ti_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ti_tpauto` BIGINT NOT NULL DEFAULT 0,
@@ -1953,7 +1953,7 @@ CREATE TABLE IF NOT EXISTS `emr`.`tablet_image` (
   KEY `ix_ti_tpauto` (`ti_tpauto`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- mobile chart images; frmEMRViewer.16 AppImagesInsert, clsSprDisp.40 appimagesDisplay
+-- mobile chart images; frmEMRViewer.SettingsAndClose AppImagesInsert, clsSprDisp.RestraintDrgStayOverTransfer appimagesDisplay
 CREATE TABLE IF NOT EXISTS `emr`.`appimages` (
   `ai_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `ai_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -1976,7 +1976,7 @@ CREATE TABLE IF NOT EXISTS `emr`.`appimages` (
 --   CREATE TABLE IF NOT EXISTS jinryo1.jrYYYYMM LIKE jinryo1.jr202612;  (same for js, jy)
 -- =====================================================================================
 
--- visits per month; frmEMRViewer.4 jinryoListInsert, frmEMRViewer.5 _Wol, clsSprDisp.3 GetJinR, frm진료환자리스트 (frm_______.vb)
+-- visits per month; frmEMRViewer.EMRListInsert jinryoListInsert, frmEMRViewer.FormListInserts _Wol, clsSprDisp.Progress GetJinR, frm진료환자리스트 (frm진료환자리스트.vb)
 CREATE TABLE IF NOT EXISTS `jinryo1`.`jr202612` (
   `jr_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `jr_birthday` VARCHAR(8) NOT NULL DEFAULT '',
@@ -1999,7 +1999,7 @@ CREATE TABLE IF NOT EXISTS `jinryo1`.`jr202612` (
   KEY `ix_jr_ymd` (`jr_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- diagnoses per month; ____.vb jsRead (초진차트)
+-- diagnoses per month; 초진차트.vb jsRead (초진차트)
 CREATE TABLE IF NOT EXISTS `jinryo1`.`js202612` (
   `js_auto` BIGINT NOT NULL AUTO_INCREMENT,
   `js_chart` VARCHAR(50) NOT NULL DEFAULT '',
@@ -2021,7 +2021,7 @@ CREATE TABLE IF NOT EXISTS `jinryo1`.`js202612` (
   KEY `ix_js_ymd` (`js_ymd`)
 ) ENGINE=InnoDB ROW_FORMAT=DYNAMIC DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_general_ci;
 
--- prescriptions per month; clsSprDisp.18 jiwonMiProcessCheck, modEMRManagement jyNameSeek, clsSprDisp.2 jinryoFormDisplay
+-- prescriptions per month; clsSprDisp.Jiwon jiwonMiProcessCheck, modEMRManagement jyNameSeek, clsSprDisp.Jinryo jinryoFormDisplay
 -- (the visit's order lines, by visit key and jy_dup; jy_michunggu '1' 미청구, jy_mcodegubun 'M' 묶음, jy_sutakchk '1' 위탁)
 CREATE TABLE IF NOT EXISTS `jinryo1`.`jy202612` (
   `jy_auto` BIGINT NOT NULL AUTO_INCREMENT,
@@ -2063,20 +2063,20 @@ CREATE TABLE IF NOT EXISTS `jinryo1`.`jy202612` (
 --   CREATE TABLE IF NOT EXISTS mis1.jrYYYYMM LIKE mis1.jr202612;  (same for js, jy)
 -- =====================================================================================
 
--- visits per month; frmEMRViewer.4 jinryoListInsert, frmEMRViewer.5 _Wol, clsSprDisp.3 GetJinR, frm진료환자리스트 (frm_______.vb)
+-- visits per month; frmEMRViewer.EMRListInsert jinryoListInsert, frmEMRViewer.FormListInserts _Wol, clsSprDisp.Progress GetJinR, frm진료환자리스트 (frm진료환자리스트.vb)
 CREATE TABLE IF NOT EXISTS `mis1`.`jr202612` LIKE `jinryo1`.`jr202612`;
 
--- diagnoses per month; ____.vb jsRead (초진차트)
+-- diagnoses per month; 초진차트.vb jsRead (초진차트)
 CREATE TABLE IF NOT EXISTS `mis1`.`js202612` LIKE `jinryo1`.`js202612`;
 
--- prescriptions per month; clsSprDisp.18 jiwonMiProcessCheck, modEMRManagement jyNameSeek
+-- prescriptions per month; clsSprDisp.Jiwon jiwonMiProcessCheck, modEMRManagement jyNameSeek
 CREATE TABLE IF NOT EXISTS `mis1`.`jy202612` LIKE `jinryo1`.`jy202612`;
 
 -- =====================================================================================
 -- cs2002 (dialysis, literal "cs2002")
 -- =====================================================================================
 
--- dialysis orders; frmEMRViewer.4 ToosukInsert (DpQuery of pelnodexModels.Cs2002.Gd)
+-- dialysis orders; frmEMRViewer.EMRListInsert ToosukInsert (DpQuery of pelnodexModels.Cs2002.Gd)
 CREATE TABLE IF NOT EXISTS `cs2002`.`gd20` LIKE `hosp`.`gd01`;
 
 -- dialysis record read by the ToorecordRepository stand-in (FindByGdAuto); columns beyond tr_gdauto are the stand-in's choice
@@ -2096,7 +2096,7 @@ CREATE TABLE IF NOT EXISTS `cs2002`.`toorecord` (
 --   "gi" & Sde & Gubun & Chasu & Ym, e.g. gi1b01201806. Written once as gi1001202612; create others LIKE it.
 -- =====================================================================================
 
--- claim batch patients; frm청구환자리스트 (frm_______.2.vb)
+-- claim batch patients; frm청구환자리스트 (frm청구환자리스트.vb)
 CREATE TABLE IF NOT EXISTS `claim1`.`gi1001202612` (
   `gi_saup` VARCHAR(50) NOT NULL DEFAULT '',
   `gi_weibgu` VARCHAR(10) NOT NULL DEFAULT '',
