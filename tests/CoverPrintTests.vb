@@ -14,7 +14,7 @@ Public Class CoverPrintTests
 
     Public Sub New()
         TestDb.Open()
-        modCommon.BasePath = Path.Combine(Path.GetTempPath(), "garviLin-i10b")
+        modCommon.BasePath = Path.Combine(Path.GetTempPath(), "garviLin-cover")
         Directory.CreateDirectory(modCommon.BasePath)
         modCommon.BaseListDataRead()
         For Each t In {"wj WHERE wj_chart", "progressnote WHERE prog_chart", "firstchart WHERE fc_chart", "balhanglist WHERE bhl_chart", "programlog WHERE pl_chart"}
@@ -25,13 +25,13 @@ Public Class CoverPrintTests
                     "VALUES (@p0, 'A', '1', '20240102', '20240102093000', '2', '복통 호전', '박의사'), (@p1, 'A', '1', '20240105', '20240105100000', '2', '기침 지속', '박의사')",
                     ChartA, ChartB)
         TestDb.Exec("INSERT INTO firstchart (fc_chart, fc_fymd, fc_saup, fc_weibgu, fc_yuhyung, fc_cc) VALUES (@p0, '20261210', '1', '2', '1', 'CC복통')", ChartA)
-        TestDb.Exec("REPLACE INTO member (user_id, user_name, user_part) VALUES ('i10bp', '표지출력자', '1')")
-        TestDb.Exec("REPLACE INTO userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i10bp', 'EMR뷰어', '1', '1')")
+        TestDb.Exec("REPLACE INTO member (user_id, user_name, user_part) VALUES ('coverp', '표지출력자', '1')")
+        TestDb.Exec("REPLACE INTO userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('coverp', 'EMR뷰어', '1', '1')")
     End Sub
 
     <Fact>
     Public Sub TheSetPageCountGoesOnTheNextCoverOnly()
-        Dim folder = Path.Combine(Path.GetTempPath(), "garviLin-i10b-" & Guid.NewGuid().ToString("N"))
+        Dim folder = Path.Combine(Path.GetTempPath(), "garviLin-cover-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Using frm = OpenViewer(ChartA)
             ' The 일괄조회 tab with both patients, their notes ticked in the list.
@@ -92,7 +92,7 @@ Public Class CoverPrintTests
 
     Private Function OpenViewer(chart As String) As frmEMRViewer
         Dim frm As New frmEMRViewer
-        Dim user As New userRecord With {.ID = "i10bp"}
+        Dim user As New userRecord With {.ID = "coverp"}
         modCommon.authReadFromID(user, "EMR뷰어")
         frm.CurrentUser = user
         frm.ChartLoading(chart, "", False, True, True, "20240101", "20240131")

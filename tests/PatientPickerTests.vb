@@ -10,9 +10,9 @@ Public Class PatientPickerTests
         TestDb.Exec("DELETE FROM hosp.it WHERE it_chart BETWEEN '00001100' AND '00001199'")
         TestDb.Exec("DELETE FROM hosp.bsh WHERE bsh_chart BETWEEN '00001100' AND '00001199'")
         TestDb.Exec("DELETE FROM hosp.progressnote WHERE prog_chart BETWEEN '00001100' AND '00001199'")
-        TestDb.Exec("DELETE FROM hosp.doctor WHERE doctor_code = 'i11'")
+        TestDb.Exec("DELETE FROM hosp.doctor WHERE doctor_code = 'PICK'")
         TestDb.Exec("DELETE FROM hosp.chasulist WHERE cl_ym = '203104'")
-        TestDb.Exec("INSERT INTO hosp.doctor (doctor_code, doctor_saup, doctor_kwamok, doctor_ymd) VALUES ('i11', '1', '01', '20000101')")
+        TestDb.Exec("INSERT INTO hosp.doctor (doctor_code, doctor_saup, doctor_kwamok, doctor_ymd) VALUES ('PICK', '1', '01', '20000101')")
         For Each t In {"jr203103", "jr" & Format(Date.Now, "yyyyMM")}
             If t <> "jr202612" Then TestDb.Exec($"CREATE TABLE IF NOT EXISTS jinryo1.{t} LIKE jinryo1.jr202612")
             TestDb.Exec($"DELETE FROM jinryo1.{t} WHERE jr_chart BETWEEN '00001100' AND '00001199'")
@@ -123,8 +123,8 @@ Public Class PatientPickerTests
 
     <Fact>
     Public Sub BatchSearchListsEachPatientUnderItsOwnNode()
-        TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name, user_part, user_etc7) VALUES ('i11user', '일괄', '1', '9')")
-        TestDb.Exec("REPLACE INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i11user', 'EMR뷰어', '1', '1')")
+        TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name, user_part, user_etc7) VALUES ('pickuser', '일괄', '1', '9')")
+        TestDb.Exec("REPLACE INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('pickuser', 'EMR뷰어', '1', '1')")
         Dim today = Format(Date.Now, "yyyyMMdd")
         For Each p In {({"00001151", "일번"}), ({"00001152", "이번"})}
             Patient(p(0), p(1))
@@ -133,7 +133,7 @@ Public Class PatientPickerTests
         Next
         TestDb.Exec("INSERT INTO hosp.progressnote (prog_chart, prog_saup, prog_gubun, prog_ymd, prog_weibgu) VALUES ('00001152', '1', 'B', @p0, '2')", today)
         Using answer As New DialogAnswer(DialogResult.OK)
-            Call New clsEMRManagement().EMRViewer(Nothing, New userRecord With {.ID = "i11user"}, "00001151")
+            Call New clsEMRManagement().EMRViewer(Nothing, New userRecord With {.ID = "pickuser"}, "00001151")
         End Using
         Dim viewer = Application.OpenForms.OfType(Of frmEMRViewer).Single()
         Try

@@ -5,16 +5,16 @@ Imports pelnodexVarSetup.clsVarSetup
 Public Class PatientTripListTests
     Public Sub New()
         TestDb.Open()
-        TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name, user_part, user_etc7) VALUES ('i13a', '지원실', '3', '9'), ('i13b', '무권한', '3', '')")
-        TestDb.Exec("DELETE FROM hosp.userauth WHERE ua_userid IN ('i13a', 'i13b')")
-        TestDb.Exec("INSERT INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i13a', '지원실방문기록', '1', '1'), ('i13a', 'EMR뷰어', '1', '1')")
+        TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name, user_part, user_etc7) VALUES ('tripclerk', '지원실', '3', '9'), ('tripnoright', '무권한', '3', '')")
+        TestDb.Exec("DELETE FROM hosp.userauth WHERE ua_userid IN ('tripclerk', 'tripnoright')")
+        TestDb.Exec("INSERT INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('tripclerk', '지원실방문기록', '1', '1'), ('tripclerk', 'EMR뷰어', '1', '1')")
         TestDb.Exec("DELETE FROM hosp.wj WHERE wj_chart BETWEEN '00001300' AND '00001399'")
         TestDb.Exec("INSERT INTO hosp.wj (wj_chart, wj_suname, wj_sex, wj_birthday) VALUES ('00001301', '박방문', '1', '19600101'), ('00001302', '이검사', '2', '19800202')")
         TestDb.Exec("DELETE FROM hosp.patienttriplist WHERE ptl_chart BETWEEN '00001300' AND '00001399'")
         TestDb.Exec("INSERT INTO hosp.patienttriplist (ptl_date, ptl_ymd, ptl_chart, ptl_suname, ptl_gubun, ptl_gubunname, ptl_computername, ptl_inuser) VALUES " &
-                    "('20010305100000', '20010305', '00001301', '박방문', '04', '물리치료실', 'PC2', 'i13a'), ('20010305090000', '20010305', '00001301', '박방문', '03', '검사실', 'PC1', 'i13a'), " &
-                    "('20010305093000', '20010305', '00001301', '박방문', '03', '검사실', 'PC1', 'i13a'), ('20010306110000', '20010306', '00001301', '박방문', '03', '검사실', 'PC1', 'i13a'), " &
-                    "('20010306120000', '20010306', '00001302', '이검사', '05', '방사선실', 'PC3', 'i13a'), ('20010307090000', '20010307', '00001302', '이검사', '03', '검사실', 'PC1', 'i13a')")
+                    "('20010305100000', '20010305', '00001301', '박방문', '04', '물리치료실', 'PC2', 'tripclerk'), ('20010305090000', '20010305', '00001301', '박방문', '03', '검사실', 'PC1', 'tripclerk'), " &
+                    "('20010305093000', '20010305', '00001301', '박방문', '03', '검사실', 'PC1', 'tripclerk'), ('20010306110000', '20010306', '00001301', '박방문', '03', '검사실', 'PC1', 'tripclerk'), " &
+                    "('20010306120000', '20010306', '00001302', '이검사', '05', '방사선실', 'PC3', 'tripclerk'), ('20010307090000', '20010307', '00001302', '이검사', '03', '검사실', 'PC1', 'tripclerk')")
     End Sub
 
     ''' <summary>The grid's rows as "일시|차트|수진자|지원실|방문일시".</summary>
@@ -31,7 +31,7 @@ Public Class PatientTripListTests
     <Fact>
     Public Sub TheStartListsTheVisitsOfThePeriodGroupedAndPrintsThem()
         ' As the start does for "triplist": the user's rights for the screen, then the host entry.
-        Dim clerk As New userRecord With {.ID = "i13a"}
+        Dim clerk As New userRecord With {.ID = "tripclerk"}
         modCommon.authReadFromID(clerk, "지원실방문기록", False)
         Assert.True(New clsEMRManagement().EMRPatientTripList(modCommon.DbConnection, modCommon.WSREC, modCommon.WorkKwaSuRecords, clerk))
         Dim frm = Application.OpenForms.OfType(Of FrmEMRPatientTripList).Single()
@@ -71,7 +71,7 @@ Public Class PatientTripListTests
         Dim host As New clsEMRManagement
         Dim ws = modCommon.WSREC
         ws.PassYn = True
-        Dim clerk As New userRecord With {.ID = "i13a"}
+        Dim clerk As New userRecord With {.ID = "tripclerk"}
         modCommon.authReadFromID(clerk, "지원실방문기록", False)
         Try
             Using answer As New DialogAnswer(DialogResult.OK)
@@ -83,7 +83,7 @@ Public Class PatientTripListTests
             modCommon.WSREC = ws
         End Try
 
-        Dim noRight As New userRecord With {.ID = "i13b"}
+        Dim noRight As New userRecord With {.ID = "tripnoright"}
         modCommon.authReadFromID(noRight, "지원실방문기록", False)
         Assert.True(host.EMRPatientTripList(modCommon.DbConnection, modCommon.WSREC, modCommon.WorkKwaSuRecords, noRight))
         Dim frm = Application.OpenForms.OfType(Of FrmEMRPatientTripList).Single()
@@ -101,7 +101,7 @@ Public Class PatientTripListTests
     <Fact>
     Public Sub TheViewersButtonManagesTheFormListItsSheetShows()
         Using answer As New DialogAnswer(DialogResult.OK)
-            Call New clsEMRManagement().EMRViewer(Nothing, New userRecord With {.ID = "i13a"}, "00001301")
+            Call New clsEMRManagement().EMRViewer(Nothing, New userRecord With {.ID = "tripclerk"}, "00001301")
         End Using
         Dim viewer = Application.OpenForms.OfType(Of frmEMRViewer).Single()
         Dim managed As String() = Nothing
@@ -115,18 +115,18 @@ Public Class PatientTripListTests
                                            dlg.DialogResult = DialogResult.OK
                                        End Sub
                 ' Written just before the click: EMRFormListTests, run by others on this database, clears the table.
-                TestDb.Exec("REPLACE INTO hosp.emrformlist (efl_index, efl_code, efl_name) VALUES ('05', 'I13F', '아이13서식')")
+                TestDb.Exec("REPLACE INTO hosp.emrformlist (efl_index, efl_code, efl_name) VALUES ('05', 'TRPF', '방문서식')")
                 timer.Start()
                 viewer.btnEMRSetting.PerformClick()
                 viewer.btn서식리스트관리.PerformClick()
             End Using
-            Assert.Contains("아이13서식", managed)
+            Assert.Contains("방문서식", managed)
             viewer.cmdSearch.PerformClick()
             Dim sheet = viewer.sprEMRList.Sheets(1)
-            Assert.Contains("아이13서식", Enumerable.Range(0, sheet.RowCount).Select(Function(r) CStr(CellX(sheet, r, "서식명칭").Value)))
+            Assert.Contains("방문서식", Enumerable.Range(0, sheet.RowCount).Select(Function(r) CStr(CellX(sheet, r, "서식명칭").Value)))
         Finally
             viewer.Close()
-            TestDb.Exec("DELETE FROM hosp.emrformlist WHERE efl_code = 'I13F'")
+            TestDb.Exec("DELETE FROM hosp.emrformlist WHERE efl_code = 'TRPF'")
         End Try
     End Sub
 End Class

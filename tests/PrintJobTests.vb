@@ -16,27 +16,27 @@ Public Class PrintJobTests
 
     Public Sub New()
         TestDb.Open()
-        modCommon.BasePath = Path.Combine(Path.GetTempPath(), "garviLin-i10")
+        modCommon.BasePath = Path.Combine(Path.GetTempPath(), "garviLin-print")
         Directory.CreateDirectory(modCommon.BasePath)
         modCommon.BaseListDataRead()
         For Each t In {"wj WHERE wj_chart", "progressnote WHERE prog_chart", "balhanglist WHERE bhl_chart", "programlog WHERE pl_chart"}
             TestDb.Exec($"DELETE FROM {t} IN (@p0, @p1)", ChartA, ChartB)
         Next
-        TestDb.Exec("DELETE FROM doctor WHERE doctor_code = 'I10D'")
-        TestDb.Exec("INSERT INTO doctor (doctor_code, doctor_kwamok, doctor_name, doctor_saup) VALUES ('I10D', '01', '박의사', '1')")
+        TestDb.Exec("DELETE FROM doctor WHERE doctor_code = 'PRTD'")
+        TestDb.Exec("INSERT INTO doctor (doctor_code, doctor_kwamok, doctor_name, doctor_saup) VALUES ('PRTD', '01', '박의사', '1')")
         TestDb.Exec("INSERT INTO wj (wj_chart, wj_suname, wj_sex, wj_birthday) VALUES (@p0, '김일공', 'M', '19600101'), (@p1, '이일공', 'F', '19700202')", ChartA, ChartB)
         TestDb.Exec("INSERT INTO progressnote (prog_chart, prog_gubun, prog_saup, prog_ymd, prog_time, prog_weibgu, prog_progress, prog_username) " &
                     "VALUES (@p0, 'A', '1', '20240102', '20240102093000', '2', @p1, '박의사'), (@p2, 'A', '1', '20240105', '20240105100000', '2', @p3, '박의사')",
                     ChartA, NoteA, ChartB, NoteB)
-        TestDb.Exec("REPLACE INTO member (user_id, user_name, user_part) VALUES ('i10p', '출력자', '1'), ('i10n', '열람자', '1')")
-        TestDb.Exec("REPLACE INTO userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i10p', 'EMR뷰어', '1', '1'), ('i10n', 'EMR뷰어', '1', '0')")
+        TestDb.Exec("REPLACE INTO member (user_id, user_name, user_part) VALUES ('printer', '출력자', '1'), ('noprint', '열람자', '1')")
+        TestDb.Exec("REPLACE INTO userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('printer', 'EMR뷰어', '1', '1'), ('noprint', 'EMR뷰어', '1', '0')")
     End Sub
 
     <Fact>
     Public Sub PdfOfTheCurrentTabWritesTheFileTheNumberAndTheLog()
-        Dim folder = Path.Combine(Path.GetTempPath(), "garviLin-i10-" & Guid.NewGuid().ToString("N"))
+        Dim folder = Path.Combine(Path.GetTempPath(), "garviLin-print-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        Using answer As New DialogAnswer(DialogResult.Yes), frm = OpenViewer("i10p", ChartA)
+        Using answer As New DialogAnswer(DialogResult.Yes), frm = OpenViewer("printer", ChartA)
             OpenRecords(frm)
             Ctl(Of CheckBox)(frm, "chkCover").Checked = True
             Ctl(Of Control)(frm, "btnEditPDFPath").Text = folder
@@ -47,9 +47,9 @@ Public Class PrintJobTests
                          Directory.GetFiles(folder).Select(AddressOf Path.GetFileName).OrderBy(Function(f) f, StringComparer.Ordinal).ToArray())
             Assert.Contains(NoteA, PdfText(Path.Combine(folder, "경과기록지(2024-01-02).pdf")))
             Dim bh = TestDb.Rows("SELECT bhl_num, bhl_symd, bhl_eymd, bhl_inuser FROM balhanglist WHERE bhl_chart = @p0", ChartA).Rows.Cast(Of DataRow).Single()
-            Assert.Equal({Date.Now.ToString("yyyyMM"), "20240101", "20240131", "i10p"}, {Left(bh(0), 6), bh(1), bh(2), bh(3)})
+            Assert.Equal({Date.Now.ToString("yyyyMM"), "20240101", "20240131", "printer"}, {Left(bh(0), 6), bh(1), bh(2), bh(3)})
             Dim log = TestDb.Rows("SELECT pl_gubun, pl_user, pl_subprogram, pl_reason, pl_bigo FROM programlog WHERE pl_chart = @p0", ChartA).Rows.Cast(Of DataRow).Single()
-            Assert.Equal({"PDF", "i10p", "경과기록지", "보험사 제출", "김일공 조회기간 : 2024년01월02일 ~ 2024년01월02일"}, log.ItemArray.Select(Function(v) v.ToString()).ToArray())
+            Assert.Equal({"PDF", "printer", "경과기록지", "보험사 제출", "김일공 조회기간 : 2024년01월02일 ~ 2024년01월02일"}, log.ItemArray.Select(Function(v) v.ToString()).ToArray())
             frm.Close()
         End Using
         Directory.Delete(folder, True)
@@ -77,7 +77,7 @@ Public Class PrintJobTests
 
     <Fact>
     Public Sub PdfOfTheTickedRowsNamesTheFilesAndWritesACoverAPatient()
-        Dim folder = Path.Combine(Path.GetTempPath(), "garviLin-i10-" & Guid.NewGuid().ToString("N"))
+        Dim folder = Path.Combine(Path.GetTempPath(), "garviLin-print-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Using answer As New DialogAnswer(DialogResult.Yes), frm = OpenBatchViewer()
             Dim list = frm.sprEMRList.Sheets(0)
@@ -106,7 +106,7 @@ Public Class PrintJobTests
     <Fact>
     Public Sub PrintIsRefusedWithoutThePrintRightOrAReason()
         Using answer As New DialogAnswer(DialogResult.Yes)
-            Using frm = OpenViewer("i10n", ChartA)
+            Using frm = OpenViewer("noprint", ChartA)
                 OpenRecords(frm)
                 frm.cmbSayu.Text = "보험사 제출"
                 frm.btnPDF.PerformClick()
@@ -115,7 +115,7 @@ Public Class PrintJobTests
                 frm.btnPDF_일괄리스트.RaiseClick()
                 frm.Close()
             End Using
-            Using frm = OpenViewer("i10p", ChartA)
+            Using frm = OpenViewer("printer", ChartA)
                 OpenRecords(frm)
                 Dim list = frm.sprEMRList.Sheets(0)
                 list.Cells(NoteRows(frm).Single(), list.Columns("C").Index).Value = True
@@ -143,7 +143,7 @@ Public Class PrintJobTests
 
     ''' <summary>The 일괄조회 tab with both patients searched for January 2024.</summary>
     Private Function OpenBatchViewer() As frmEMRViewer
-        Dim frm = OpenViewer("i10p", ChartA)
+        Dim frm = OpenViewer("printer", ChartA)
         frm.tab개인일괄.SelectedTab = frm.tabi일괄조회
         Dim charts = frm.spr일괄조회.Sheets(0)
         charts.RowCount = 2

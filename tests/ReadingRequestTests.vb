@@ -15,10 +15,10 @@ Public Class ReadingRequestTests
         TestDb.Open()
         _useReading = modCommon.WSREC.UseReading
         modCommon.WSREC.UseReading = True
-        TestDb.Exec("REPLACE INTO member (user_id, user_name, user_bu, user_etc7) VALUES ('i12req', '요청자', '01', ''), ('i12auto', '원무', '06', ''), ('i12boss', '관리자', '01', '9')")
-        TestDb.Exec("REPLACE INTO userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i12req', 'EMR뷰어', '1', '1')")
-        TestDb.Exec("DELETE FROM readinglog WHERE rl_userid LIKE 'i12%'")
-        TestDb.Exec("REPLACE INTO doctor (doctor_code, doctor_kwamok, doctor_name, doctor_saup) VALUES ('I12D', '01', '이의사', '1')")
+        TestDb.Exec("REPLACE INTO member (user_id, user_name, user_bu, user_etc7) VALUES ('readreq', '요청자', '01', ''), ('readauto', '원무', '06', ''), ('readboss', '관리자', '01', '9')")
+        TestDb.Exec("REPLACE INTO userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('readreq', 'EMR뷰어', '1', '1')")
+        TestDb.Exec("DELETE FROM readinglog WHERE rl_userid LIKE 'read%'")
+        TestDb.Exec("REPLACE INTO doctor (doctor_code, doctor_kwamok, doctor_name, doctor_saup) VALUES ('READD', '01', '이의사', '1')")
         TestDb.Exec("DELETE FROM it WHERE it_chart = '00001203'")
         TestDb.Exec("INSERT INTO it (it_chart, it_fymd, it_ibymd, it_teymd) VALUES ('00001203', '20230301', '20230301', '20230315')")
         For Each chart In {"00001200", "00001201", "00001202", "00001203"}
@@ -46,7 +46,7 @@ Public Class ReadingRequestTests
 
     ''' <summary>The viewer as the start opens it, searching the chart over January 2024.</summary>
     Private Shared Function OpenViewer(chart As String) As frmEMRViewer
-        Call New clsEMRManagement().EMRViewer(Nothing, User("i12req"), chart, "", Nothing, "20240101", "20240131")
+        Call New clsEMRManagement().EMRViewer(Nothing, User("readreq"), chart, "", Nothing, "20240101", "20240131")
         Return Application.OpenForms.OfType(Of frmEMRViewer).Single()
     End Function
 
@@ -60,7 +60,7 @@ Public Class ReadingRequestTests
 
     ''' <summary>The manager ticks the chart's request and presses 승인 or 거절.</summary>
     Private Shared Sub Decide(chart As String, approve As Boolean, Optional sayu As String = "")
-        Call New clsEMRManagement().Permit(User("i12boss"))
+        Call New clsEMRManagement().Permit(User("readboss"))
         Dim frm = Application.OpenForms.OfType(Of frm열람요청관리).Single()
         With frm.sprList.Sheets(0)
             For r = 0 To .RowCount - 1
@@ -95,7 +95,7 @@ Public Class ReadingRequestTests
             req.btn요청.PerformClick()
             Dim row = TestDb.Rows("SELECT * FROM reading WHERE re_chart = '00001200'").Rows.Cast(Of DataRow).Single()
             Assert.Equal({"0", "20240101", "20240131", "보험 심사"}, {row("re_permit"), row("re_request_symd"), row("re_request_eymd"), row("re_request_sayu")})
-            Assert.Equal(1, TestDb.Rows("SELECT * FROM readinglog WHERE rl_gubun = 'A' AND rl_userid = 'i12req' AND rl_reauto = @p0", row("re_auto")).Rows.Count)
+            Assert.Equal(1, TestDb.Rows("SELECT * FROM readinglog WHERE rl_gubun = 'A' AND rl_userid = 'readreq' AND rl_reauto = @p0", row("re_auto")).Rows.Count)
 
             Decide("00001200", True)
             ' Double-clicking the approved request opens its chart and period in the viewer and searches.
@@ -115,7 +115,7 @@ Public Class ReadingRequestTests
         ' Two pending requests (one is rejected below) and an approval that ran out.
         For Each chart In {"00001201", "00001202", "00001203"}
             TestDb.Exec("INSERT INTO reading (re_chart, re_request_id, re_request_symd, re_request_eymd, re_request_inymd, re_request_indate, re_permit) " &
-                        "VALUES (@p0, 'i12req', '20240101', '20240131', DATE_FORMAT(NOW(), '%Y%m%d'), DATE_FORMAT(NOW(), '%Y%m%d%H%i%s'), @p1)",
+                        "VALUES (@p0, 'readreq', '20240101', '20240131', DATE_FORMAT(NOW(), '%Y%m%d'), DATE_FORMAT(NOW(), '%Y%m%d%H%i%s'), @p1)",
                         chart, If(chart = "00001202", "1", "0"))
         Next
         TestDb.Exec("UPDATE reading SET re_permit_edate = '20240201000000' WHERE re_chart = '00001202'")
@@ -129,7 +129,7 @@ Public Class ReadingRequestTests
             Next
 
             ' The requester's list: 거절 shows the reason, 기간만료 the expired permit in red.
-            Call New clsEMRManagement().Request(User("i12req"))
+            Call New clsEMRManagement().Request(User("readreq"))
             Dim req = Application.OpenForms.OfType(Of frm열람요청).Single()
             With req.sprList.Sheets(0)
                 req.opt거절.Checked = True
@@ -146,7 +146,7 @@ Public Class ReadingRequestTests
     Public Sub AutoApprovalOverlapWarningAndWithdrawal()
         Dim y, m, d As Integer
         cls열람.GetDate_Reading("승인기간", y, m, d)
-        Call New clsEMRManagement().Request(User("i12auto"), "00001203")
+        Call New clsEMRManagement().Request(User("readauto"), "00001203")
         Dim req = Application.OpenForms.OfType(Of frm열람요청).Single()
         Assert.Equal("확인", req.btn요청.Text)
         ' Double-clicking the admission copies its dates.
@@ -154,7 +154,7 @@ Public Class ReadingRequestTests
         Assert.Equal({#2023-03-01#, #2023-03-15#}, {req.dtiSymd.Value.Date, req.dtiEymd.Value.Date})
         req.btn요청.PerformClick()
         Dim row = TestDb.Rows("SELECT * FROM reading WHERE re_chart = '00001203'").Rows.Cast(Of DataRow).Single()
-        Assert.Equal({"1", "i12auto", Date.Now.AddYears(y).AddMonths(m).AddDays(d).ToString("yyyyMMdd")}, {row("re_permit"), row("re_permit_id"), Left(row("re_permit_edate"), 8)})
+        Assert.Equal({"1", "readauto", Date.Now.AddYears(y).AddMonths(m).AddDays(d).ToString("yyyyMMdd")}, {row("re_permit"), row("re_permit_id"), Left(row("re_permit_edate"), 8)})
         Assert.Equal("", req.txtChart.Text)
 
         ' The same period again warns of the overlap; No inserts nothing.
@@ -187,7 +187,7 @@ Public Class ReadingRequestTests
             End Using
             Assert.Equal(5, modCommon.BaseListR.기간.퇴원후기간_일)
             ' The manager's deadline follows the approval period.
-            Call New clsEMRManagement().Permit(User("i12boss"))
+            Call New clsEMRManagement().Permit(User("readboss"))
             Dim mgr = Application.OpenForms.OfType(Of frm열람요청관리).Single()
             Assert.Equal({1, 10, Date.Today.AddMonths(1).AddDays(10)}, {mgr.iiMonth.Value, mgr.iiDay.Value, mgr.dtiPermit.Value.Date})
 
@@ -199,7 +199,7 @@ Public Class ReadingRequestTests
                 frm.btn종료.PerformClick()
             End Using
             ' The request form's combo shows the saved default; its label opens the editor, whose 전송 hands a reason back.
-            Call New clsEMRManagement().Request(User("i12req"))
+            Call New clsEMRManagement().Request(User("readreq"))
             Dim req = Application.OpenForms.OfType(Of frm열람요청).Single()
             Assert.Equal("보험 심사", req.cmbSayu.Text)
             Using pick As New Timer With {.Interval = 50}

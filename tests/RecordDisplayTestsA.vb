@@ -19,9 +19,9 @@ Public Class RecordDisplayTestsA
             Dim p = t.Split(" "c)
             TestDb.Exec($"DELETE FROM hosp.{p(0)} WHERE {p(1)}_chart = @p0", Chart)
         Next
-        TestDb.Exec("DELETE FROM hosp.doctor WHERE doctor_code = 'I9AD'")
+        TestDb.Exec("DELETE FROM hosp.doctor WHERE doctor_code = 'RECD'")
         TestDb.Exec("INSERT INTO hosp.wj (wj_chart, wj_suname, wj_csuname, wj_sex, wj_birthday) VALUES (@p0, '기록환자', '기록환자', 'F', '19800102')", Chart)
-        TestDb.Exec("INSERT INTO hosp.doctor (doctor_code, doctor_saup, doctor_name, doctor_kwamok, doctor_ymd) VALUES ('I9AD', '1', '이의사', '01', '20000101')")
+        TestDb.Exec("INSERT INTO hosp.doctor (doctor_code, doctor_saup, doctor_name, doctor_kwamok, doctor_ymd) VALUES ('RECD', '1', '이의사', '01', '20000101')")
     End Sub
 
     ''' <summary>Runs the insert (values @p0 = chart, @p1 = Ymd, then the given ones) and gives its auto number.</summary>
@@ -50,44 +50,44 @@ Public Class RecordDisplayTestsA
 
     <Fact>
     Public Sub FirstChartShowsTheVisitsNotes()
-        Ins("INSERT INTO hosp.firstchart (fc_chart, fc_fymd, fc_saup, fc_weibgu, fc_yuhyung, fc_jinchal, fc_cc, fc_pi) VALUES (@p0, @p1, '1', '2', '1', 'I9AD', 'CC두통', 'PI사흘전')")
-        Dim texts = Show(Function(d, s) d.FirstChartFormDisplay(s, "1", Ymd, "2", "1", "I9AD"))
+        Ins("INSERT INTO hosp.firstchart (fc_chart, fc_fymd, fc_saup, fc_weibgu, fc_yuhyung, fc_jinchal, fc_cc, fc_pi) VALUES (@p0, @p1, '1', '2', '1', 'RECD', 'CC두통', 'PI사흘전')")
+        Dim texts = Show(Function(d, s) d.FirstChartFormDisplay(s, "1", Ymd, "2", "1", "RECD"))
         Assert.Contains("CC두통", texts) : Assert.Contains("PI사흘전", texts) : Assert.Contains("이의사", texts)
     End Sub
 
     <Fact>
     Public Sub ProgressAndOrdersShowTheirOwnNotesAndHanbangReadsHanbangSitesOnly()
         For Each g In {"A", "B"}
-            Ins("INSERT INTO hosp.progressnote (prog_chart, prog_ymd, prog_saup, prog_gubun, prog_weibgu, prog_yuhyung, prog_jinchal, prog_progress) VALUES (@p0, @p1, '1', @p2, '1', '1', 'I9AD', @p3)", g, "경과" & g)
+            Ins("INSERT INTO hosp.progressnote (prog_chart, prog_ymd, prog_saup, prog_gubun, prog_weibgu, prog_yuhyung, prog_jinchal, prog_progress) VALUES (@p0, @p1, '1', @p2, '1', '1', 'RECD', @p3)", g, "경과" & g)
         Next
-        Dim a = Show(Function(d, s) d.ProgressDisplay(s, "A", Ymd, Ymd, "1", "1", False, "I9AD"))
+        Dim a = Show(Function(d, s) d.ProgressDisplay(s, "A", Ymd, Ymd, "1", "1", False, "RECD"))
         Assert.Contains("경과A", a) : Assert.DoesNotContain("경과B", a)
-        Dim b = Show(Function(d, s) d.ProgressDisplay(s, "B", Ymd, Ymd, "1", "1", False, "I9AD"))
+        Dim b = Show(Function(d, s) d.ProgressDisplay(s, "B", Ymd, Ymd, "1", "1", False, "RECD"))
         Assert.Contains("경과B", b) : Assert.DoesNotContain("경과A", b)
         ' Site 1 has no 한방 doctor, so its notes are not 한방 notes.
         Dim shown As Object = Nothing
-        Assert.DoesNotContain("경과A", Show(Function(d, s) d.ProgressDisplay(s, "A", Ymd, Ymd, "1", "1", True, "I9AD"), shown))
+        Assert.DoesNotContain("경과A", Show(Function(d, s) d.ProgressDisplay(s, "A", Ymd, Ymd, "1", "1", True, "RECD"), shown))
         Assert.False(CBool(shown))
     End Sub
 
     <Fact>
     Public Sub TransferNoteShowsRequestAndReply()
-        Dim auto = Ins("INSERT INTO hosp.bsh (bsh_chart, bsh_ymd, bsh_ibymd, bsh_status, bsh_jinchal, bsh_fromjinchal, bsh_request, bsh_reply) VALUES (@p0, @p1, '20261201', '1', 'I9AD', 'I9AD', '전과요청문', '전과회신문')")
+        Dim auto = Ins("INSERT INTO hosp.bsh (bsh_chart, bsh_ymd, bsh_ibymd, bsh_status, bsh_jinchal, bsh_fromjinchal, bsh_request, bsh_reply) VALUES (@p0, @p1, '20261201', '1', 'RECD', 'RECD', '전과요청문', '전과회신문')")
         Dim texts = Show(Function(d, s) d.TransferNoteDisplay(s, auto))
         Assert.Contains("전과요청문", texts) : Assert.Contains("전과회신문", texts) : Assert.Contains("2026-12-01", texts)
     End Sub
 
     <Fact>
     Public Sub PrnShowsTheOrder()
-        Ins("INSERT INTO hosp.odr (or_chart, or_ymd, or_saup, or_gubun, or_code, or_myung, or_ilto, or_haesu, or_chongto) VALUES (@p0, @p1, '01', 'D', 'I9AO', 'PRN진통제', 1, 1, 1)")
+        Ins("INSERT INTO hosp.odr (or_chart, or_ymd, or_saup, or_gubun, or_code, or_myung, or_ilto, or_haesu, or_chongto) VALUES (@p0, @p1, '01', 'D', 'RECO', 'PRN진통제', 1, 1, 1)")
         Dim texts = Show(Function(d, s) d.prnFormDisplay(s, "D", Ymd, Ymd))
-        Assert.Contains("I9AO", texts) : Assert.Contains("PRN진통제", texts)
+        Assert.Contains("RECO", texts) : Assert.Contains("PRN진통제", texts)
     End Sub
 
     <Fact>
     Public Sub ConsultShowsRequestAndAnswer()
-        Dim auto = Ins("INSERT INTO hosp.consult (con_chart, con_ymd, con_saup, con_fromjinchal, con_tojinchal, con_request, con_consult) VALUES (@p0, @p1, '1', 'I9AD', 'I9AD', '협진요청문', '협진회신문')")
-        Dim texts = Show(Function(d, s) d.consultFormDisplay(s, auto, "I9AD"))
+        Dim auto = Ins("INSERT INTO hosp.consult (con_chart, con_ymd, con_saup, con_fromjinchal, con_tojinchal, con_request, con_consult) VALUES (@p0, @p1, '1', 'RECD', 'RECD', '협진요청문', '협진회신문')")
+        Dim texts = Show(Function(d, s) d.consultFormDisplay(s, auto, "RECD"))
         Assert.Contains("협진요청문", texts) : Assert.Contains("협진회신문", texts)
     End Sub
 
@@ -195,8 +195,8 @@ Public Class RecordDisplayTestsA
 
     <Fact>
     Public Sub RestraintShowsTheRecordAndItsMonitoring()
-        Dim auto = Ins("INSERT INTO hosp.restraint (rr_chart, rr_ymd, rr_jinchal) VALUES (@p0, @p1, 'I9AD')")
-        Assert.Contains("I9AD", Show(Function(d, s) d.RRDisplay(s, auto, 1)))
+        Dim auto = Ins("INSERT INTO hosp.restraint (rr_chart, rr_ymd, rr_jinchal) VALUES (@p0, @p1, 'RECD')")
+        Assert.Contains("RECD", Show(Function(d, s) d.RRDisplay(s, auto, 1)))
         TestDb.Exec("INSERT INTO hosp.restraintmonitoring (rrm_rrauto) VALUES (@p0)", auto)
         Assert.Contains(auto.ToString(), Show(Function(d, s) d.RRDisplay(s, auto, 2)))
     End Sub
@@ -243,16 +243,16 @@ Public Class RecordDisplayTestsA
 
     <Fact>
     Public Sub ViewerListsTheKindsAndOpensTheDoubleClickedRow()
-        TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name, user_part, user_etc7) VALUES ('i9a', '구에이', '9', '9')")
-        TestDb.Exec("REPLACE INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i9a', 'EMR뷰어', '1', '1')")
+        TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name, user_part, user_etc7) VALUES ('recviewer', '기록보기', '9', '9')")
+        TestDb.Exec("REPLACE INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('recviewer', 'EMR뷰어', '1', '1')")
         Ins("INSERT INTO hosp.firstchart (fc_chart, fc_fymd, fc_saup, fc_cc) VALUES (@p0, @p1, '1', 'CC두통')")
         Ins("INSERT INTO hosp.nsiosheet (io_chart, io_ymd, io_in_fluidname) VALUES (@p0, @p1, '수액N')")
         Ins("INSERT INTO hosp.fixedform (ff_chart, ff_ymd, ff_gubun, ff_weibgu) VALUES (@p0, @p1, 'G1', '1')")
         Ins("INSERT INTO hosp.restraint (rr_chart, rr_ymd) VALUES (@p0, @p1)")
         Ins("INSERT INTO hosp.fixedform (ff_chart, ff_ymd, ff_gubun, ff_weibgu) VALUES (@p0, @p1, 'D2', '1')")
-        TestDb.Exec("DELETE FROM hosp.baselist WHERE bl_gubun = 'cf' AND bl_code = 'I9AD2'")
+        TestDb.Exec("DELETE FROM hosp.baselist WHERE bl_gubun = 'cf' AND bl_code = 'RECD2'")
         Using answer As New DialogAnswer(DialogResult.OK)
-            Call New clsEMRManagement().EMRViewer(Nothing, New userRecord With {.ID = "i9a"}, Chart, "", Nothing, "20261201", "20261231", "0")
+            Call New clsEMRManagement().EMRViewer(Nothing, New userRecord With {.ID = "recviewer"}, Chart, "", Nothing, "20261201", "20261231", "0")
         End Using
         Dim viewer = Application.OpenForms.OfType(Of frmEMRViewer).Single()
         Try
@@ -261,7 +261,7 @@ Public Class RecordDisplayTestsA
             Dim codes = rows.Select(Function(r) DirectCast(list.Cells(r, col).Tag, emrListRecord)).Select(Function(e) e.Index & "/" & e.Code).ToArray()
             Assert.Equal(New String() {"01/00", "02/06", "02/RR", "07/70"}, codes)
             ' MMSE2 is listed only while baselist has its cf/D2 row.
-            TestDb.Exec("INSERT INTO hosp.baselist (bl_gubun, bl_code, bl_myung) VALUES ('cf', 'I9AD2', 'D2')")
+            TestDb.Exec("INSERT INTO hosp.baselist (bl_gubun, bl_code, bl_myung) VALUES ('cf', 'RECD2', 'D2')")
             viewer.cmdSearch.PerformClick()
             Assert.Contains("07/401", Enumerable.Range(0, list.RowCount).Where(Function(r) TypeOf list.Cells(r, col).Tag Is emrListRecord).
                             Select(Function(r) DirectCast(list.Cells(r, col).Tag, emrListRecord)).Select(Function(e) e.Index & "/" & e.Code))
@@ -272,7 +272,7 @@ Public Class RecordDisplayTestsA
             Dim sprList = DirectCast(viewer.GetType().GetProperty("sprList", Flags).GetValue(viewer), FpSpread)
             Assert.Contains("수액N", Texts(sprList.ActiveSheet))
         Finally
-            TestDb.Exec("DELETE FROM hosp.baselist WHERE bl_gubun = 'cf' AND bl_code = 'I9AD2'")
+            TestDb.Exec("DELETE FROM hosp.baselist WHERE bl_gubun = 'cf' AND bl_code = 'RECD2'")
             viewer.Close()
         End Try
     End Sub

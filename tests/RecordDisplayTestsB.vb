@@ -21,7 +21,7 @@ Public Class RecordDisplayTestsB
             TestDb.Exec("DELETE FROM " & t & " = @p0", Chart)
         Next
         TestDb.Exec("DELETE FROM hosp.makefixform WHERE mff_code = 'T950'")
-        TestDb.Exec("DELETE FROM hosp.input WHERE in_header = '1' AND in_var0 = 'i9b시력'")
+        TestDb.Exec("DELETE FROM hosp.input WHERE in_header = '1' AND in_var0 = '시력검사'")
         TestDb.Exec("INSERT INTO hosp.wj (wj_chart, wj_suname, wj_csuname, wj_sex, wj_birthday) VALUES (@p0, '지원환자', '지원환자', 'M', '19600303')", Chart)
         ' 지원실: one order header and one order line per department; 한방 ones in hgd/hch.
         For Each g In {"gd01", "gd02", "gd03", "gd04", "gd05", "hgd01", "hgd02", "hgd03"}
@@ -53,7 +53,7 @@ Public Class RecordDisplayTestsB
         TestDb.Exec("INSERT INTO hosp.makefixform (mff_code, mff_name, mff_typecode, mff_cell, mff_celltype, mff_smlname, mff_num) VALUES ('T950', '기타서식', 'O', 3, 'txt', '항목하나', 1)")
         TestDb.Exec("INSERT INTO hosp.bsh (bsh_chart, bsh_ibymd, bsh_ymd, bsh_bscode, bsh_status) VALUES (@p0, '20261201', '20261201', '0010503', '1')", Chart)
         TestDb.Exec("INSERT INTO hosp.fixedform (ff_chart, ff_gubun, ff_ymd, ff_ibymd, ff_sebugubun, ff_inuser, ff_field1, ff_insign) VALUES (@p0, 'T950', '20261212', '20261201', 'O', '입력자박', '필드값', @p1)", Chart, Png())
-        TestDb.Exec("INSERT INTO hosp.input (in_gubun, in_header, in_var0, in_var1) VALUES ('S', '1', 'i9b시력', 'i9b안압')")
+        TestDb.Exec("INSERT INTO hosp.input (in_gubun, in_header, in_var0, in_var1) VALUES ('S', '1', '시력검사', '안압검사')")
         TestDb.Exec("INSERT INTO hosp.input (in_chart, in_gubun, in_header, in_ymd, in_var0, in_var1) VALUES (@p0, 'S', '0', '20261214', '0.8', '15')", Chart)
         TestDb.Exec("INSERT INTO hosp.operation (op_chart, op_saup, op_symd, op_weibgu) VALUES (@p0, '1', '20261216', '1')", Chart)
         Auto("op")
@@ -200,7 +200,7 @@ Public Class RecordDisplayTestsB
         Assert.Contains("작성자 이름|입력자박|작성자 서명|<image>", text)
         Assert.Contains("503호", text)
         text = Shown(Function(c, s) c.InputDisplay("S", s, "20261201", "20261231"))
-        Assert.Contains("i9b시력|i9b안압|2026-12-14|||||0.8|15", text)
+        Assert.Contains("시력검사|안압검사|2026-12-14|||||0.8|15", text)
         Shown(Function(c, s) c.cfAddFormDisplay(s, "T950", "20261213", "20261231", Chart), False)
     End Sub
 
@@ -231,9 +231,9 @@ Public Class RecordDisplayTestsB
     End Sub
     ''' <summary>The viewer on the patient and period, searched, as the host entry opens it.</summary>
     Private Shared Function Viewer() As frmEMRViewer
-        TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name) VALUES ('i9b1', '지원보기')")
-        TestDb.Exec("REPLACE INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i9b1', 'EMR뷰어', '1', '1')")
-        Dim frm As New frmEMRViewer, user As New userRecord With {.ID = "i9b1"}
+        TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name) VALUES ('supportviewer', '지원보기')")
+        TestDb.Exec("REPLACE INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('supportviewer', 'EMR뷰어', '1', '1')")
+        Dim frm As New frmEMRViewer, user As New userRecord With {.ID = "supportviewer"}
         modCommon.authReadFromID(user, "EMR뷰어")
         frm.CurrentUser = user
         frm.ChartLoading(Chart, "", False, True, True, "20261201", "20261231")
@@ -259,11 +259,11 @@ Public Class RecordDisplayTestsB
     Private Shared Sub JinryoVisit(ParamArray orders() As String)
         TestDb.Exec("DELETE FROM jinryo1.jr202612 WHERE jr_chart = @p0", Chart)
         TestDb.Exec("DELETE FROM jinryo1.js202612 WHERE js_chart = @p0", Chart)
-        TestDb.Exec("REPLACE INTO hosp.doctor (doctor_code, doctor_saup, doctor_name, doctor_kwamok, doctor_ymd) VALUES ('i9bD', '1', '박의사', '01', '20000101')")
-        TestDb.Exec("INSERT INTO jinryo1.jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_writedate) VALUES ('1', @p0, '20261203', '2', '1', 'i9bD', '20261203093015')", Chart)
+        TestDb.Exec("REPLACE INTO hosp.doctor (doctor_code, doctor_saup, doctor_name, doctor_kwamok, doctor_ymd) VALUES ('JRD', '1', '박의사', '01', '20000101')")
+        TestDb.Exec("INSERT INTO jinryo1.jr202612 (jr_saup, jr_chart, jr_ymd, jr_weibgu, jr_yuhyung, jr_jinchal, jr_writedate) VALUES ('1', @p0, '20261203', '2', '1', 'JRD', '20261203093015')", Chart)
         For i = 0 To orders.Length - 1
             Dim f = orders(i).Split("|"c), cols = String.Join("", f.Skip(2).Select(Function(x) ", jy_" & x.Split("="c)(0))), vals = String.Join("", f.Skip(2).Select(Function(x) ", '" & x.Split("="c)(1) & "'"))
-            TestDb.Exec("INSERT INTO jinryo1.jy202612 (jy_saup, jy_chart, jy_ymd, jy_weibgu, jy_yuhyung, jy_jinchal, jy_dup, jy_yscode, jy_myung" & cols & ") VALUES ('1', @p0, '20261203', '2', '1', 'i9bD', @p1, @p2, @p3" & vals & ")", Chart, i + 1, f(0), f(1))
+            TestDb.Exec("INSERT INTO jinryo1.jy202612 (jy_saup, jy_chart, jy_ymd, jy_weibgu, jy_yuhyung, jy_jinchal, jy_dup, jy_yscode, jy_myung" & cols & ") VALUES ('1', @p0, '20261203', '2', '1', 'JRD', @p1, @p2, @p3" & vals & ")", Chart, i + 1, f(0), f(1))
         Next
     End Sub
 
@@ -292,7 +292,7 @@ Public Class RecordDisplayTestsB
         JinryoVisit("YSA|보통처방|chamgo=식후복용참고", "YSB|미청구처방|michunggu=1", "YSC|묶음처방|mcodegubun=M", "YSD|위탁검사|sutakchk=1")
         For Each sk In {"1|J00|급성비인두염|주", "2|R05|기침|부"}
             Dim f = sk.Split("|"c)
-            TestDb.Exec("INSERT INTO jinryo1.js202612 (js_saup, js_chart, js_ymd, js_weibgu, js_yuhyung, js_jinchal, js_dup, js_skcode, js_etc4, js_etc1) VALUES ('1', @p0, '20261203', '2', '1', 'i9bD', @p1, @p2, @p3, @p4)", Chart, f(0), f(1), f(2), f(3))
+            TestDb.Exec("INSERT INTO jinryo1.js202612 (js_saup, js_chart, js_ymd, js_weibgu, js_yuhyung, js_jinchal, js_dup, js_skcode, js_etc4, js_etc1) VALUES ('1', @p0, '20261203', '2', '1', 'JRD', @p1, @p2, @p3, @p4)", Chart, f(0), f(1), f(2), f(3))
         Next
         Using frm = Viewer()
             Dim row = Listed(frm)("01/01"), spr = DirectCast(frm.Controls.Find("sprList", True)(0), FpSpread)

@@ -8,8 +8,8 @@ Public Class ViewerChoiceTests
     ''' in another, 00000861 with none.</summary>
     Private Shared Function OpenViewer() As frmEMRViewer
         TestDb.Open()
-        TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name, user_part, user_etc7) VALUES ('i8bchoice', '선택자', '1', '1')")
-        TestDb.Exec("REPLACE INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('i8bchoice', 'EMR뷰어', '1', '1')")
+        TestDb.Exec("REPLACE INTO hosp.member (user_id, user_name, user_part, user_etc7) VALUES ('chooser', '선택자', '1', '1')")
+        TestDb.Exec("REPLACE INTO hosp.userauth (ua_userid, ua_program, ua_select, ua_print) VALUES ('chooser', 'EMR뷰어', '1', '1')")
         For Each t In {"wj|wj_chart", "it|it_chart", "firstchart|fc_chart", "vs|vs_chart", "breport|bre_chart"}
             TestDb.Exec("DELETE FROM hosp." & t.Split("|"c)(0) & " WHERE " & t.Split("|"c)(1) & " IN ('00000860', '00000861')")
         Next
@@ -17,7 +17,7 @@ Public Class ViewerChoiceTests
         TestDb.Exec("INSERT INTO hosp.firstchart (fc_chart, fc_fymd, fc_weibgu, fc_saup) VALUES ('00000860', '20240105', '2', '1'), ('00000860', '20240106', '2', '1')")
         TestDb.Exec("INSERT INTO hosp.breport (bre_chart, bre_ymd, bre_weibgu, bre_saup) VALUES ('00000860', '20240120', '2', '1')")
         Using answer As New DialogAnswer(DialogResult.OK)
-            Call New clsEMRManagement().EMRViewer(Nothing, New userRecord With {.ID = "i8bchoice"}, "00000860", "", Nothing, "20240101", "20240131")
+            Call New clsEMRManagement().EMRViewer(Nothing, New userRecord With {.ID = "chooser"}, "00000860", "", Nothing, "20240101", "20240131")
         End Using
         Return Application.OpenForms.OfType(Of frmEMRViewer).Single()
     End Function

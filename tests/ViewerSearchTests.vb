@@ -38,8 +38,8 @@ Public Class ViewerSearchTests
 
     <Fact>
     Public Sub SearchListsThePatientsRecordsByCategoryWithinWardAndPeriod()
-        MakeRows("i8search", True)
-        Dim viewer = OpenViewer("i8search")
+        MakeRows("searcher", True)
+        Dim viewer = OpenViewer("searcher")
         Try
             Assert.Equal({"진료기록|", "초진차트(외래/)", "병동기록|", "바이탈사인지", "지원부서기록|", "방사선판독기록"}, ListRows(viewer))
             viewer.cmbWeibgu.SelectedIndex = 2 ' 외래
@@ -55,8 +55,8 @@ Public Class ViewerSearchTests
 
     <Fact>
     Public Sub ChosenKindsNarrowTheSearchAndTheSavedChoiceComesBackOnTheNextOpening()
-        MakeRows("i8kinds", True)
-        Dim viewer = OpenViewer("i8kinds")
+        MakeRows("kindchooser", True)
+        Dim viewer = OpenViewer("kindchooser")
         Using answer As New DialogAnswer(DialogResult.OK)
             Try
                 viewer.btn선택조회.PerformClick()
@@ -67,7 +67,7 @@ Public Class ViewerSearchTests
                 Ctl(Of Button)(viewer, "btnSaveDefaultSearchInfo").PerformClick()
                 viewer.Close()
 
-                viewer = OpenViewer("i8kinds")
+                viewer = OpenViewer("kindchooser")
                 Assert.Equal({"병동기록|", "바이탈사인지"}, ListRows(viewer))
                 viewer.btn선택취소.PerformClick()
                 viewer.cmdSearch.PerformClick()
@@ -82,8 +82,8 @@ Public Class ViewerSearchTests
 
     <Fact>
     Public Sub AUserWithoutTheSearchRightGetsNoList()
-        MakeRows("i8nosearch", False)
-        Dim viewer = OpenViewer("i8nosearch")
+        MakeRows("nosearch", False)
+        Dim viewer = OpenViewer("nosearch")
         Try
             Assert.Equal(Chart, viewer.txtChart.Text)
             Assert.Empty(ListRows(viewer))
@@ -94,8 +94,8 @@ Public Class ViewerSearchTests
 
     <Fact>
     Public Sub SavedSettingsComeBackInTheNextViewer()
-        MakeRows("i8set", True)
-        Dim viewer = OpenViewer("i8set")
+        MakeRows("settingsuser", True)
+        Dim viewer = OpenViewer("settingsuser")
         Dim setAndSave = Sub(v As frmEMRViewer, value As Boolean)
                              v.btnEMRSetting.PerformClick()
                              Ctl(Of CheckBox)(v, "chk묶음출력안함").Checked = value
@@ -106,7 +106,7 @@ Public Class ViewerSearchTests
             Try
                 setAndSave(viewer, True)
                 viewer.Close()
-                viewer = OpenViewer("i8set")
+                viewer = OpenViewer("settingsuser")
                 Assert.True(Ctl(Of CheckBox)(viewer, "chk묶음출력안함").Checked)
                 Assert.True(Ctl(Of CheckBox)(viewer, "chkJinryoYmdBase").Checked)
 
@@ -124,10 +124,10 @@ Public Class ViewerSearchTests
 
     <Fact>
     Public Sub OpeningLogsTheLoginCancelClearsAndExitLogsTheLogout()
-        MakeRows("i8log", True)
-        TestDb.Exec("DELETE FROM hosp.loginlog WHERE ll_userid = 'i8log'")
-        Dim viewer = OpenViewer("i8log")
-        Dim logRow = Function() TestDb.Rows("SELECT ll_program, ll_outdate FROM hosp.loginlog WHERE ll_userid = 'i8log'").Rows.Cast(Of DataRow).Single()
+        MakeRows("loginuser", True)
+        TestDb.Exec("DELETE FROM hosp.loginlog WHERE ll_userid = 'loginuser'")
+        Dim viewer = OpenViewer("loginuser")
+        Dim logRow = Function() TestDb.Rows("SELECT ll_program, ll_outdate FROM hosp.loginlog WHERE ll_userid = 'loginuser'").Rows.Cast(Of DataRow).Single()
         Assert.Equal("EMR뷰어", logRow()("ll_program"))
         Assert.True(IsDBNull(logRow()("ll_outdate")))
 
