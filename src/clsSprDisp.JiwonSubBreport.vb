@@ -23,7 +23,7 @@ Partial Public Class clsSprDisp
         '인수     : oejclR As emrJiwonCodeListRecord()
         '----------------------------------------------------------------------------------------------------
 
-        CType(sprObj, Control).SuspendLayout()
+        sprObj.SuspendLayout()
 
         Dim RcDisp As Integer
         '---------------------------------------
@@ -202,8 +202,8 @@ Partial Public Class clsSprDisp
         If Not sprObj Is Nothing Then
             ' Layout is resumed only if the control still exists; a disposed control is left
             ' alone.
-            If Not CType(sprObj, Control).IsDisposed Then
-                CType(sprObj, Control).ResumeLayout()
+            If Not sprObj.IsDisposed Then
+                sprObj.ResumeLayout()
             End If
         End If
 
@@ -233,7 +233,7 @@ Partial Public Class clsSprDisp
             '---------------------------------------------
             Dim breptRd(0) As emrBreportRecord
             '---------------------------------------------
-            If sprObj Is Nothing OrElse CType(sprObj, Control).IsDisposed Then Return False
+            If sprObj Is Nothing OrElse sprObj.IsDisposed Then Return False
             ' Val turns the eight-digit Ymd into a number so the digit placeholders split it into
             ' year, month and day groups. Text that does not start with digits gives 0 and prints
             ' as zeros.
@@ -331,7 +331,7 @@ Partial Public Class clsSprDisp
         Dim ix As Integer
 
         '-----------------------------------------------------------------
-        CType(sprObj, Control).SuspendLayout()
+        sprObj.SuspendLayout()
 
         sFnt = New Font("돋움", 9)
         '-----------------------------------------------------------------
@@ -393,8 +393,8 @@ Partial Public Class clsSprDisp
         End With
         '-----------------------------------------------------------------
         If Not sprObj Is Nothing Then
-            If Not CType(sprObj, Control).IsDisposed Then
-                CType(sprObj, Control).ResumeLayout()
+            If Not sprObj.IsDisposed Then
+                sprObj.ResumeLayout()
             End If
         End If
         '-----------------------------------------------------------------

@@ -77,22 +77,22 @@ Partial Public Class clsSprDisp
             emrPrnR(iCount) = New emrPrnRecord
 
             With emrPrnR(iCount)
-                .Ymd = Trim(CStr(dr!or_ymd & ""))
-                .Code = Trim(CStr(dr!or_code & ""))
-                .Myung = Trim(CStr(dr!or_myung & ""))
+                .Ymd = Trim(dr!or_ymd & "")
+                .Code = Trim(dr!or_code & "")
+                .Myung = Trim(dr!or_myung & "")
                 ' CInt and CDbl do not accept DBNull, so a NULL in or_haesu, or_ilto or or_chongto
                 ' throws here. The text columns fall back to an empty string.
                 .haesu = CInt(dr!or_haesu)
                 .ilto = CDbl(dr!or_ilto)
                 .Chongto = CInt(dr!or_chongto)
-                .Yongbup = Trim(CStr(dr!or_yongbup & ""))
-                .YongbupName = YongBupBrNameSeek(Trim(CStr(dr!or_hcode & "")), .Yongbup)
-                .Chamgo = Trim(CStr(dr!or_chamgo & ""))
-                .EYmd = Trim(CStr(dr!or_eymd & ""))
+                .Yongbup = Trim(dr!or_yongbup & "")
+                .YongbupName = YongBupBrNameSeek(Trim(dr!or_hcode & ""), .Yongbup)
+                .Chamgo = Trim(dr!or_chamgo & "")
+                .EYmd = Trim(dr!or_eymd & "")
 
-                .OneDose = Trim(CStr(dr!or_onedose & ""))
-                .Interval = Trim(CStr(dr!or_interval & ""))
-                .MaxHaesu = Trim(CStr(dr!or_maxhaesu & ""))
+                .OneDose = Trim(dr!or_onedose & "")
+                .Interval = Trim(dr!or_interval & "")
+                .MaxHaesu = Trim(dr!or_maxhaesu & "")
 
             End With
 
@@ -106,7 +106,7 @@ Partial Public Class clsSprDisp
                     ' A day's block is flushed when the next row has a different or_ymd. This
                     ' relies on rows of one day arriving together; if they interleave, the day
                     ' prints as several blocks, each with its own date label.
-                    If .Ymd <> Trim(CStr(dr1!or_ymd & "")) Then
+                    If .Ymd <> Trim(dr1!or_ymd & "") Then
                         prnYn = True
                     End If
                 End If
@@ -288,18 +288,18 @@ Partial Public Class clsSprDisp
 
             Dim csr As New emrConsultRecord
 
-            csr.Saup = Trim(CStr(.Item("con_saup") & ""))
-            csr.Ymd = Trim(CStr(.Item("con_ymd") & ""))
-            csr.toJinchal = Trim(CStr(.Item("con_tojinchal") & ""))
+            csr.Saup = Trim(.Item("con_saup") & "")
+            csr.Ymd = Trim(.Item("con_ymd") & "")
+            csr.toJinchal = Trim(.Item("con_tojinchal") & "")
             ' Each department name is built from csr.Kwamok right after its own doctor lookup.
             ' Keep each ktMyungSeek directly after the doctorNameSeek it belongs to.
             csr.toDoctorName = doctorNameSeek(csr.toJinchal, csr.Ymd, csr.Kwamok)
             csr.toKwaMyung = ktMyungSeek("16" & csr.Kwamok)
-            csr.fromJinchal = Trim(CStr(.Item("con_fromjinchal") & ""))
+            csr.fromJinchal = Trim(.Item("con_fromjinchal") & "")
             csr.fromDoctorName = doctorNameSeek(csr.fromJinchal, csr.Ymd, csr.Kwamok)
             csr.fromKwaMyung = ktMyungSeek("16" & csr.Kwamok)
-            csr.Request = Trim(CStr(.Item("con_request") & ""))
-            csr.Consult = Trim(CStr(.Item("con_consult") & ""))
+            csr.Request = Trim(.Item("con_request") & "")
+            csr.Consult = Trim(.Item("con_consult") & "")
 
             ' All fields are copied into csr before the table is released, so the display call
             ' below no longer needs it.
