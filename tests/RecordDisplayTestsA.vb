@@ -53,6 +53,17 @@ Public Class RecordDisplayTestsA
         Ins("INSERT INTO hosp.firstchart (fc_chart, fc_fymd, fc_saup, fc_weibgu, fc_yuhyung, fc_jinchal, fc_cc, fc_pi) VALUES (@p0, @p1, '1', '2', '1', 'RECD', 'CC두통', 'PI사흘전')")
         Dim texts = Show(Function(d, s) d.FirstChartFormDisplay(s, "1", Ymd, "2", "1", "RECD"))
         Assert.Contains("CC두통", texts) : Assert.Contains("PI사흘전", texts) : Assert.Contains("이의사", texts)
+        ' The viewer keeps one 초진차트 and clears it between charts: a section the first chart
+        ' left empty (and hidden) shows again for the next one that has it.
+        Ins("INSERT INTO hosp.firstchart (fc_chart, fc_fymd, fc_saup, fc_weibgu, fc_yuhyung, fc_jinchal, fc_se) VALUES (@p0, '20261202', '1', '2', '1', 'RECD', 'SE소견')")
+        Using first As New 초진차트
+            first.DataLoad("1", Chart, Ymd, "2", "1", "RECD")
+            first.Clear("")
+            first.DataLoad("1", Chart, "20261202", "2", "1", "RECD")
+            Dim sheet = first.spr.Sheets(0), se = sheet.GetCellFromTag(Nothing, "SE")
+            Assert.Equal("SE소견", se.Value)
+            Assert.True(sheet.Rows(se.Row.Index).Visible)
+        End Using
     End Sub
 
     <Fact>
