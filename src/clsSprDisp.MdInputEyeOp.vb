@@ -415,10 +415,8 @@ Partial Public Class clsSprDisp
             If Not IsCreateSpread Then
                 emrInputPrintSheet.SheetName = lastSheetName
                 emrInputPrintSheet.Tag = lastSheetTag
-                sprObj.Sheets.Remove(sprObj.ActiveSheet)
-            Else
-                sprObj.Sheets.Remove(sprObj.ActiveSheet)
             End If
+            sprObj.Sheets.Remove(sprObj.ActiveSheet)
 
             sprObj.Sheets.Add(emrInputPrintSheet)
             sprObj.ActiveSheet = emrInputPrintSheet

@@ -274,13 +274,8 @@ Partial Public Class clsSprDisp
         Next
 
 
-        If sprObj Is Nothing OrElse sprObj.IsDisposed Then
-            dtMaster.Dispose()
-            dtMaster = Nothing
-            Return False
-        End If
-
         dtMaster.Dispose()
+        If sprObj Is Nothing OrElse sprObj.IsDisposed Then Return False
         '기록지정리과정에서 요청 2019-05-20
         With sprObj.ActiveSheet
             Dim lr As Integer = .RowCount - 1

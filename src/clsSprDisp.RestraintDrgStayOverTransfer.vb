@@ -280,15 +280,12 @@ Partial Public Class clsSprDisp
 
             sv.SheetName = sheetName
             sv.Tag = sheetTag
-
-            ' The new sheet is added at the end of the collection rather than at the removed
-            ' sheet's index. Tab order changes, and ActiveSheet is set afterwards so it is still
-            ' shown.
-            sprObj.Sheets.Remove(sprObj.ActiveSheet)
-
-        Else
-            sprObj.Sheets.Remove(sprObj.ActiveSheet)
         End If
+
+        ' The new sheet is added at the end of the collection rather than at the removed
+        ' sheet's index. Tab order changes, and ActiveSheet is set afterwards so it is still
+        ' shown.
+        sprObj.Sheets.Remove(sprObj.ActiveSheet)
 
         sprObj.Sheets.Add(sv)
         sprObj.ActiveSheet = sv
@@ -325,12 +322,9 @@ Partial Public Class clsSprDisp
 
             sv.SheetName = sheetName
             sv.Tag = sheetTag
-
-            sprObj.Sheets.Remove(sprObj.ActiveSheet)
-
-        Else
-            sprObj.Sheets.Remove(sprObj.ActiveSheet)
         End If
+
+        sprObj.Sheets.Remove(sprObj.ActiveSheet)
 
         sprObj.Sheets.Add(sv)
         sprObj.ActiveSheet = sv

@@ -233,8 +233,7 @@ Partial Public Class clsSprDisp
 
                 Dim bIsNewDate As Boolean = False
 
-                ' A day's rows are flushed on the last row, or when the
-                ' next row has another date.
+                ' A day's rows are flushed on the last row, or when the next row has another date.
                 If row_n Is Nothing Then
                     bIsNewDate = True
                 Else
