@@ -169,7 +169,7 @@ Partial Public Class frm청구환자리스트
                 rv = "정신과낮병동"
 
             Case "l" '장기요양
-                rv = "장기요양" & If(Yuhyung = "05", "(보험)", "(의급)")
+                rv = "장기요양" & If(Yuhyung = "05", "(의급)", "(보험)")
 
             Case "m" '보훈무자격자
                 rv = "보훈무자격자"
@@ -178,13 +178,13 @@ Partial Public Class frm청구환자리스트
                 rv = "보훈DRG"
 
             Case "w" '호스피스
-                rv = "호스피스" & If(Yuhyung = "05", "(보험)", "(의급)")
+                rv = "호스피스" & If(Yuhyung = "05", "(의급)", "(보험)")
 
             Case "t" '의료급여투석정액
                 rv = "의료급여투석정액"
 
             Case "x" '가정형호스피스
-                rv = "가정형호스피스" & If(Yuhyung = "05", "(보험)", "(의급)")
+                rv = "가정형호스피스" & If(Yuhyung = "05", "(의급)", "(보험)")
 
         End Select
 

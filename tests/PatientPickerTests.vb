@@ -96,7 +96,7 @@ Public Class PatientPickerTests
     <Fact>
     Public Sub ClaimListHandsBackTheTickedPatientsOfTheClickedBatch()
         TestDb.Exec("INSERT INTO hosp.chasulist (cl_ym, cl_yh, cl_saup, cl_weibgu, cl_sde, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_chunggu) VALUES " &
-                    "('203104', '0', '1', '1', '1', 'b', '01', '05', '0', '1')")
+                    "('203104', '0', '1', '1', '1', 'b', '01', '05', '0', '1'), ('203104', '0', '1', '1', '1', 'l', '02', '05', '0', '1')")
         TestDb.Exec("INSERT INTO claim1.gi1b01203104 (gi_saup, gi_weibgu, gi_week, gi_yuhyung, gi_chart, gi_dup, gi_suname, gi_chymd, gi_teymd, gi_inymd) VALUES " &
                     "('1', '1', '0', '05', '00001121', 0, '청구일', '20310401', '20310415', ''), ('1', '1', '0', '05', '00001121', 1, '청구일', '20310401', '20310415', ''), " &
                     "('1', '1', '0', '05', '00001122', 0, '청구이', '20310410', '20310430', ''), ('1', '1', '1', '05', '00001123', 0, '다른주', '20310401', '20310407', '')")
@@ -105,8 +105,9 @@ Public Class PatientPickerTests
             frm.dtpSYmd.Value = #2031-04-15#
             frm.btn조회.PerformClick()
             With frm.spr차수리스트.Sheets(0)
-                Assert.Equal(1, .RowCount)
+                Assert.Equal(2, .RowCount)
                 Assert.Equal({"양방", "입원", "01", "의료급여", "월단위", "보완청구"}, Enumerable.Range(0, 7).Select(Function(c) CStr(.Cells(0, c).Value)).Where(Function(v, c) c <> 4))
+                Assert.Equal("장기요양(의급)", .Cells(1, .Columns("청구구분").Index).Value)
             End With
             Mouse(frm.spr차수리스트, 0, 1, MouseButtons.Left)
             With frm.spr환자리스트.Sheets(0)
