@@ -41,12 +41,12 @@ Partial Public Class clsSprDisp
         infoValue.Ymd = Trim(dR("ldl_ymd") & "")
         ' A blank Beginymd is filled with the later of Startymd and Ymd. The values are compared
         ' as text, which gives date order only when both use the same fixed-width digit layout. If
-        ' Startymd is blank and Ymd is not, Startymd is chosen and Beginymd stays blank.
+        ' Startymd is blank and Ymd is not, Ymd is chosen.
         If Trim(infoValue.Beginymd) = "" Then
             If Trim(infoValue.Startymd) >= Trim(infoValue.Ymd) Then
-                infoValue.Beginymd = infoValue.Ymd
-            Else
                 infoValue.Beginymd = infoValue.Startymd
+            Else
+                infoValue.Beginymd = infoValue.Ymd
             End If
         End If
 
